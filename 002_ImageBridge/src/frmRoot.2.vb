@@ -1,0 +1,6 @@
+Partial Public Class frmRoot
+    Inherits System.Windows.Forms.Form
+#Region "Design Code"
+
+#End Region
+End Class
