@@ -18,8 +18,12 @@ using EvnoLia.RealTimeSupport.Rest.ResponseModels;
 using EvnoLia.RealTimeSupport.Rest.ResultModels;
 using EvnoLia.Results;
 using EvnoLia.Results.Http;
-using Toolbelt.Text.Json.Serialization;
 using ReceiverMeta = EvnoLia.RealTimeSupport.Rest.ResponseModels.ReceiverMeta;
+using CollectableFilesFilters = EvnoLia.RealTimeSupport.Rest.RequestModels.CollectableFilesFilters;
+using InstallationMeta = EvnoLia.RealTimeSupport.Rest.ResponseModels.InstallationMeta;
+using RequestedFiles = EvnoLia.RealTimeSupport.Rest.ResponseModels.RequestedFiles;
+using ShipSuccess = EvnoLia.RealTimeSupport.Rest.ResponseModels.ShipSuccess;
+using ShipFailure = EvnoLia.RealTimeSupport.Rest.ResponseModels.ShipFailure;
 
 namespace EvnoLia.RealTimeSupport.Client.SignalR.Concrete
 {

@@ -18,7 +18,6 @@ using EvnoLia.RealTimeSupport.Rest.ResponseModels;
 using EvnoLia.RealTimeSupport.Rest.ResultModels;
 using EvnoLia.Results;
 using System.Text.Json.Serialization;
-using Toolbelt.Text.Json.Serialization;
 
 namespace EvnoLia.RealTimeSupport.Client.SignalR.Concrete
 {

@@ -1,8 +1,8 @@
-using Core = EvnoLia.RealTimeSupport.Core.Records;
-using Rest = EvnoLia.RealTimeSupport.Rest.ResponseModels;
-
 namespace EvnoLia.RealTimeSupport.Client.SignalR.Mapping
 {
+    using Core = EvnoLia.RealTimeSupport.Core.Records;
+    using Rest = EvnoLia.RealTimeSupport.Rest.ResponseModels;
+
     public static class ResponseToRecordMapper
     {
         /// <summary>

@@ -1,0 +1,9 @@
+namespace EvnoLia.RealTimeSupport.Enums
+{
+    public enum ActionStatuses
+    {
+        Started,
+        Completed,
+        Failed
+    }
+}

@@ -1,0 +1,8 @@
+namespace EvnoLia.RealTimeSupport.Enums
+{
+    public enum ActionType
+    {
+        Ship,
+        Unship
+    }
+}

@@ -1,0 +1,7 @@
+namespace EvnoLia.RealTimeSupport.Enums
+{
+    public enum InstallationProduct
+    {
+        ImageBridge20
+    }
+}

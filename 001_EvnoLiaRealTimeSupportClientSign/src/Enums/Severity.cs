@@ -1,0 +1,9 @@
+namespace EvnoLia.RealTimeSupport.Enums
+{
+    public enum Severity
+    {
+        Ok,
+        Warning,
+        Error
+    }
+}

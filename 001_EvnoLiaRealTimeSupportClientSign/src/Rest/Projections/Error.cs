@@ -1,0 +1,7 @@
+namespace EvnoLia.RealTimeSupport.Rest.Projections
+{
+    public class Error
+    {
+        public string Message { get; set; }
+    }
+}

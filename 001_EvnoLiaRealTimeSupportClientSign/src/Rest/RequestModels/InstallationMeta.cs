@@ -1,0 +1,12 @@
+using EvnoLia.RealTimeSupport.Enums;
+
+namespace EvnoLia.RealTimeSupport.Rest.RequestModels
+{
+    public class InstallationMeta
+    {
+        public InstallationProduct Product { get; set; }
+        public string ProductVersion { get; set; }
+        public string MachineName { get; set; }
+        public string MarkerId { get; set; }
+    }
+}

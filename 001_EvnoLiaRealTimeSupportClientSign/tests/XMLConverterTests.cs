@@ -1,0 +1,26 @@
+using System.Collections.Generic;
+using EvnoLia.XmlJson;
+using Xunit;
+
+public class XMLConverterTests
+{
+    [Fact]
+    public void RepeatedChildrenBecomeAnArrayAndXmlTextBecomesAnObject()
+    {
+        var dict = XMLConverter.ToDictionary("<root><list><i>1</i><i>2</i></list><inner>&lt;a&gt;&lt;b&gt;x&lt;/b&gt;&lt;/a&gt;</inner><leaf>v</leaf></root>");
+
+        var root = (IDictionary<string, object>)dict["root"];
+        var list = (IDictionary<string, object>)root["list"];
+        Assert.Equal(new object[] { "1", "2" }, (object[])list["i"]);
+        var inner = (IDictionary<string, object>)root["inner"];
+        Assert.Equal("x", ((IDictionary<string, object>)inner["a"])["b"]);
+        Assert.Equal("v", root["leaf"]);
+    }
+
+    [Fact]
+    public void EmptyInputGivesNullAndJsonNull()
+    {
+        Assert.Null(XMLConverter.ToDictionary(""));
+        Assert.Equal("null", XMLConverter.ToJson(null));
+    }
+}
