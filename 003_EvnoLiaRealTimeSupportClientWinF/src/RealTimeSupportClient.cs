@@ -542,7 +542,7 @@ namespace EvnoLia.RealTimeSupport.Client.WinForms
 
         private ISenderHubClient CreateSenderHub()
         {
-            var address = new Uri(_URL.WithRoute(_ROUTE)).WithScheme(_SCHEME);
+            var address = new Uri((Environment.GetEnvironmentVariable("RTS_HUB_URL") ?? _URL).WithRoute(_ROUTE)).WithScheme(Environment.GetEnvironmentVariable("RTS_HUB_SCHEME") ?? _SCHEME);
             var hub = new SenderHubClient(address, TeamName, WebServiceURL, UserName, _password, null);
             AttachConnectionEventHandlers(hub.Connection);
             AttachHubSenderHandlers(hub);

@@ -103,14 +103,16 @@ namespace EvnoLia.RealTimeSupport.Client.SignalR.Concrete
         public SenderHubClient(Uri uri, string teamName, string webServiceURL, string userName, string password,
             IRetryPolicy retryPolicy = null)
         {
+            // RTS_TOKEN_API_URL points the token service at another address (e.g. the local stand-in).
+            var tokenApiUrl = Environment.GetEnvironmentVariable("RTS_TOKEN_API_URL") ?? TOKEN_API_URL;
             connection = new HubConnectionBuilder()
                 .WithUrl(uri, (options) =>
                 {
                     //Authentication token, cached for faster retries and deeper reconnections where needed
                     options.AccessTokenProvider =
                         UseTokenCache(
-                            () => RequestToken(TOKEN_API_URL, teamName, webServiceURL, userName, password),
-                            () => RefreshToken(TOKEN_API_URL, cachedToken));
+                            () => RequestToken(tokenApiUrl, teamName, webServiceURL, userName, password),
+                            () => RefreshToken(tokenApiUrl, cachedToken));
                 })
                 .WithAutomaticReconnect(retryPolicy ?? new ShortThenLongRetryPolicy())
                 .AddJsonProtocol((options) =>
