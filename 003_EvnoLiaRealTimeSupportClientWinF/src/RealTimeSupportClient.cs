@@ -26,6 +26,12 @@ namespace EvnoLia.RealTimeSupport.Client.WinForms
     using System.Net.Http;
     using EvnoLia.Net.Http.Extensions;
     using static RealTimeSupportClient;
+    using CollectableFilesFilters = EvnoLia.RealTimeSupport.Rest.ResponseModels.CollectableFilesFilters;
+    using InstallationMeta = EvnoLia.RealTimeSupport.Rest.RequestModels.InstallationMeta;
+    using ReceiverMeta = EvnoLia.RealTimeSupport.Rest.ResponseModels.ReceiverMeta;
+    using RequestedFiles = EvnoLia.RealTimeSupport.Rest.RequestModels.RequestedFiles;
+    using ShipFailure = EvnoLia.RealTimeSupport.Rest.RequestModels.ShipFailure;
+    using ShipSuccess = EvnoLia.RealTimeSupport.Rest.RequestModels.ShipSuccess;
 
     public class RealTimeSupportClient : IRealTimeSupportClient
     {

@@ -10,7 +10,7 @@ namespace EvnoLia.RealTimeSupport.Client.WinForms
         /// Produces "UserName(First Last)" with no space before the parenthesis. If only one name
         /// part is set, a space still separates it from the empty part, e.g. "bob(Bob )".
         /// </summary>
-        public static string GetUserText(ExternalUser user)
+        public static string GetUserText(this ExternalUser user)
         {
             var userText = new StringBuilder();
             userText.Append(user.UserName);
@@ -24,7 +24,7 @@ namespace EvnoLia.RealTimeSupport.Client.WinForms
         /// header does not leave a leading blank line. With {a: 1} and footer "F" the output is "a:
         /// '1'" followed by a line with "F".
         /// </summary>
-        public static string GetSettingsListText(IDictionary<string, string> settings, string headerText, string footerText)
+        public static string GetSettingsListText(this IDictionary<string, string> settings, string headerText, string footerText)
         {
             var sb = new StringBuilder();
             if (!string.IsNullOrEmpty(headerText)) sb.Append(headerText);

@@ -22,7 +22,7 @@ namespace EvnoLia.XmlJson
             return resultJsonString;
         }
 
-        public static IDictionary<string, object> ToDictionary(string xmlValue)
+        public static IDictionary<string, object> ToDictionary(this string xmlValue)
         {
             // Null or empty input gives null, which ToJson then serializes as the JSON literal
             // null.
