@@ -18,7 +18,7 @@ Friend Class Cache
     Public Const MagicNumber As Byte = 193
 
     ' A temporary in-memory cache to prevent reading the file. Use the cache item hash code as a key
-    Private Shared InternalCache As New Dictionary(Of [Integer], Image)()
+    Private Shared InternalCache As New Dictionary(Of Integer, Image)()
     Public Shared Function GetDBFile(filePath As String) As [String]
 
         ' Use a hidden file in the directory. This will prevent accidentally deleting
@@ -77,7 +77,7 @@ Friend Class Cache
         Using temp As New MemoryStream()
             ' Force Jpeg with high quality. A thumb is small, so this shouldn't be a big deal.
             Dim imageEncoder As ImageCodecInfo = Cache.GetJpegEncoder()
-            Dim encParam As Encoder = Encoder.Quality
+            Dim encParam As Imaging.Encoder = Imaging.Encoder.Quality
             Dim myEncoderParameters As New EncoderParameters(1)
             myEncoderParameters.Param(0) = New EncoderParameter(encParam, 100L)
             thumb.Save(temp, imageEncoder, myEncoderParameters)
@@ -109,7 +109,7 @@ Friend Class Cache
     ''' Only used as an in-memory key. It is recomputed from each record and never stored in the
     ''' file.
     ''' </summary>
-    Public Shared Function GetHash(fileName As [String], timestamp As Int64, size As Int64) As [Integer]
+    Public Shared Function GetHash(fileName As [String], timestamp As Int64, size As Int64) As Integer
         Return (fileName & timestamp & size).GetHashCode()
     End Function
 

@@ -920,7 +920,7 @@ Public Class frmBundlePhoto
                 Else
                     fw = fw * wratio
                 End If
-                gfx.DrawImage(w.Image, s.X + (s.Width - fw) / 2, s.Y + (s.Height - fh) / 2, fw, fh)
+                gfx.DrawImage(w.Image, s.X + (s.Width - fw) \ 2, s.Y + (s.Height - fh) \ 2, fw, fh)
                 If paintAdorners AndAlso Not isSaving AndAlso Not ribbonSavingTab.IsSelected Then
                     Using pen As New Pen(Color.White, 1)
                         Using pen2 As New Pen(selectedColor)

@@ -13,8 +13,6 @@ Partial Public Class frmRoot
 
     Private WithEvents pbImageZoom As System.Windows.Forms.PictureBox
 
-    Private Delegate Sub Get10ProductsDel(ByVal magento_products As Product())
-
     Private Sub Get10ProductsMagento()
 
         Dim t As New Threading.Thread(AddressOf threadLoadProducts)
@@ -172,8 +170,6 @@ Partial Public Class frmRoot
         End Try
     End Sub
 
-    Private Delegate Sub prepare01_delegate(ByVal count As Integer, ByRef lvi As ListViewItem)
-
     Private Sub prepare01(ByVal count As Integer, ByRef lvi As ListViewItem)
         If InvokeRequired Then
             Invoke(New prepare01_delegate(AddressOf prepare01), New Object() {count, lvi})
@@ -201,8 +197,6 @@ Partial Public Class frmRoot
         End If
     End Sub
 
-    Private Delegate Sub prepare02_delegate()
-
     Private Sub incrementPbImages()
         If pbImages.InvokeRequired Then
             pbImages.Invoke(New prepare02_delegate(AddressOf incrementPbImages))
@@ -212,8 +206,6 @@ Partial Public Class frmRoot
             If pbImages.Value < pbImages.Maximum Then pbImages.Value += 1
         End If
     End Sub
-
-    Private Delegate Sub finish_delegate(ByVal count As Integer)
 
     Private Sub finish_this(ByVal count As Integer)
         If InvokeRequired Then
@@ -229,7 +221,6 @@ Partial Public Class frmRoot
         Cursor = Cursors.Default
     End Sub
 
-    Private Delegate Sub accessControlDelegate(ByVal productInfo As Product, ByVal selectedItemsCount As Integer, ByVal lvi As ListViewItem, ByVal images As ShipBridge.Magento.ProductImage())
     ''' <summary>
     ''' Runs entirely on the UI thread. Application.DoEvents keeps the form responsive while slots
     ''' load and lets StopLoading change mid-loop.
@@ -398,14 +389,14 @@ Partial Public Class frmRoot
     ''' Created once and cached. If creation throws, a minimal client built from product and version
     ''' is returned, and it is not cached, so creation is retried on each access.
     ''' </summary>
-    Friend ReadOnly Property RTCClient As EvnoLia.RealTimeConnect.Client.WinForms.IRealTimeConnectClient
+    Friend ReadOnly Property RTCClient As EvnoLia.RealTimeSupport.Client.WinForms.IRealTimeSupportClient
         Get
             Try
                 If _rtcClient Is Nothing Then
                     Dim teamName = frmOptions.GetTeamName
                     ' With no team name configured, it is derived from the web service URL.
                     If String.IsNullOrEmpty(teamName) Then teamName = BRSHelper.GetTeamNameFromWebServiceURL(frmOptions.GetWebServiceURL)
-                    _rtcClient = New EvnoLia.RealTimeConnect.Client.WinForms.RealTimeConnectClient(InstallationProduct.ImageBridge20, GetVersion(), teamName, _
+                    _rtcClient = New EvnoLia.RealTimeSupport.Client.WinForms.RealTimeSupportClient(InstallationProduct.ImageBridge20, GetVersion(), teamName, _
                                                                                                        frmOptions.GetWebServiceURL, frmOptions.GetBRSUsername, frmOptions.GetBRSPassword, _
                                                                                                        pnlMain, MainMenuStrip)
                 End If
@@ -415,7 +406,7 @@ Partial Public Class frmRoot
                 Log.ToMain(String.Format("RTC: Error creating RTC client: {0}", ex))
             End Try
 
-            Return New EvnoLia.RealTimeConnect.Client.WinForms.RealTimeConnectClient(InstallationProduct.ImageBridge20, GetVersion())
+            Return New EvnoLia.RealTimeSupport.Client.WinForms.RealTimeSupportClient(InstallationProduct.ImageBridge20, GetVersion(), Nothing, Nothing, Nothing, Nothing, Nothing, Nothing)
         End Get
 
     End Property
@@ -425,7 +416,7 @@ Partial Public Class frmRoot
         Return Deployment.IsDeveloperMachine() OrElse WebAppSettings.Get(Of Boolean)("EnableRTS")
     End Function
 
-    Private Function CreateCollectRequest(filters As CollectableFilesFilters) As CollectRequest
+    Private Function CreateCollectRequest(filters As EvnoLia.RealTimeSupport.Rest.ResponseModels.CollectableFilesFilters) As CollectRequest
         Dim request As New CollectRequest
         ' Without a file list, Settings and ErrorLog keep their defaults.
         If filters.WellKnownFiles IsNot Nothing Then
@@ -464,7 +455,7 @@ Partial Public Class frmRoot
         Return Nothing
     End Function
 
-    Private Function ApplySettings(settings As EvnoLia.RealTimeConnect.Client.WinForms.ApplySettingsEventArgs) As Boolean
+    Private Function ApplySettings(settings As EvnoLia.RealTimeSupport.Client.WinForms.ApplySettingsEventArgs) As Boolean
         ' AppliedSettings lists only the keys that were written, yet the result is True even if
         ' some writes failed.
         settings.AppliedSettings = New Dictionary(Of String, String)

@@ -455,7 +455,6 @@ Partial Public Class frmRoot
 
 #Region " Thread Safe UI updates "
 
-    Delegate Sub SetProgressBarMarqueeDelegate()
     Public Shared Sub SetProgressBarMarquee()
         If Instance.InvokeRequired Then
             Instance.Invoke(New SetProgressBarMarqueeDelegate(AddressOf SetProgressBarMarquee))
@@ -464,7 +463,6 @@ Partial Public Class frmRoot
         End If
     End Sub
 
-    Delegate Sub UpdateProgressBarDelegate(ByVal value As Integer, ByVal max As Integer)
     Public Shared Sub UpdateProgressBar(ByVal value As Integer, ByVal max As Integer)
         If Instance.InvokeRequired Then
             ' Invoke blocks the calling thread until the UI thread has applied the update.

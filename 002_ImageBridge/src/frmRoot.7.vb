@@ -10,7 +10,7 @@ Imports ShipBridge.ExtensibilityCSharp
 Imports FTPClient
 Imports ImageBridge.DatabaseAdapters
 Imports ImageBridge.Internals
-Imports EvnoLia.RealTimeConnect.Client.WinForms
+Imports EvnoLia.RealTimeSupport.Client.WinForms
 Imports EvnoLia.RealTimeSupport.Client.SignalR
 Imports EvnoLia.RealTimeSupport.Enums
 Imports EvnoLia.RealTimeSupport.Rest

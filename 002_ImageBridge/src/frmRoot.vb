@@ -18,7 +18,7 @@ Imports Telerik.WinControls
 Imports System.Threading
 Imports System.Text.RegularExpressions
 Imports System.Xml.Serialization
-Imports EvnoLia.RealTimeConnect.Client.WinForms
+Imports EvnoLia.RealTimeSupport.Client.WinForms
 Imports System.Security.Authentication
 Imports System.Windows.Forms.VisualStyles
 Imports System.Net.Http
@@ -217,7 +217,7 @@ Partial Public Class frmRoot
     ''' Both names share the one As clause, so each is a Thread, and each is Nothing until assigned.
     ''' </summary>
     Friend thread0, thread1 As Thread
-    Private _rtcClient As IRealTimeConnectClient
+    Private _rtcClient As IRealTimeSupportClient
     ''' <summary>
     ''' Until assigned this holds Date.MinValue, so a span measured from it is very large.
     ''' </summary>

@@ -1,5 +1,5 @@
 Imports ImageBridge
-Namespace Global.BrideDor.SCOrdersWebService
+Namespace SCOrdersWebService
 Partial Public Class bvc_Order
     Inherits Global.System.Data.DataSet
     
@@ -396,8 +396,6 @@ Partial Public Class bvc_Order
     '''</summary>
     Partial Public Class bvc_OrderRow
         Inherits Global.System.Data.DataRow
-        
-        Private tablebvc_Order As bvc_OrderDataTable
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _

@@ -1,0 +1,6 @@
+''' <summary>
+''' Imports and exports ImageBridge's settings.
+''' </summary>
+Public Class frmMigrate
+    Inherits Form
+End Class

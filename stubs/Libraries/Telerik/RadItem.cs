@@ -1,0 +1,23 @@
+// Stands in for Telerik.WinControls (RadItem, RootRadElement, RadAutoSizeMode, TickStyles): declarations pending issue 10.
+namespace Telerik.WinControls
+{
+    /// <summary>An item of a Telerik control's item collection (RadTabStrip.Items holds TabItems).</summary>
+    public class RadItem
+    {
+        public string Name { get; set; }
+        public string Text { get; set; }
+    }
+
+    public enum RadAutoSizeMode { Auto, FitToAvailableSize, WrapAroundChildren }
+
+    /// <summary>The root element of a Telerik control; the designers set only its AutoSizeMode.</summary>
+    public class RootRadElement
+    {
+        public RadAutoSizeMode AutoSizeMode { get; set; }
+    }
+}
+
+namespace Telerik.WinControls.Enumerations
+{
+    public enum TickStyles { None, TopLeft, BottomRight, Both }
+}
