@@ -1,14 +1,21 @@
 ''' <summary>
-''' A small window shown while an image is being downloaded or loaded.
+''' A small window shown while an image is being downloaded or loaded. It lives on the thread that
+''' created it, which keeps it painted with DoEvents; CloseForm may come from any thread.
 ''' </summary>
 Public Class frmDownloading
-    Inherits Form
+    Public Delegate Sub CloseFormDelegate()
 
     Public Sub ShowForm()
-        Throw New NotImplementedException() ' TODO(issue 12)
+        Show()
+        Refresh()
     End Sub
 
     Public Sub CloseForm()
-        Throw New NotImplementedException() ' TODO(issue 12)
+        If IsDisposed Then Return
+        If InvokeRequired Then
+            Invoke(New CloseFormDelegate(AddressOf CloseForm))
+        Else
+            Close()
+        End If
     End Sub
 End Class

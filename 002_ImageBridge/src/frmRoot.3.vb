@@ -470,24 +470,24 @@ Partial Public Class frmRoot
         Return True
     End Function
 
-    Private Sub miFileExit_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub miFileExit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles miFileExit.Click
 
         Close()
     End Sub
 
-    Private Sub miHelpAbout_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub miHelpAbout_Click(ByVal sender As Object, ByVal e As EventArgs) Handles miHelpAbout.Click
 
         Dim frm As New frmAbout
         frm.ShowDialog()
     End Sub
 
-    Private Sub miImportExport_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub miImportExport_Click(ByVal sender As Object, ByVal e As EventArgs) Handles miImportExport.Click
 
         Dim frm As New frmMigrate
         frm.ShowDialog()
     End Sub
 
-    Private Sub miOptionsGeneral_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub miOptionsGeneral_Click(ByVal sender As Object, ByVal e As EventArgs) Handles miOptionsGeneral.Click
 
         Dim frmO As New frmOptions
         ChangeOptions(Function()
@@ -495,7 +495,7 @@ Partial Public Class frmRoot
                       End Function)
     End Sub
 
-    Private Sub miOptionsSizeReq_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub miOptionsSizeReq_Click(ByVal sender As Object, ByVal e As EventArgs) Handles miOptionsSizeReq.Click
 
         Dim frmReq As New frmImageSizeReq
         Dim result As DialogResult = frmReq.ShowDialog
@@ -512,32 +512,32 @@ Partial Public Class frmRoot
         End If
     End Sub
 
-    Private Sub btnBrowseSrc_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub btnBrowseSrc_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnBrowseSrc.Click
         If btnBrowse.Enabled Then
             btnBrowse_Click(sender, e)
         End If
     End Sub
 
-    Private Sub miApp_Popup(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub miApp_Popup(ByVal sender As Object, ByVal e As EventArgs) Handles miApp.DropDownOpening
 
         btnBrowseSrc.Enabled = btnBrowse.Enabled
         miOCR.Enabled = Not String.IsNullOrEmpty(Instance.ProductID)
         miOCR.Visible = False
     End Sub
 
-    Private Sub btnRefrSrc_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub btnRefrSrc_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnRefrSrc.Click
 
         If lvExpl.lvExpl.Tag IsNot Nothing Then
             lvExpl.UpdateListView(CStr(lvExpl.lvExpl.Tag), True)
         End If
     End Sub
 
-    Private Sub miSearchSKU_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub miSearchSKU_Click(ByVal sender As Object, ByVal e As EventArgs) Handles miSearchSKU.Click
 
         tbSKU.Focus()
     End Sub
 
-    Private Sub miOCR_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub miOCR_Click(ByVal sender As Object, ByVal e As EventArgs) Handles miOCR.Click
 
         If ofdOCR.ShowDialog = DialogResult.OK Then
             Dim acceptedFiles As String() = ProductImageOCR.GetAcceptedFiles(ofdOCR.FileNames)
@@ -563,7 +563,7 @@ Partial Public Class frmRoot
         lvi.SubItems(0).ForeColor = SystemColors.Highlight
     End Sub
 
-    Private Sub lvSKUsFound_MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs)
+    Private Sub lvSKUsFound_MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs) Handles lvSKUsFound.MouseMove
 
         ' The cursor is reset on every move and set to a hand only over non-empty column 0 text.
         If Cursor.Current <> Cursors.Default Then Cursor.Current = Cursors.Default
@@ -585,7 +585,7 @@ Partial Public Class frmRoot
         End If
     End Sub
 
-    Private Sub lvSKUsFound_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs)
+    Private Sub lvSKUsFound_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles lvSKUsFound.MouseUp
 
         ' Drops a MouseUp that comes within 250 ms of the previous one. The timestamp is refreshed
         ' even when dropping, so rapid clicks keep being suppressed.
@@ -624,7 +624,7 @@ Partial Public Class frmRoot
         End Try
     End Sub
 
-    Private Sub frmRoot_Load(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub frmRoot_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
 
         ToggleFtp()
 
@@ -682,7 +682,7 @@ Partial Public Class frmRoot
         ToggleFtp()
     End Sub
 
-    Private Sub TabSelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub TabSelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles tcImages.SelectedIndexChanged
 
         If tcImages.SelectedTab Is tpFtp Then
             ' The first visit to an empty FTP tab lists the server automatically.
@@ -703,17 +703,17 @@ Partial Public Class frmRoot
         End If
     End Sub
 
-    Private Sub btnBrowseFtp_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub btnBrowseFtp_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnBrowseFtp.Click
         lvExplFtp.ListFtp()
     End Sub
 
-    Private Sub tbSearchWeb_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub tbSearchWeb_KeyDown(sender As Object, e As KeyEventArgs) Handles tbSearchWeb.KeyDown
         If e.KeyData = Keys.Enter OrElse e.KeyData = Keys.Return Then
             btnSearchWeb_Click(sender, EventArgs.Empty)
         End If
     End Sub
 
-    Private Sub btnSearchWeb_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub btnSearchWeb_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSearchWeb.Click
 
         If rbSearchWebAll.Checked Then
             tlpSearchWeb.Visible = True

@@ -12,7 +12,7 @@ Partial Public Class frmRoot
 
 #Region "Dialogs"
 
-    Private Sub btnBrowse_Click(sender As Object, e As EventArgs)
+    Private Sub btnBrowse_Click(sender As Object, e As EventArgs) Handles btnBrowse.Click
         fbd.InitialDirectory = tbFolder.Text
         fbd.IsFolderPicker = True
         Dim result = fbd.ShowDialog()
@@ -31,7 +31,7 @@ Partial Public Class frmRoot
     ''' <summary>
     ''' Uses web services to perform the SKU search
     ''' </summary>
-    Private Sub btnSearchSKU_Click(sender As Object, e As EventArgs)
+    Private Sub btnSearchSKU_Click(sender As Object, e As EventArgs) Handles btnSearchSKU.Click
         ' A new search starts at the first page.
         pageNumber = 0
         _renewView = True
@@ -54,7 +54,7 @@ Partial Public Class frmRoot
     ''' <summary>
     ''' Uses web services to perform the Next SKU search
     ''' </summary>
-    Private Sub btnSearchNext_Click(sender As Object, e As EventArgs)
+    Private Sub btnSearchNext_Click(sender As Object, e As EventArgs) Handles btnSearchNext.Click
         ' Next and Previous reuse the current search text with the changed page.
         pageNumber += 1
 
@@ -68,7 +68,7 @@ Partial Public Class frmRoot
     ''' <summary>
     ''' Uses web services to perform the Previous SKU search
     ''' </summary>
-    Private Sub btnSearchPrevious_Click(sender As Object, e As EventArgs)
+    Private Sub btnSearchPrevious_Click(sender As Object, e As EventArgs) Handles btnSearchPrevious.Click
         pageNumber -= 1
 
         If frmOptions.GetUseMagento Then
@@ -86,7 +86,7 @@ Partial Public Class frmRoot
     ''' Toggles pause on all five thumbnail lists. The button reads "Continue" when any of them
     ''' ended up suspended.
     ''' </summary>
-    Private Sub btnStop_Click(sender As Object, e As EventArgs)
+    Private Sub btnStop_Click(sender As Object, e As EventArgs) Handles btnStop.Click
         Dim v As Boolean = False
         If lvExpl.ToggleThreadPause() = System.Threading.ThreadState.Suspended Then v = True
         If lvWeb.ToggleThreadPause() = System.Threading.ThreadState.Suspended Then v = True
@@ -110,7 +110,7 @@ Partial Public Class frmRoot
         End Try
     End Sub
 
-    Private Sub btnStopImages_Click(sender As Object, e As EventArgs)
+    Private Sub btnStopImages_Click(sender As Object, e As EventArgs) Handles btnStopImages.Click
         ' The loading loops check StopLoading. The Magento load also runs on thread0, so that
         ' thread is aborted.
         global_vars.StopLoading = True
@@ -133,12 +133,12 @@ Partial Public Class frmRoot
         End If
     End Sub
 
-    Private Sub pnlOtherRecycle_Layout(sender As Object, e As LayoutEventArgs)
+    Private Sub pnlOtherRecycle_Layout(sender As Object, e As LayoutEventArgs) Handles pnlOtherRecycle.Layout
         ' The panel is as tall as the taller of its two children.
         pnlOtherRecycle.Height = Math.Max(pnlpiOther.Height, piRecycler.Height)
     End Sub
 
-    Private Sub lvSKUsFound_MouseDown(sender As Object, e As MouseEventArgs)
+    Private Sub lvSKUsFound_MouseDown(sender As Object, e As MouseEventArgs) Handles lvSKUsFound.MouseDown
         ' The menu is rebuilt on each right-click and the previous one disposed, so only one Popup
         ' handler is ever attached.
         If e.Button = MouseButtons.Right Then
@@ -152,7 +152,7 @@ Partial Public Class frmRoot
         End If
     End Sub
 
-    Private Sub lvSKUsFound_ItemActivate(sender As Object, e As EventArgs)
+    Private Sub lvSKUsFound_ItemActivate(sender As Object, e As EventArgs) Handles lvSKUsFound.ItemActivate
         If frmOptions.GetUseMagento Then
             lblImages.Text = "Opening product info..."
             ' DoEvents lets the label repaint before the edit step starts.
@@ -170,7 +170,7 @@ Partial Public Class frmRoot
     ''' and aborts thread0 so no earlier load keeps filling the panels. The loading loops below call
     ''' DoEvents, so this handler can run again while a previous run is still inside one of them.
     ''' </summary>
-    Private Sub lvSKUsFound_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub lvSKUsFound_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lvSKUsFound.SelectedIndexChanged
         If frmOptions.GetUseMagento Then
             global_vars.StopLoading = True
             Application.DoEvents()
@@ -699,14 +699,14 @@ StopLoadImages:
         Cursor = Cursors.Default
     End Sub
 
-    Private Sub tbSKU_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub tbSKU_KeyDown(sender As Object, e As KeyEventArgs) Handles tbSKU.KeyDown
         ' Enter in the SKU box runs the same search as the button.
         If e.KeyData = Keys.Enter OrElse e.KeyData = Keys.Return Then
             btnSearchSKU_Click(sender, EventArgs.Empty)
         End If
     End Sub
 
-    Private Sub frmRoot_FormClosing(sender As Object, e As FormClosingEventArgs)
+    Private Sub frmRoot_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         ' The flag is raised before the threads are aborted, so UI-thread loops still stop at
         ' their next check.
         global_vars.StopLoading = True

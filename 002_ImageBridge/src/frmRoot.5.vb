@@ -131,7 +131,7 @@ Partial Public Class frmRoot
         DoDragDrop(lv.SelectedItems, DragDropEffects.All)
     End Sub
 
-    Private Sub btnCloseZoom_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnCloseZoom_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCloseZoom.Click
         HideImageZoom()
     End Sub
 
@@ -139,7 +139,7 @@ Partial Public Class frmRoot
 
 #Region " Edit / Crop / Watermark "
 
-    Private Sub btnEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEdit.Click
         If pbImageZoom Is Nothing OrElse pbImageZoom.Image Is Nothing Then Exit Sub
         ' The editor gets its own clone, so changes there do not touch the displayed image.
         ' The last two arguments select crop and watermark mode; both False opens plain
@@ -149,7 +149,7 @@ Partial Public Class frmRoot
         frmEditImage.Show()
     End Sub
 
-    Private Sub btnCrop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnCrop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCrop.Click
         If pbImageZoom Is Nothing OrElse pbImageZoom.Image Is Nothing Then Exit Sub
         ' The crop flag is set, so the editor opens in crop mode on its own clone.
         Dim imgClone As Image = DirectCast(pbImageZoom.Image.Clone, Image)
@@ -157,7 +157,7 @@ Partial Public Class frmRoot
         frmEditImage.Show()
     End Sub
 
-    Private Sub btnWatermark_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnWatermark_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnWatermark.Click
         If pbImageZoom Is Nothing OrElse pbImageZoom.Image Is Nothing Then Exit Sub
         ' The watermark flag is set below, so the editor opens in watermark mode on its own
         ' clone.
@@ -175,7 +175,7 @@ Partial Public Class frmRoot
 
 #Region " Menu "
 
-    Private Sub OnViewSelectionChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnViewSelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cmbView.SelectedIndexChanged
         If cmbView.Enabled AndAlso cmbView.SelectedItem IsNot Nothing Then
             _settingName = DirectCast(cmbView.SelectedItem, ViewItem).SettingName
             _userId = DirectCast(cmbView.SelectedItem, ViewItem).UserID
@@ -187,14 +187,14 @@ Partial Public Class frmRoot
         End If
     End Sub
 
-    Private Sub cbView_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub cbView_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cbView.CheckedChanged
         ' Enabling follows the checkbox, and the selection is re-read so that unchecking also
         ' clears the stored view.
         cmbView.Enabled = cbView.Checked
         OnViewSelectionChanged(sender, e)
     End Sub
 
-    Private Sub miCreateBundlePhoto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub miCreateBundlePhoto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles miCreateBundlePhoto.Click
         ' Get a list of Products in the kit by type.
         If lvSKUsFound.SelectedItems.Count <= 0 Then Exit Sub
         Dim products As New Dictionary(Of String, String())
@@ -363,7 +363,7 @@ Partial Public Class frmRoot
         Next
     End Sub
 
-    Private Sub miEditProduct_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub miEditProduct_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles miEditProduct.Click, cmniEditProduct.Click
         Dim info As ImageBridge.SCOrdersWebService.ProductEditInfo = Nothing
 
         If lvSKUsFound.SelectedItems.Count > 0 Then
@@ -424,7 +424,7 @@ Partial Public Class frmRoot
     End Sub
 
     ' Turns Menu "Edit" item on or off, depending if there is an associated SKU selected.
-    Private Sub miApp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub miApp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles miApp.DropDownOpening
         If lvSKUsFound.SelectedItems.Count > 0 Then
             miEditProduct.Visible = True
             miSepEditProduct.Visible = True

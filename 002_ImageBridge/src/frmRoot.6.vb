@@ -771,13 +771,13 @@ Partial Public Class frmRoot
         End If
     End Sub
 
-    Private Sub cbSort_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub cbSort_CheckedChanged(sender As Object, e As EventArgs) Handles cbSort.CheckedChanged
         ' Resorts on both check and uncheck.
         Me.cmbSort.Enabled = Me.cbSort.Checked
         Me.ResortLocalImageSource()
     End Sub
 
-    Private Sub cmbSort_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cmbSort_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbSort.SelectedIndexChanged
         ' Entries starting with "-" are separators, and no selection means index -1. Both move on
         ' to the next index, which raises this event again.
         If Me.cmbSort.SelectedItem Is Nothing OrElse CStr(Me.cmbSort.SelectedItem).StartsWith("-") Then

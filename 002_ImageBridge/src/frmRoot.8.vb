@@ -2,9 +2,32 @@ Partial Public Class frmRoot
 
 #Region " Construction "
 
+    Shared Sub New()
+        ExistsCache = New Dictionary(Of String, Boolean)
+    End Sub
+
     Public Sub New()
         InitializeComponent()
         Instance = Me
+
+        ' The framework's default protocols leave out TLS 1.1 and 1.2.
+        Net.ServicePointManager.SecurityProtocol = Net.ServicePointManager.SecurityProtocol Or CType(Tls12 Or Tls11, Net.SecurityProtocolType)
+        fbd = New Microsoft.WindowsAPICodePack.Dialogs.CommonOpenFileDialog
+        ' The banner's text with the company part as {0} (ReloadViewCompany fills it).
+        companyViewInfoFormat = lblViewCompanyInfo.Text.Replace(" for company ""{Placeholder}""", "{0}")
+        PictureBox1.Image = SystemIcons.Information.ToBitmap()
+
+        Try
+            ' The companies and saved searches of the back end; the view of the last search is selected again.
+            frmSplashScreen.SetStatus("Loading companies and views...")
+            If frmOptions.GetUseWeb Then ReloadCompanies()
+            Dim lastSearch As String() = (frmOptions.GetValue("LastSearch") & "||").Split("|"c)
+            LoadViewsAndSelectLast(CInt(Val(lastSearch(0))), lastSearch(1))
+            ReloadViewCompany()
+        Catch ex As Exception
+            ExceptionHandler(Me, New Threading.ThreadExceptionEventArgs(ex))
+        End Try
+        frmSplashScreen.SetStatus(Nothing)
     End Sub
 
     'Form overrides dispose to clean up the component list.
@@ -39,7 +62,7 @@ Partial Public Class frmRoot
     ''' The program's version, as the remote-support client reports it.
     ''' </summary>
     Public Function GetVersion() As String
-        Throw New NotImplementedException() ' TODO(issue 12)
+        Return My.Application.Info.Version.ToString()
     End Function
 
     ''' <summary>
@@ -47,7 +70,16 @@ Partial Public Class frmRoot
     ''' the options.
     ''' </summary>
     Private Sub ChangeOptions(ByVal showDialog As Func(Of Boolean))
-        Throw New NotImplementedException() ' TODO(issue 12)
+        If Not showDialog() Then Return
+
+        ToggleFtp()
+        If tbFolder.Text <> frmOptions.GetSourcePath Then
+            tbFolder.Text = frmOptions.GetSourcePath
+            lvExpl.UpdateListView(tbFolder.Text)
+        End If
+        If frmOptions.GetUseMagento Then Magento.Clear()
+        If frmOptions.GetUseWeb Then ReloadCompanies()
+        ReloadViews()
     End Sub
 
     ''' <summary>
@@ -58,23 +90,109 @@ Partial Public Class frmRoot
     End Sub
 
     ''' <summary>
-    ''' Mouse down on a web search result list (Flickr, Google, MSN).
+    ''' Mouse down on a web search result list (Flickr, Google, MSN): the three show side by side, so the
+    ''' others lose their selection and a click on any of their images shows it again.
     ''' </summary>
     Private Sub lvWebFlickr_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs)
-        Throw New NotImplementedException() ' TODO(issue 12)
+        For Each lv As ThumbnailListView In New ThumbnailListView() {lvWebGoogle, lvWebFlickr, lvWebMSN}
+            If lv.lvExpl IsNot sender Then lv.lvExpl.SelectedItems.Clear()
+        Next
     End Sub
 
     ''' <summary>
     ''' Sorts the local folder list by cmbSort's entry when cbSort is checked, else unsorted.
     ''' </summary>
     Private Sub ResortLocalImageSource()
-        Throw New NotImplementedException() ' TODO(issue 12)
+        If Not cbSort.Checked Then
+            lvExpl.Sort("", True)
+            Return
+        End If
+
+        Select Case cmbSort.SelectedIndex
+            Case 0 : lvExpl.Sort("NAME", True)
+            Case 1 : lvExpl.Sort("NAME", False)
+            Case 3 : lvExpl.Sort("DATE", False)
+            Case 4 : lvExpl.Sort("DATE", True)
+            Case 6 : lvExpl.Sort("SIZE", False)
+            Case 7 : lvExpl.Sort("SIZE", True)
+            Case 9 : lvExpl.Sort("TYPE", True)
+            Case Else : cmbSort.SelectedIndex = 0 ' sorts through cmbSort_SelectedIndexChanged
+        End Select
     End Sub
 
     ''' <summary>
-    ''' Handles an exception no other code caught (fits Application.ThreadException).
+    ''' Handles an exception no other code caught (fits Application.ThreadException): logs it and shows it.
     ''' </summary>
     Public Shared Sub ExceptionHandler(ByVal sender As Object, ByVal e As Threading.ThreadExceptionEventArgs)
-        Throw New NotImplementedException() ' TODO(issue 12)
+        Log.ToMain(e.Exception.ToString())
+        MessageBox.Show(e.Exception.Message, "Imagebridge", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+    End Sub
+
+#Region " Company preview "
+
+    Private Sub rbViewMain_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles rbViewMain.CheckedChanged
+        If Not rbViewMain.Checked Then Return
+        IsPreviewMode = False
+        pnlViewCompanyInfo.Visible = False
+        cmbCompany.Enabled = False
+        If lvSKUsFound.SelectedItems.Count > 0 Then RefreshProductDetails()
+    End Sub
+
+    Private Sub rbViewCompany_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles rbViewCompany.CheckedChanged
+        If Not rbViewCompany.Checked Then Return
+        IsPreviewMode = True
+        cmbCompany.Enabled = True
+        ReloadViewCompany()
+        pnlViewCompanyInfo.Visible = True
+        pnlViewCompanyInfo_SizeChanged(sender, e)
+        If lvSKUsFound.SelectedItems.Count > 0 Then RefreshProductDetails()
+    End Sub
+
+    Private Sub cmbCompany_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cmbCompany.SelectedIndexChanged
+        If cmbCompany.SelectedItem Is Nothing Then Return
+        SelectedCompanyID = CType(cmbCompany.SelectedItem, CompanyItem).ID
+        ReloadViewCompany()
+        pnlViewCompanyInfo_SizeChanged(sender, e)
+        If IsPreviewMode AndAlso lvSKUsFound.SelectedItems.Count > 0 Then RefreshProductDetails()
+    End Sub
+
+    ''' <summary>
+    ''' The banner: an information-coloured box with a frame.
+    ''' </summary>
+    Private Sub pnlViewCompanyInfo_Paint(ByVal sender As Object, ByVal e As PaintEventArgs) Handles pnlViewCompanyInfo.Paint
+        Dim r As Rectangle = pnlViewCompanyInfo.ClientRectangle
+        e.Graphics.FillRectangle(SystemBrushes.Info, r)
+        e.Graphics.DrawRectangle(SystemPens.ControlDark, r.X, r.Y, r.Width - 1, r.Height - 1)
+    End Sub
+
+    ''' <summary>
+    ''' The label takes the height its wrapped text needs, and the panel grows or shrinks to it.
+    ''' </summary>
+    Private Sub pnlViewCompanyInfo_SizeChanged(ByVal sender As Object, ByVal e As EventArgs) Handles pnlViewCompanyInfo.SizeChanged
+        lblViewCompanyInfo.Height = TextRenderer.MeasureText(lblViewCompanyInfo.Text, lblViewCompanyInfo.Font, _
+            New Size(lblViewCompanyInfo.Width, 0), TextFormatFlags.WordBreak).Height
+        pnlViewCompanyInfo.Height = Math.Max(PictureBox1.Bottom, lblViewCompanyInfo.Bottom) + 5
+    End Sub
+
+#End Region
+
+    ''' <summary>
+    ''' Runs a moment after the selection emptied, so a click from one row to another does not hide the details.
+    ''' </summary>
+    Private Sub timerHideDetails_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles timerHideDetails.Tick
+        timerHideDetails.Stop()
+        If lvSKUsFound.SelectedItems.Count = 0 Then
+            pnlDetails.Visible = False
+            pnlBottomRight.Visible = False
+        End If
+    End Sub
+
+    Private Sub tbFilter_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles tbFilter.TextChanged
+        lvExpl.Filter(tbFilter.Text)
+        btnFilterClear.Visible = tbFilter.TextLength > 0
+    End Sub
+
+    Private Sub btnFilterClear_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnFilterClear.Click
+        tbFilter.Clear()
     End Sub
 End Class
