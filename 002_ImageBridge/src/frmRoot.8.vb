@@ -23,7 +23,7 @@ Partial Public Class frmRoot
             If frmOptions.GetUseWeb Then ReloadCompanies()
             Dim lastSearch As String() = (frmOptions.GetValue("LastSearch") & "||").Split("|"c)
             LoadViewsAndSelectLast(CInt(Val(lastSearch(0))), lastSearch(1))
-            ReloadViewCompany()
+            If frmOptions.GetUseWeb Then ReloadViewCompany()
         Catch ex As Exception
             ExceptionHandler(Me, New Threading.ThreadExceptionEventArgs(ex))
         End Try
@@ -86,7 +86,7 @@ Partial Public Class frmRoot
     ''' Creates the remote-support client when UseRTC holds, hands its events on and connects.
     ''' </summary>
     Private Sub ConnectToRTC()
-        Throw New NotImplementedException() ' TODO(issue 13)
+        ' TODO(issue 13): until then the program starts without remote support.
     End Sub
 
     ''' <summary>
@@ -130,8 +130,11 @@ Partial Public Class frmRoot
 
 #Region " Company preview "
 
+    ' The two radio buttons sit in the two halves of pnlViewSelection, so each unchecks the other.
+
     Private Sub rbViewMain_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles rbViewMain.CheckedChanged
         If Not rbViewMain.Checked Then Return
+        rbViewCompany.Checked = False
         IsPreviewMode = False
         pnlViewCompanyInfo.Visible = False
         cmbCompany.Enabled = False
@@ -140,6 +143,7 @@ Partial Public Class frmRoot
 
     Private Sub rbViewCompany_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles rbViewCompany.CheckedChanged
         If Not rbViewCompany.Checked Then Return
+        rbViewMain.Checked = False
         IsPreviewMode = True
         cmbCompany.Enabled = True
         ReloadViewCompany()
