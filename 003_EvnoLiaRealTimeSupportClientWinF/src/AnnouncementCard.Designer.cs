@@ -28,6 +28,7 @@ namespace EvnoLia.RealTimeSupport.Client.WinForms
         /// </summary>
         private void InitializeComponent()
         {
+            this.pnlHeader = new System.Windows.Forms.Panel();
             this.pbIcon = new System.Windows.Forms.PictureBox();
             this.lblTitle = new System.Windows.Forms.Label();
             this.lblDate = new System.Windows.Forms.Label();
@@ -36,60 +37,63 @@ namespace EvnoLia.RealTimeSupport.Client.WinForms
             this.lnkOpen = new System.Windows.Forms.LinkLabel();
             this.lnkRead = new System.Windows.Forms.LinkLabel();
             this.lnkDismiss = new System.Windows.Forms.LinkLabel();
+            this.pnlHeader.SuspendLayout();
             ((System.ComponentModel.ISupportInitialize)(this.pbIcon)).BeginInit();
             this.pnlLinks.SuspendLayout();
             this.SuspendLayout();
             // 
+            // pnlHeader
+            // 
+            this.pnlHeader.Controls.Add(this.lblTitle);
+            this.pnlHeader.Controls.Add(this.lblDate);
+            this.pnlHeader.Controls.Add(this.pbIcon);
+            this.pnlHeader.Dock = System.Windows.Forms.DockStyle.Top;
+            this.pnlHeader.Name = "pnlHeader";
+            this.pnlHeader.Size = new System.Drawing.Size(230, 38);
+            this.pnlHeader.TabIndex = 0;
+            // 
             // pbIcon
             // 
-            this.pbIcon.Location = new System.Drawing.Point(6, 6);
+            this.pbIcon.Dock = System.Windows.Forms.DockStyle.Left;
             this.pbIcon.Name = "pbIcon";
-            this.pbIcon.Size = new System.Drawing.Size(16, 16);
+            this.pbIcon.Size = new System.Drawing.Size(22, 38);
+            this.pbIcon.SizeMode = System.Windows.Forms.PictureBoxSizeMode.CenterImage;
             this.pbIcon.TabIndex = 0;
             this.pbIcon.TabStop = false;
             // 
             // lblTitle
             // 
-            this.lblTitle.Anchor = ((System.Windows.Forms.AnchorStyles)(((System.Windows.Forms.AnchorStyles.Top | System.Windows.Forms.AnchorStyles.Left) 
-            | System.Windows.Forms.AnchorStyles.Right)));
             this.lblTitle.AutoEllipsis = true;
-            this.lblTitle.Location = new System.Drawing.Point(26, 4);
+            this.lblTitle.Dock = System.Windows.Forms.DockStyle.Fill;
             this.lblTitle.Name = "lblTitle";
-            this.lblTitle.Size = new System.Drawing.Size(208, 20);
             this.lblTitle.TabIndex = 1;
+            this.lblTitle.TextAlign = System.Drawing.ContentAlignment.BottomLeft;
             // 
             // lblDate
             // 
-            this.lblDate.Anchor = ((System.Windows.Forms.AnchorStyles)(((System.Windows.Forms.AnchorStyles.Top | System.Windows.Forms.AnchorStyles.Left) 
-            | System.Windows.Forms.AnchorStyles.Right)));
+            this.lblDate.Dock = System.Windows.Forms.DockStyle.Bottom;
             this.lblDate.Font = new System.Drawing.Font("Segoe UI", 8.25F, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, ((byte)(204)));
             this.lblDate.ForeColor = System.Drawing.SystemColors.GrayText;
-            this.lblDate.Location = new System.Drawing.Point(26, 24);
             this.lblDate.Name = "lblDate";
             this.lblDate.Size = new System.Drawing.Size(208, 16);
             this.lblDate.TabIndex = 2;
             // 
             // lblMessage
             // 
-            this.lblMessage.Anchor = ((System.Windows.Forms.AnchorStyles)((((System.Windows.Forms.AnchorStyles.Top | System.Windows.Forms.AnchorStyles.Bottom) 
-            | System.Windows.Forms.AnchorStyles.Left) 
-            | System.Windows.Forms.AnchorStyles.Right)));
-            this.lblMessage.Location = new System.Drawing.Point(6, 44);
+            this.lblMessage.Dock = System.Windows.Forms.DockStyle.Top;
             this.lblMessage.Name = "lblMessage";
-            this.lblMessage.Size = new System.Drawing.Size(228, 30);
-            this.lblMessage.TabIndex = 3;
+            this.lblMessage.Size = new System.Drawing.Size(230, 30);
+            this.lblMessage.TabIndex = 1;
             // 
             // pnlLinks
             // 
-            this.pnlLinks.Anchor = ((System.Windows.Forms.AnchorStyles)(((System.Windows.Forms.AnchorStyles.Bottom | System.Windows.Forms.AnchorStyles.Left) 
-            | System.Windows.Forms.AnchorStyles.Right)));
             this.pnlLinks.Controls.Add(this.lnkOpen);
             this.pnlLinks.Controls.Add(this.lnkRead);
             this.pnlLinks.Controls.Add(this.lnkDismiss);
-            this.pnlLinks.Location = new System.Drawing.Point(4, 76);
+            this.pnlLinks.Dock = System.Windows.Forms.DockStyle.Top;
             this.pnlLinks.Name = "pnlLinks";
-            this.pnlLinks.Size = new System.Drawing.Size(232, 22);
-            this.pnlLinks.TabIndex = 4;
+            this.pnlLinks.Size = new System.Drawing.Size(230, 22);
+            this.pnlLinks.TabIndex = 2;
             this.pnlLinks.WrapContents = false;
             // 
             // lnkOpen
@@ -127,13 +131,12 @@ namespace EvnoLia.RealTimeSupport.Client.WinForms
             this.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle;
             this.Controls.Add(this.pnlLinks);
             this.Controls.Add(this.lblMessage);
-            this.Controls.Add(this.lblDate);
-            this.Controls.Add(this.lblTitle);
-            this.Controls.Add(this.pbIcon);
+            this.Controls.Add(this.pnlHeader);
             this.Font = new System.Drawing.Font("Segoe UI", 9F, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, ((byte)(204)));
-            this.Margin = new System.Windows.Forms.Padding(0, 0, 0, 4);
             this.Name = "AnnouncementCard";
+            this.Padding = new System.Windows.Forms.Padding(4, 2, 4, 2);
             this.Size = new System.Drawing.Size(240, 100);
+            this.pnlHeader.ResumeLayout(false);
             ((System.ComponentModel.ISupportInitialize)(this.pbIcon)).EndInit();
             this.pnlLinks.ResumeLayout(false);
             this.pnlLinks.PerformLayout();
@@ -143,6 +146,7 @@ namespace EvnoLia.RealTimeSupport.Client.WinForms
 
         #endregion
 
+        private System.Windows.Forms.Panel pnlHeader;
         private System.Windows.Forms.PictureBox pbIcon;
         private System.Windows.Forms.Label lblTitle;
         private System.Windows.Forms.Label lblDate;

@@ -47,8 +47,8 @@ namespace EvnoLia.RealTimeSupport.Client.WinForms
             var message = announcement.Message ?? string.Empty;
             lblMessage.Text = message.Length > _PREVIEW_LENGTH ? message.Substring(0, _PREVIEW_LENGTH) + "…" : message;
 
-            // A dismissed card is only listed when the list shows all, greyed and without links
-            // but Open.
+            // A dismissed card is only listed when the list shows all: greyed, with no Dismiss
+            // link.
             lnkDismiss.Visible = !wasDismissed;
             if (wasDismissed)
             {
@@ -75,13 +75,15 @@ namespace EvnoLia.RealTimeSupport.Client.WinForms
         }
 
         /// <summary>
-        /// The card is as high as its message needs at the current width.
+        /// The card is as high as its message needs at the current width; the parts above and
+        /// below it keep their heights.
         /// </summary>
         protected override void OnSizeChanged(EventArgs e)
         {
             base.OnSizeChanged(e);
-            var textHeight = TextRenderer.MeasureText(lblMessage.Text, lblMessage.Font, new Size(lblMessage.Width, int.MaxValue), TextFormatFlags.WordBreak).Height;
-            var height = lblMessage.Top + textHeight + (Height - lblMessage.Bottom);
+            var width = ClientSize.Width - Padding.Horizontal;
+            lblMessage.Height = TextRenderer.MeasureText(lblMessage.Text, lblMessage.Font, new Size(width, int.MaxValue), TextFormatFlags.WordBreak).Height;
+            var height = pnlHeader.Height + lblMessage.Height + pnlLinks.Height + Padding.Vertical + (Height - ClientSize.Height);
             if (Height != height)
                 Height = height;
         }

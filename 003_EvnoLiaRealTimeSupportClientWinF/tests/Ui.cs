@@ -1,0 +1,77 @@
+using System;
+using System.IO;
+using System.Threading;
+using System.Windows.Forms;
+
+[assembly: Xunit.CollectionBehavior(DisableTestParallelization = true)]
+
+/// <summary>
+/// The program's side for the tests: ApplicationData in a temporary folder, and one UI thread
+/// running a shown main form with a menu strip and a panel, as ImageBridge gives the client.
+/// </summary>
+static class Ui
+{
+    public static readonly string ConfigHome = Path.Combine(Path.GetTempPath(), "rts-tests-" + Guid.NewGuid().ToString("N"));
+    public static Form MainForm;
+    public static MenuStrip Menu;
+    public static Panel Panel;
+    private static SynchronizationContext _context;
+
+    static Ui()
+    {
+        // Mono takes ApplicationData from XDG_CONFIG_HOME, read at each call.
+        Directory.CreateDirectory(ConfigHome);
+        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", ConfigHome);
+        AppDomain.CurrentDomain.ProcessExit += (s, e) => Directory.Delete(ConfigHome, true);
+        // The thread fills locals: it must not touch this class's fields while this static
+        // constructor still runs.
+        SynchronizationContext context = null;
+        Form form = null;
+        Panel panel = null;
+        MenuStrip menu = null;
+        using (var ready = new ManualResetEventSlim())
+        {
+            var thread = new Thread(() =>
+            {
+                SynchronizationContext.SetSynchronizationContext(new WindowsFormsSynchronizationContext());
+                context = SynchronizationContext.Current;
+                form = new Form { Width = 800, Height = 600 };
+                panel = new Panel { Dock = DockStyle.Fill };
+                menu = new MenuStrip();
+                form.Controls.Add(panel);
+                form.Controls.Add(menu);
+                form.Shown += (s, e) => ready.Set();
+                Application.Run(form);
+            }) { IsBackground = true };
+            thread.SetApartmentState(ApartmentState.STA);
+            thread.Start();
+            ready.Wait();
+        }
+        (_context, MainForm, Panel, Menu) = (context, form, panel, menu);
+    }
+
+    /// <summary>
+    /// A product name of its own for a test, with its ApplicationData folder made or not.
+    /// </summary>
+    public static string NewProduct(bool createFolder = true)
+    {
+        var product = "P" + Guid.NewGuid().ToString("N");
+        if (createFolder)
+            Directory.CreateDirectory(AppData(product));
+        return product;
+    }
+
+    public static string AppData(string product) => Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), product);
+
+    public static T Run<T>(Func<T> func)
+    {
+        T result = default;
+        Exception error = null;
+        _context.Send(_ => { try { result = func(); } catch (Exception e) { error = e; } }, null);
+        if (error != null)
+            throw error;
+        return result;
+    }
+
+    public static void Run(Action action) => Run(() => { action(); return 0; });
+}
