@@ -11,7 +11,7 @@ using System.Windows.Forms;
 /// </summary>
 static class Ui
 {
-    public static readonly string ConfigHome = Path.Combine(Path.GetTempPath(), "rts-tests-" + Guid.NewGuid().ToString("N"));
+    public static readonly string ConfigHome = Path.Combine(Path.GetTempPath(), "rts-tests");
     public static Form MainForm;
     public static MenuStrip Menu;
     public static Panel Panel;
@@ -19,10 +19,12 @@ static class Ui
 
     static Ui()
     {
-        // Mono takes ApplicationData from XDG_CONFIG_HOME, read at each call.
+        // Mono takes ApplicationData from XDG_CONFIG_HOME, read at each call. The folder of the
+        // last run is wiped here, as the test host ends without running exit handlers.
+        if (Directory.Exists(ConfigHome))
+            Directory.Delete(ConfigHome, true);
         Directory.CreateDirectory(ConfigHome);
         Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", ConfigHome);
-        AppDomain.CurrentDomain.ProcessExit += (s, e) => Directory.Delete(ConfigHome, true);
         // The thread fills locals: it must not touch this class's fields while this static
         // constructor still runs.
         SynchronizationContext context = null;
