@@ -1,14 +1,46 @@
+Imports Microsoft.Win32
+
 ''' <summary>
-''' Keeps ImageBridge's values in the current user's registry.
+''' Keeps ImageBridge's values in the current user's registry, under Software\ImageBridge. Calls may
+''' come from worker threads, so each one takes a lock.
 ''' </summary>
 Public Class RegistryManager
+    Private Shared ReadOnly SyncRoot As New Object
+
+    ''' <summary>
+    ''' The product's name: the registry key under Software and the application-data folder of the log.
+    ''' </summary>
     Public Shared ReadOnly Property ProductName() As String
         Get
-            Throw New NotImplementedException() ' TODO(issue 5)
+            Return "ImageBridge"
         End Get
     End Property
 
+    Private Shared ReadOnly Property KeyPath() As String
+        Get
+            Return "Software\" & ProductName
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' The stored text of key, or Nothing when it was never set.
+    ''' </summary>
+    Public Shared Function GetValue(ByVal key As String) As String
+        SyncLock SyncRoot
+            Using rk As RegistryKey = Registry.CurrentUser.OpenSubKey(KeyPath)
+                If rk Is Nothing Then Return Nothing
+                Dim value As Object = rk.GetValue(key)
+                If value Is Nothing Then Return Nothing
+                Return value.ToString()
+            End Using
+        End SyncLock
+    End Function
+
     Public Shared Sub SetValue(ByVal key As String, ByVal value As String)
-        Throw New NotImplementedException() ' TODO(issue 5)
+        SyncLock SyncRoot
+            Using rk As RegistryKey = Registry.CurrentUser.CreateSubKey(KeyPath)
+                rk.SetValue(key, If(value, String.Empty), RegistryValueKind.String)
+            End Using
+        End SyncLock
     End Sub
 End Class
