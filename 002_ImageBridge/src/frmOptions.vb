@@ -9,7 +9,6 @@ Imports System.Threading
 ''' call them.
 ''' </summary>
 Public Class frmOptions
-    Inherits Form
 
 #Region " Settings "
 
@@ -186,6 +185,157 @@ Public Class frmOptions
         SetValue("SaveResizeTo", size.Width & "," & size.Height)
         SetValue("SaveAlwaysOverwrite", replace)
     End Sub
+
+#End Region
+
+#Region " Dialog "
+
+    Public Sub New()
+
+        ' This call is required by the Windows Form Designer.
+        InitializeComponent()
+
+        ' Add any initialization after the InitializeComponent() call.
+        ' With neither web service nor Magento on, the back end is SQL Server.
+        rbWebService.Checked = GetUseWeb()
+        rbMagento.Checked = Not rbWebService.Checked AndAlso GetUseMagento()
+        rbSqlServer.Checked = Not rbWebService.Checked AndAlso Not rbMagento.Checked
+        tbWebServiceURL.Text = GetWebServiceURL()
+        tbTeamName.Text = GetTeamName()
+        tbUsername.Text = GetBRSUsername()
+        tbPassword.Text = GetBRSPassword()
+        tbConnectionString.Text = GetFullConnectionString()
+        tbWebBaseURL.Text = GetWebBaseURL()
+        tbWebImageRoot.Text = GetWebImageRoot()
+        tbSourcePath.Text = GetSourcePath()
+        tbDestinationPath.Text = GetDestinationPath()
+        tbRecyclerPath.Text = GetRecyclerPath()
+        cbImagesDisabled.Checked = GetImagesDisabled()
+        cbFTPEnabled.Checked = GetFTPEnabled()
+        UpdateControls()
+    End Sub
+
+    ''' <summary>
+    ''' btnOk's DialogResult closes the dialog after this handler runs; Cancel saves nothing. The FTP
+    ''' server's own values are saved by frmEditFtp.
+    ''' </summary>
+    Private Sub btnOk_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnOk.Click
+        SetValue("UseWeb", rbWebService.Checked)
+        SetValue("UseMagento", rbMagento.Checked)
+        SetValue("WebServiceURL", tbWebServiceURL.Text.Trim())
+        SetValue("TeamName", tbTeamName.Text.Trim())
+        SetValue("BRSUsername", tbUsername.Text.Trim())
+        SetValue("BRSPassword", tbPassword.Text)
+        SetValue("ConnectionString", tbConnectionString.Text.Trim())
+        SetValue("WebBaseURL", tbWebBaseURL.Text.Trim())
+        SetValue("WebImageRoot", tbWebImageRoot.Text.Trim())
+        SetValue("SourcePath", tbSourcePath.Text.Trim())
+        SetValue("DestinationPath", tbDestinationPath.Text.Trim())
+        SetValue("RecyclerPath", tbRecyclerPath.Text.Trim())
+        SetValue("ImagesDisabled", cbImagesDisabled.Checked)
+        SetValue("FTPEnabled", cbFTPEnabled.Checked)
+    End Sub
+
+    Private Sub Choice_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) _
+        Handles rbSqlServer.CheckedChanged, cbFTPEnabled.CheckedChanged
+        UpdateControls()
+    End Sub
+
+    ''' <summary>
+    ''' The connection string serves only SQL Server; the FTP button only an enabled FTP tab.
+    ''' </summary>
+    Private Sub UpdateControls()
+        tbConnectionString.Enabled = rbSqlServer.Checked
+        btnFtp.Enabled = cbFTPEnabled.Checked
+    End Sub
+
+    Private Sub btnBrowse_Click(ByVal sender As Object, ByVal e As EventArgs) _
+        Handles btnSourcePath.Click, btnDestinationPath.Click, btnRecyclerPath.Click
+        Dim tb As TextBox = tbSourcePath
+        If sender Is btnDestinationPath Then tb = tbDestinationPath
+        If sender Is btnRecyclerPath Then tb = tbRecyclerPath
+
+        fbdFolder.SelectedPath = tb.Text
+        If fbdFolder.ShowDialog(Me) = DialogResult.OK Then tb.Text = fbdFolder.SelectedPath
+    End Sub
+
+    Private Sub btnFtp_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnFtp.Click
+        Using frm As New frmEditFtp
+            frm.ShowDialog(Me)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Tests the chosen back end with the values on screen (nothing is saved) on a worker thread
+    ''' while frmTesting shows, then tells the outcome.
+    ''' </summary>
+    Private Sub btnTest_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnTest.Click
+        Dim test As Func(Of String) = GetConnectionTest()
+        Dim outcome As String = Nothing
+        Dim failure As Exception = Nothing
+
+        Using frm As New frmTesting(rbSqlServer.Checked)
+            AddHandler frm.Shown, Sub()
+                                      Dim worker As New Thread(Sub()
+                                                                   Try
+                                                                       outcome = test()
+                                                                   Catch ex As Exception
+                                                                       failure = ex
+                                                                   End Try
+                                                                   frm.BeginInvoke(New MethodInvoker(AddressOf frm.Close))
+                                                               End Sub)
+                                      worker.IsBackground = True
+                                      worker.Start()
+                                  End Sub
+            frm.ShowDialog(Me)
+        End Using
+
+        If failure Is Nothing Then
+            MessageBox.Show(outcome, Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Else
+            MessageBox.Show("The connection failed: " & failure.Message, Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' What the chosen back end needs: the web service's sign-in (GetUserInfo), Magento's log-in, or
+    ''' opening the SQL connection. The controls are read here, on the UI thread.
+    ''' </summary>
+    Private Function GetConnectionTest() As Func(Of String)
+        Dim url As String = tbWebServiceURL.Text.Trim()
+        Dim team As String = tbTeamName.Text.Trim()
+        Dim user As String = tbUsername.Text.Trim()
+        Dim password As String = tbPassword.Text
+
+        If rbWebService.Checked Then
+            Return Function()
+                       ' With no team name, it is derived from the web service URL, as for remote support.
+                       If String.IsNullOrEmpty(team) Then team = BRSHelper.GetTeamNameFromWebServiceURL(url)
+                       Using ws As New SCOrdersWebService.SCService()
+                           ws.Url = url
+                           ws.AuthHeaderValue = New SCOrdersWebService.AuthHeader With {.TeamName = team, .UserName = user,
+                                                                                     .Password = password, .InstanceID = GetValue("MFAID")}
+                           If ws.GetUserInfo().MFARequired Then Return "Signed in to the web service; this computer still has to be verified with a second factor."
+                       End Using
+                       Return "Connection to the web service was successful."
+                   End Function
+        ElseIf rbMagento.Checked Then
+            ' An empty URL logs in where Magento.Url points without it.
+            If String.IsNullOrEmpty(url) Then url = Magento.Url
+            Return Function()
+                       ShipBridge.Magento.Connection.Login(url, user, password)
+                       Return "Connection to the Magento store was successful."
+                   End Function
+        Else
+            Dim connectionString As String = tbConnectionString.Text.Trim()
+            Return Function()
+                       Using conn As New SqlConnection(connectionString)
+                           conn.Open()
+                       End Using
+                       Return "Connection to SQL Server was successful."
+                   End Function
+        End If
+    End Function
 
 #End Region
 

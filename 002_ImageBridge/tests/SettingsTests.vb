@@ -1,11 +1,12 @@
 Imports System.IO
 Imports System.Drawing
+Imports System.Windows.Forms
 Imports Microsoft.Win32
 Imports Xunit
 
 ''' <summary>
 ''' Settings live in the one registry key (and the log in the one folder) the whole run shares, so these
-''' tests run alone, after the others.
+''' tests run alone, after the others, and put the key back as they found it.
 ''' </summary>
 <CollectionDefinition("Settings", DisableParallelization:=True)>
 Public Class SettingsCollection
@@ -13,9 +14,35 @@ End Class
 
 <Collection("Settings")>
 Public Class SettingsTests
+    Implements IDisposable
+
+    Private ReadOnly saved As New Dictionary(Of String, Object)
+
+    Private Shared Function OpenKey() As RegistryKey
+        Return Registry.CurrentUser.CreateSubKey("Software\" & RegistryManager.ProductName)
+    End Function
+
+    Public Sub New()
+        Using rk = OpenKey()
+            For Each name In rk.GetValueNames()
+                saved(name) = rk.GetValue(name)
+            Next
+        End Using
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Using rk = OpenKey()
+            For Each name In rk.GetValueNames()
+                rk.DeleteValue(name)
+            Next
+            For Each value In saved
+                rk.SetValue(value.Key, value.Value)
+            Next
+        End Using
+    End Sub
 
     Private Shared Sub Forget(ParamArray keys As String())
-        Using rk = Registry.CurrentUser.CreateSubKey("Software\" & RegistryManager.ProductName)
+        Using rk = OpenKey()
             For Each key In keys
                 rk.DeleteValue(key, False)
             Next
@@ -70,5 +97,84 @@ Public Class SettingsTests
         Assert.Equal({70, 60}, {quality, opacity})
         Assert.Equal("0,0", resizeTo)
         Assert.False(overwrite)
+    End Sub
+
+    <Fact>
+    Public Sub OptionsDialogSavesOnOkOnly()
+        frmOptions.SetValue("UseWeb", False)
+        frmOptions.SetValue("UseMagento", True)
+        frmOptions.SetValue("TeamName", "demo")
+        Using frm As New frmOptions()
+            Assert.True(frm.rbMagento.Checked)
+            AddHandler frm.Shown, Sub()
+                                      frm.rbWebService.Checked = True
+                                      frm.tbTeamName.Text = "shop "
+                                      frm.tbRecyclerPath.Text = "/tmp/recycled"
+                                      frm.btnOk.PerformClick()
+                                  End Sub
+            Assert.Equal(DialogResult.OK, frm.ShowDialog())
+        End Using
+        Assert.True(frmOptions.GetUseWeb() AndAlso Not frmOptions.GetUseMagento())
+        Assert.Equal({"shop", "/tmp/recycled"}, {frmOptions.GetTeamName(), frmOptions.GetRecyclerPath()})
+
+        Using frm As New frmOptions()
+            AddHandler frm.Shown, Sub()
+                                      frm.rbSqlServer.Checked = True
+                                      frm.tbTeamName.Text = "other"
+                                      frm.btnCancel.PerformClick()
+                                  End Sub
+            Assert.Equal(DialogResult.Cancel, frm.ShowDialog())
+        End Using
+        Assert.True(frmOptions.GetUseWeb())
+        Assert.Equal("shop", frmOptions.GetTeamName())
+    End Sub
+
+    <Fact>
+    Public Sub SizeRulesParseAndPrintThroughTheSizeDialog()
+        frmOptions.SetValue("GalleryImageSizeReq", "1,800,600,300")
+        frmOptions.SetValue("MainImageSizeReq", "2,500,500,96")
+        frmOptions.SetValue("SupplementSizeReq", "1,wide,600,72")
+        frmOptions.SetValue("AutoResizeOnDrop", True)
+        Dim gallery = frmImageSizeReq.GetGalleryImageSizeReq()
+        Assert.True(gallery.Enabled)
+        Assert.Equal({800, 600, 300, 800}, {gallery.Width, gallery.Height, gallery.Dpi, gallery.GetBiggerSide()})
+        Assert.True(gallery.Complies(800, 450))
+        Assert.False(gallery.Complies(700, 500) OrElse gallery.Complies(New Size(900, 600)))
+        ' Only a first field of 1 enables a rule; a field that is not a number gives an empty rule.
+        Assert.False(frmImageSizeReq.GetMainImageSizeReq().Enabled)
+        Assert.Equal(0, frmImageSizeReq.GetSupplementSizeReq().Width)
+
+        Using frm As New frmImageSizeReq()
+            frm.Show()
+            frm.btnSave.PerformClick()
+        End Using
+        Assert.Equal("1,800,600,300", frmOptions.GetGalleryImageSizeReq())
+        Assert.Equal("0,500,500,96", frmOptions.GetMainImageSizeReq())
+        Assert.Equal("0,400,400,72", frmOptions.GetSupplementSizeReq())
+        Assert.True(frmOptions.GetAutoResizeOnDrop())
+        Assert.False(frmOptions.GetAutoResizeSquare())
+    End Sub
+
+    <Fact>
+    Public Sub LogStartsOverPastThreeMegabytes()
+        Dim configHome = Environment.GetEnvironmentVariable("XDG_CONFIG_HOME")
+        Dim dir = Path.Combine(Path.GetTempPath(), "imagebridge-log-" & Guid.NewGuid().ToString("N"))
+        ' Mono's application-data folder follows XDG_CONFIG_HOME.
+        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", dir)
+        Try
+            Dim file = Path.Combine(dir, RegistryManager.ProductName, "ErrorLog.txt")
+            Log.ToMain("first {0}", 1)
+            Assert.EndsWith(": first 1" & Environment.NewLine, IO.File.ReadAllText(file))
+
+            IO.File.WriteAllBytes(file, New Byte(3 * 1024 * 1024 - 1) {})
+            Log.ToMain("kept")
+            Assert.True(New FileInfo(file).Length > 3 * 1024 * 1024)
+            Log.ToMain("new")
+            Assert.EndsWith(": new" & Environment.NewLine, IO.File.ReadAllText(file))
+            Assert.True(New FileInfo(file).Length < 100)
+        Finally
+            Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", configHome)
+            If Directory.Exists(dir) Then Directory.Delete(dir, True)
+        End Try
     End Sub
 End Class
