@@ -1535,7 +1535,7 @@ theEnd:
                     Try
                         Try
 
-                            Dim url As String = "https://www.googleapis.com/customsearch/v1element?cx=YOUR_SEARCH_ENGINE_ID&key=YOUR_API_KEY&hl=en&searchtype=image&q={0}&start={1}&num=20"
+                            Dim url As String = If(Environment.GetEnvironmentVariable("GOOGLE_IMAGE_SEARCH_URL"), "https://www.googleapis.com/customsearch/v1element?cx=YOUR_SEARCH_ENGINE_ID&key=YOUR_API_KEY&hl=en&searchtype=image&q={0}&start={1}&num=20")
                             Dim c As New WebClient()
                             'Use tbUrl to get the image found by google to display, and use url to get the parent page where the image came from
                             Dim data As String = c.DownloadString(String.Format(url, keyword, startFrom))
@@ -1881,8 +1881,8 @@ theEnd:
 
     ' Cache variables so we don't request all images at once
     Shared urlGoogle As String = "http://images.google.com/images?as_q={0}&output=images&start={1}"
-    Shared urlFlickr As String = "http://www.flickr.com/search/?q={0}&m=text&z=t&page={1}"
-    Shared urlMSN As String = "http://www.bing.com/images/async?q={0}&first={1}&count={2}" 'http://www.bing.com/images/async?q=test&first=f&count=45
+    Shared urlFlickr As String = If(Environment.GetEnvironmentVariable("FLICKR_IMAGE_SEARCH_URL"), "http://www.flickr.com/search/?q={0}&m=text&z=t&page={1}")
+    Shared urlMSN As String = If(Environment.GetEnvironmentVariable("MSN_IMAGE_SEARCH_URL"), "http://www.bing.com/images/async?q={0}&first={1}&count={2}") 'http://www.bing.com/images/async?q=test&first=f&count=45
 
     ' GOOGLE
     Private GoogleStartItem As String = "dyn.setResults(\(.+\));"
