@@ -6,6 +6,7 @@ Imports Xunit
 ''' <summary>
 ''' The main window as the program starts it, on the web-service stand-in (signed in as shop, company 1).
 ''' </summary>
+<Collection("Settings")>
 Public Class FrmRootTests
 
     Public Sub New()
