@@ -1,8 +1,8 @@
 Namespace My
 
     ''' <summary>
-    ''' The program's start: frmRoot is the main form; frmSplashScreen keeps its own message loop on a
-    ''' thread of its own while frmRoot loads, and closes once frmRoot is shown.
+    ''' The program's start: frmRoot is the main form; frmSplashScreen gets messages on a thread of its
+    ''' own while frmRoot is created and loads, and closes before frmRoot shows.
     ''' </summary>
     Partial Friend Class MyApplication
 
@@ -19,24 +19,31 @@ Namespace My
             AddHandler Global.System.Windows.Forms.Application.ThreadException, AddressOf Global.ImageBridge.frmRoot.ExceptionHandler
 
             ' ShowForm leaves the splash hidden until its kick-in time has passed, so a quick start never
-            ' shows it; its timers need the message loop of the thread that created it.
+            ' shows it; its timers tick while its thread pumps messages.
             Dim splash As Global.ImageBridge.frmSplashScreen = Nothing
+            Dim loaded As Boolean = False
             Dim created As New Global.System.Threading.ManualResetEvent(False)
             Dim splashThread As New Global.System.Threading.Thread(
                 Sub()
                     splash = New Global.ImageBridge.frmSplashScreen
-                    AddHandler splash.FormClosed, Sub() Global.System.Windows.Forms.Application.ExitThread()
                     Dim handle As Global.System.IntPtr = splash.Handle ' CloseForm marshals to this thread through it
                     splash.ShowForm()
                     created.Set()
-                    Global.System.Windows.Forms.Application.Run()
+                    Do Until loaded
+                        Global.System.Windows.Forms.Application.DoEvents()
+                        Global.System.Threading.Thread.Sleep(20)
+                    Loop
                 End Sub)
             splashThread.IsBackground = True
             splashThread.Start()
             created.WaitOne()
 
             Me.MainForm = Global.ImageBridge.frmRoot
-            AddHandler Me.MainForm.Shown, Sub() splash.CloseForm()
+            ' Closed, and its thread ended, before the main form shows: under Mono two threads with
+            ' windows must not wait on each other's messages.
+            splash.CloseForm()
+            loaded = True
+            splashThread.Join()
         End Sub
     End Class
 End Namespace
