@@ -125,7 +125,7 @@ Partial Public Class frmRoot
     ''' </summary>
     Public Shared Sub ExceptionHandler(ByVal sender As Object, ByVal e As Threading.ThreadExceptionEventArgs)
         Log.ToMain(e.Exception.ToString())
-        MessageBox.Show(e.Exception.Message, "Imagebridge", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        MessageBox.Show(e.Exception.Message, RegistryManager.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
     End Sub
 
 #Region " Company preview "
