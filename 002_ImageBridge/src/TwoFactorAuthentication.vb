@@ -221,7 +221,14 @@ Public Class TwoFactorAuthentication
     End Function
 
     Private Function BuildVerificationUrl(code As String) As String
-        Return String.Format(VerificationUrlFormat, _teamName, _userId, _clientId, _MFAMode, code)
+        Return String.Format(VerificationUrlFormat.Replace("https://api.evnolia.com", ApiAddress()), _teamName, _userId, _clientId, _MFAMode, code)
+    End Function
+
+    ''' <summary>
+    ''' The sign-in service: TWO_FACTOR_API_URL when set (e.g. a stand-in on this machine), else https://api.evnolia.com.
+    ''' </summary>
+    Private Shared Function ApiAddress() As String
+        Return If(Environment.GetEnvironmentVariable("TWO_FACTOR_API_URL"), "https://api.evnolia.com").TrimEnd("/"c)
     End Function
 
     Private Sub SetDialogResultAndClose(result As DialogResult)
@@ -332,7 +339,7 @@ Public Class TwoFactorAuthentication
     End Function
 
     Public Sub SendMFA()
-        Dim url As String = $"https://api.evnolia.com/api/send-2fa?team={_teamName}&clientId={_clientId}&userId={_userId}"
+        Dim url As String = $"{ApiAddress()}/api/send-2fa?team={_teamName}&clientId={_clientId}&userId={_userId}"
 
         Dim result As Dictionary(Of String, Object) = ExecuteGetRequest(url)
 

@@ -206,6 +206,13 @@ public static class ProductService
                     var p = Find(S("sku"));
                     result = new ProductEditInfo { ID = p.ID, ProductName = p.ProductName, ListPrice = p.ListPrice, ShortDescription = p.ShortDescription, LongDescription = p.LongDescription };
                     break;
+                case "UpdateProductEditInfo":
+                    var edit = (ProductEditInfo)new XmlSerializer(typeof(ProductEditInfo), null, null, new XmlRootAttribute("info") { Namespace = Ns }, Ns)
+                        .Deserialize(call.Elements().First(e => e.Name.LocalName == "info").CreateReader());
+                    var edited = Find(edit.ID);
+                    (edited.ProductName, edited.ListPrice, edited.ShortDescription, edited.LongDescription) = (edit.ProductName, edit.ListPrice, edit.ShortDescription, edit.LongDescription);
+                    Save();
+                    break;
                 case "Get10ProductsInfo":
                 case "Get10ProductsCoreInfo":
                 case "Get10Products":
@@ -292,8 +299,10 @@ public static class ProductService
             {
                 File.Delete(ImagePath(dataDir, product.ID, oldName));
             }
-            File.WriteAllText(Path.Combine(dataDir, "products.json"), JsonSerializer.Serialize(catalog, Json));
+            Save();
         }
+
+        private void Save() => File.WriteAllText(Path.Combine(dataDir, "products.json"), JsonSerializer.Serialize(catalog, Json));
     }
 
     private static bool Same(string a, string b) => string.Equals(a, b, StringComparison.OrdinalIgnoreCase);

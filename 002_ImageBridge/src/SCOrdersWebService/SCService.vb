@@ -100,6 +100,15 @@ Namespace SCOrdersWebService
         End Function
 
         ''' <summary>
+        ''' Saves the name, price and descriptions of the product info.ID.
+        ''' </summary>
+        <System.Web.Services.Protocols.SoapHeaderAttribute("AuthHeaderValue"),  _
+         System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://api.evnolia.com/UpdateProductEditInfo", RequestNamespace:="http://api.evnolia.com/", ResponseNamespace:="http://api.evnolia.com/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Sub UpdateProductEditInfo(ByVal info As ProductEditInfo)
+            Me.Invoke("UpdateProductEditInfo", New Object() {info})
+        End Sub
+
+        ''' <summary>
         ''' Rows start to end (1-based) of the products whose SKU or name matches text, a SQL LIKE pattern,
         ''' narrowed by the saved search settingName of userId when one is named; rowCount comes back with
         ''' the number of all matches.
