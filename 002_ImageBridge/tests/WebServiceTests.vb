@@ -8,6 +8,7 @@ Imports Xunit
 ''' <summary>
 ''' The web-service back end: SCService from BRSHelper.GetWebService() against the stand-in.
 ''' </summary>
+<Collection("Settings")>
 Public Class WebServiceTests
 
     Public Sub New()
