@@ -31,9 +31,12 @@ static class Ui
         Form form = null;
         Panel panel = null;
         MenuStrip menu = null;
-        using (var ready = new ManualResetEventSlim())
+        Exception error = null;
+        var shown = false;
+        var ready = new ManualResetEventSlim();
+        var thread = new Thread(() =>
         {
-            var thread = new Thread(() =>
+            try
             {
                 SynchronizationContext.SetSynchronizationContext(new WindowsFormsSynchronizationContext());
                 context = SynchronizationContext.Current;
@@ -42,13 +45,23 @@ static class Ui
                 menu = new MenuStrip();
                 form.Controls.Add(panel);
                 form.Controls.Add(menu);
-                form.Shown += (s, e) => ready.Set();
+                form.Shown += (s, e) => { shown = true; ready.Set(); };
                 Application.Run(form);
-            }) { IsBackground = true };
-            thread.SetApartmentState(ApartmentState.STA);
-            thread.Start();
-            ready.Wait();
-        }
+            }
+            catch (Exception e)
+            {
+                error = e;
+            }
+            finally
+            {
+                ready.Set();
+            }
+        }) { IsBackground = true };
+        thread.SetApartmentState(ApartmentState.STA);
+        thread.Start();
+        ready.Wait();
+        if (!shown)
+            throw new InvalidOperationException("The UI thread ended without showing its form.", error);
         (_context, MainForm, Panel, Menu) = (context, form, panel, menu);
     }
 

@@ -21,8 +21,8 @@ public static class RemoteSupport
     }
 
     /// <summary>
-    /// Maps the token service, the two hubs (a token from the service required) and POST /announcements,
-    /// which replaces data/announcements.json and tells every installation.
+    /// Maps the token service, the two hubs (a token from the service required), POST /announcements,
+    /// which replaces data/announcements.json and tells every installation, and GET /stored.
     /// </summary>
     public static void MapRemoteSupport(this WebApplication app, string dataDir)
     {
@@ -76,6 +76,9 @@ public static class RemoteSupport
             await desk.Senders.Clients.All.SendAsync("AnnouncementsChanged");
             return Results.Ok();
         });
+
+        // What installations keep on the hub (SaveSettings by marker id, UpdateActionStatus), read back.
+        app.MapGet("/stored", () => Results.Json(new { desk.SavedSettings, desk.ActionStatuses }, SupportDesk.Json));
     }
 
     /// <summary>
