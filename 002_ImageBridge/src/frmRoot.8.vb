@@ -16,6 +16,8 @@ Partial Public Class frmRoot
         ' The banner's text with the company part as {0} (ReloadViewCompany fills it).
         companyViewInfoFormat = lblViewCompanyInfo.Text.Replace(" for company ""{Placeholder}""", "{0}")
         PictureBox1.Image = SystemIcons.Information.ToBitmap()
+        ' No image is zoomed: the id of a non-BRS image, so Load's HideImageZoom hides the empty pane.
+        iImageZoomId = -1
 
         Try
             ' The companies and saved searches of the back end; the view of the last search is selected again.
