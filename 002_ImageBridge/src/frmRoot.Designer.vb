@@ -478,7 +478,7 @@ Partial Public Class frmRoot
         Me.pnlViewSelection.Panel2.Controls.Add(Me.cmbCompany)
         Me.pnlViewSelection.Panel2.Controls.Add(Me.rbViewCompany)
         Me.pnlViewSelection.Size = New System.Drawing.Size(418, 27)
-        Me.pnlViewSelection.SplitterDistance = 44
+        Me.pnlViewSelection.SplitterDistance = 200
         Me.pnlViewSelection.TabIndex = 4
         Me.pnlViewSelection.Visible = False
         '
