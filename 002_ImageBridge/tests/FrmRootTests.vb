@@ -8,6 +8,9 @@ Imports Xunit
 ''' </summary>
 <Collection("Settings")>
 Public Class FrmRootTests
+    Implements IDisposable
+
+    Private ReadOnly instanceBefore As frmRoot = frmRoot.Instance
 
     Public Sub New()
         frmOptions.SetValue("UseWeb", True)
@@ -20,6 +23,13 @@ Public Class FrmRootTests
         frmOptions.SetValue("FTPEnabled", False)
         frmOptions.SetValue("LastSearch", "")
         frmOptions.SetValue("SourcePath", Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "imagebridge-empty")).FullName)
+    End Sub
+
+    ''' <summary>
+    ''' Other tests keep using the frmRoot they made (Instance), not the disposed ones made here.
+    ''' </summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        frmRoot.Instance = instanceBefore
     End Sub
 
     Private Shared Function ShowRoot() As frmRoot
