@@ -60,6 +60,24 @@ Public Class FrmRootTests
         End Using
     End Sub
 
+    <Fact(Skip:="until issue 9's product image slots are on main (passes merged with h9)")>
+    Public Sub SelectingAProductFillsItsSlots()
+        Using frm = ShowRoot()
+            frm.tbSKU.Text = "MUG"
+            frm.btnSearchSKU.PerformClick()
+            frm.lvSKUsFound.Items(0).Selected = True
+            Assert.Equal("Ceramic mug, white" & vbCrLf & "SKU: MUG-100", frm.lblProductName.Text)
+            Assert.Equal("5 images in use", frm.lblImgCounter.Text)
+            Assert.Equal("mug-white-front.jpg", frm.piGallery.FileName)
+            Assert.Equal("mug-white-side.jpg", frm.piMainDesc.FileName)
+            Assert.Contains("mug-white-handle.jpg", frm.pnlpiSup.Controls.OfType(Of ProductImage).Select(Function(p) p.FileName))
+
+            frm.lvSKUsFound.Items(1).Selected = True ' one image in two roles
+            Assert.Equal("mug-black.jpg", frm.piGallery.FileName)
+            Assert.Equal("mug-black.jpg", frm.piMainDesc.FileName)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub StartSelectsTheLastViewAndCompanyPreviewSwitchesModes()
         frmOptions.SetValue("LastSearch", "8|Shirts|tee|0|")
