@@ -23,10 +23,23 @@ Partial Public Class frmRoot
 #Region " Product image slots "
 
     ''' <summary>
-    ''' The slots a Magento product's "image" and "small_image" roles fill.
+    ''' The slot a Magento product's "image" role fills: the gallery slot (IsBaseImageBox).
     ''' </summary>
-    Friend WithEvents piBaseImage As ProductImage
-    Friend WithEvents piSmallImage As ProductImage
+    Friend ReadOnly Property piBaseImage As ProductImage
+        Get
+            Return piGallery
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' The slot a Magento product's "small_image" role fills: the main description slot
+    ''' (IsSmallImageBox).
+    ''' </summary>
+    Friend ReadOnly Property piSmallImage As ProductImage
+        Get
+            Return piMainDesc
+        End Get
+    End Property
 
 #End Region
 

@@ -232,6 +232,14 @@ public static class ProductService
                     result = FindImage(I("imageId")).Image;
                     typeName = method == "GetImageDetails" ? "ProductImage" : null;
                     break;
+                case "SaveProductImage":
+                    result = SaveProductImage(call.Elements().First(e => e.Name.LocalName == "image"));
+                    break;
+                case "RemoveProductImage":
+                    var (owner, removed) = FindImage(I("imageId"));
+                    owner.Images.Remove(removed);
+                    File.WriteAllText(Path.Combine(dataDir, "products.json"), JsonSerializer.Serialize(catalog, Json));
+                    break;
                 default:
                     throw new ClientFault($"Server did not recognize the value of HTTP Header SOAPAction: {Ns}{method}.");
             }
@@ -293,6 +301,28 @@ public static class ProductService
                 File.Delete(ImagePath(dataDir, product.ID, oldName));
             }
             File.WriteAllText(Path.Combine(dataDir, "products.json"), JsonSerializer.Serialize(catalog, Json));
+        }
+
+        /// <summary>
+        /// Records the image (the call's &lt;image&gt;) for its product: a new one with the next free id when its
+        /// ImageID is not above 0, else in place of the image with that id. Its file comes by UpdateImageBytes.
+        /// </summary>
+        private int SaveProductImage(XElement element)
+        {
+            var serializer = new XmlSerializer(typeof(ProductImageInfo), null, null, new XmlRootAttribute("image") { Namespace = Ns }, Ns);
+            var image = (ProductImageInfo)serializer.Deserialize(element.CreateReader());
+            if (image.ImageID > 0)
+            {
+                var (owner, old) = FindImage(image.ImageID);
+                owner.Images[owner.Images.IndexOf(old)] = image;
+            }
+            else
+            {
+                image.ImageID = catalog.Products.SelectMany(p => p.Images).Max(i => (int?)i.ImageID).GetValueOrDefault() + 1;
+                Find(image.ProductID).Images.Add(image);
+            }
+            File.WriteAllText(Path.Combine(dataDir, "products.json"), JsonSerializer.Serialize(catalog, Json));
+            return image.ImageID;
         }
     }
 

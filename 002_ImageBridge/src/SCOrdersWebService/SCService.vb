@@ -171,6 +171,26 @@ Namespace SCOrdersWebService
             Dim results() As Object = Me.Invoke("GetImageDetails", New Object() {imageId})
             Return CType(results(0),ProductImage)
         End Function
+
+        ''' <summary>
+        ''' Records an image of image.ProductID (file name, original name, type, roles): a new one when
+        ''' ImageID is not above 0, else the image with that id. Returns the image's id.
+        ''' </summary>
+        <System.Web.Services.Protocols.SoapHeaderAttribute("AuthHeaderValue"),  _
+         System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://api.evnolia.com/SaveProductImage", RequestNamespace:="http://api.evnolia.com/", ResponseNamespace:="http://api.evnolia.com/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Function SaveProductImage(ByVal image As ProductImageInfo) As Integer
+            Dim results() As Object = Me.Invoke("SaveProductImage", New Object() {image})
+            Return CType(results(0),Integer)
+        End Function
+
+        ''' <summary>
+        ''' Takes the image off its product.
+        ''' </summary>
+        <System.Web.Services.Protocols.SoapHeaderAttribute("AuthHeaderValue"),  _
+         System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://api.evnolia.com/RemoveProductImage", RequestNamespace:="http://api.evnolia.com/", ResponseNamespace:="http://api.evnolia.com/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Sub RemoveProductImage(ByVal imageId As Integer)
+            Me.Invoke("RemoveProductImage", New Object() {imageId})
+        End Sub
     End Class
 
     ''' <summary>
