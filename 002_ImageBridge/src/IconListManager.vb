@@ -357,7 +357,8 @@ ReCheck:
                     ' drawing.
                     bmpIcon = New Bitmap(72, 72, PixelFormat.Format24bppRgb)
                     ' CORREZIONE DELLA RISOLUZIONE DELLA THUMB IN DPI ORIGINALI
-                    bmpIcon.SetResolution(originalDpi.Width, originalDpi.Height)
+                    ' Mono reads 0 dpi from a JPEG that states none, and SetResolution(0, 0) throws.
+                    If originalDpi.Width > 0 AndAlso originalDpi.Height > 0 Then bmpIcon.SetResolution(originalDpi.Width, originalDpi.Height)
 
                     Dim g As Graphics = Graphics.FromImage(bmpIcon)
                     g.InterpolationMode = InterpolationMode.High

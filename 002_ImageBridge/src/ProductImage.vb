@@ -26,7 +26,7 @@ Public Class ProductImage
     Public Sub New()
         DoubleBuffered = True
         ResizeRedraw = True
-        Size = New Size(76, 72 + 2 * Font.Height)
+        Size = New Size(76, 76)
         ImageID = -1
         SupplementBoxOrder = -1
     End Sub

@@ -75,6 +75,7 @@ Public Class ProductImagePanel
             pi.IsSupplementBox = True
             pi.SupplementBoxOrder = order
             pi.Description = "#" & order
+            pi.Height = 76 + 2 * pi.Font.Height
             Controls.Add(pi)
             pi.ResetState(Nothing, Nothing, False)
         Next

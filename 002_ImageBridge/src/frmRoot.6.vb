@@ -177,7 +177,7 @@ Partial Public Class frmRoot
             If Not String.IsNullOrEmpty(imgPath) AndAlso Not String.IsNullOrEmpty(url) Then
                 If Not Directory.Exists(imgPath) Then Directory.CreateDirectory(imgPath)
 
-                Dim fameOnly As String = url
+                Dim fameOnly As String = Path.GetFileName(url)
                 Dim isFile As Boolean = False
                 Try
                     If url.Length <> 0 AndAlso Path.IsPathRooted(frmOptions.GetWebImageRoot) Then

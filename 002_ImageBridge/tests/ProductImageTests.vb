@@ -1,0 +1,87 @@
+Imports System.IO
+Imports Xunit
+
+''' <summary>
+''' Product image slots against the product web service stand-in.
+''' </summary>
+Public Class ProductImageTests
+
+    Private Shared ReadOnly Destination As String = Path.Combine(Path.GetTempPath(), "imagebridge-dest-" & Guid.NewGuid().ToString("N"))
+
+    ''' <summary>
+    ''' The web-service back end of the stand-in, a destination folder, and frmRoot (the slots show
+    ''' their thumbnails through its icon list).
+    ''' </summary>
+    Private Shared Sub UseWebService()
+        frmOptions.SetValue("UseWeb", True)
+        frmOptions.SetValue("UseMagento", False)
+        frmOptions.SetValue("WebServiceURL", StubServer.Instance.Url & "/SCService.asmx")
+        frmOptions.SetValue("WebImageRoot", StubServer.Instance.Url & "/images")
+        frmOptions.SetValue("TeamName", "demo")
+        frmOptions.SetValue("BRSUsername", "shop")
+        frmOptions.SetValue("BRSPassword", "shop")
+        frmOptions.SetValue("DestinationPath", Destination)
+        frmOptions.SetValue("AutoResizeOnDrop", False)
+        If frmRoot.Instance Is Nothing Then frmRoot.Instance = New frmRoot()
+    End Sub
+
+    <Fact>
+    Public Sub SlotShowsWebServiceImageWithItsSizeIndicator()
+        UseWebService()
+        Dim img As SCOrdersWebService.ProductImage
+        Using ws = BRSHelper.GetWebService()
+            img = ws.ListProductImages("MUG-100").First(Function(i) i.IsDefault)
+        End Using
+        Dim pi As New ProductImage With {.IsDefaultBox = True}
+        pi.ResetState(Nothing, img, False)
+
+        Assert.Equal("mug-white-front.jpg", pi.FileName)
+        Assert.Equal(StubServer.Instance.Url & "/images/MUG-100/mug-white-front.jpg", pi.FullFileName)
+        Dim size As Size = Drawing.Image.FromFile(Path.Combine(StubServer.Instance.DataDir, "product-images", "MUG-100", "mug-white-front.jpg")).Size
+        Assert.Equal(size, pi.Dimensions)
+        ' The image fits the rule with one side on it; it is over a smaller rule and under a bigger one.
+        For Each rule In {(size.Width, size.Height + 50, True), (size.Width - 1, size.Height, False), (size.Width + 1, size.Height + 1, False)}
+            frmOptions.SetValue("GalleryImageSizeReq", String.Format("1,{0},{1},72", rule.Item1, rule.Item2))
+            pi.UpdateIndicatorIfNecessary()
+            Assert.Equal(rule.Item3, pi.MeetsSizeRule)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub SlotShowsImageOfDataRow()
+        UseWebService()
+        Dim table As New DataTable
+        For Each c In {"ImageID", "ProductID", "FileName", "OriginalFileName", "IsDefault", "IsMainDescriptionImage", "IsSupplementImage", "SupplementImageOrder"}
+            table.Columns.Add(c)
+        Next
+        Dim row = table.Rows.Add(9, "MUG-100", "mug-white-box.png", "box.png", DBNull.Value, False, True, 2)
+        Dim pi As New ProductImage(row)
+
+        Assert.Equal(9, pi.ImageID)
+        Assert.True(pi.IsSupplementImage AndAlso Not pi.IsDefault)
+        Assert.Equal(2, pi.SupplementImageOrder)
+        Assert.False(pi.Dimensions.IsEmpty)
+    End Sub
+
+    <Fact>
+    Public Sub DroppedFileIsCopiedAndRecorded()
+        UseWebService()
+        Dim source = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".png")
+        Using bmp As New Bitmap(40, 30)
+            bmp.Save(source, Drawing.Imaging.ImageFormat.Png)
+        End Using
+        Dim pi As New ProductImage With {.IsMainDescriptionBox = True, .Tag = "TEE-200"}
+        pi.ResetState(Nothing, Nothing, False)
+        pi.Drop(New DataObject(DataFormats.FileDrop, New String() {source}))
+
+        Assert.True(File.Exists(Path.Combine(Destination, "TEE-200", pi.FileName)))
+        Assert.True(File.Exists(Path.Combine(StubServer.Instance.DataDir, "product-images", "TEE-200", pi.FileName)))
+        Using ws = BRSHelper.GetWebService()
+            Dim stored = ws.ListProductImageInfo("TEE-200").Single()
+            Assert.Equal(pi.ImageID, stored.ImageID)
+            Assert.Equal(Path.GetFileName(source), stored.OriginalFileName)
+            Assert.True(stored.IsMainDescriptionImage AndAlso Not stored.IsDefault)
+        End Using
+        Assert.Equal(New Size(40, 30), pi.Dimensions)
+    End Sub
+End Class
