@@ -4,6 +4,7 @@ Imports Xunit
 ''' <summary>
 ''' Product image slots against the product web service stand-in.
 ''' </summary>
+<Collection("Settings")>
 Public Class ProductImageTests
 
     Private Shared ReadOnly Destination As String = Path.Combine(Path.GetTempPath(), "imagebridge-dest-" & Guid.NewGuid().ToString("N"))

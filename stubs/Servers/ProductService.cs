@@ -206,6 +206,13 @@ public static class ProductService
                     var p = Find(S("sku"));
                     result = new ProductEditInfo { ID = p.ID, ProductName = p.ProductName, ListPrice = p.ListPrice, ShortDescription = p.ShortDescription, LongDescription = p.LongDescription };
                     break;
+                case "UpdateProductEditInfo":
+                    var edit = (ProductEditInfo)new XmlSerializer(typeof(ProductEditInfo), null, null, new XmlRootAttribute("info") { Namespace = Ns }, Ns)
+                        .Deserialize(call.Elements().First(e => e.Name.LocalName == "info").CreateReader());
+                    var edited = Find(edit.ID);
+                    (edited.ProductName, edited.ListPrice, edited.ShortDescription, edited.LongDescription) = (edit.ProductName, edit.ListPrice, edit.ShortDescription, edit.LongDescription);
+                    Save();
+                    break;
                 case "Get10ProductsInfo":
                 case "Get10ProductsCoreInfo":
                 case "Get10Products":
@@ -238,7 +245,7 @@ public static class ProductService
                 case "RemoveProductImage":
                     var (owner, removed) = FindImage(I("imageId"));
                     owner.Images.Remove(removed);
-                    File.WriteAllText(Path.Combine(dataDir, "products.json"), JsonSerializer.Serialize(catalog, Json));
+                    Save();
                     break;
                 default:
                     throw new ClientFault($"Server did not recognize the value of HTTP Header SOAPAction: {Ns}{method}.");
@@ -300,8 +307,10 @@ public static class ProductService
             {
                 File.Delete(ImagePath(dataDir, product.ID, oldName));
             }
-            File.WriteAllText(Path.Combine(dataDir, "products.json"), JsonSerializer.Serialize(catalog, Json));
+            Save();
         }
+
+        private void Save() => File.WriteAllText(Path.Combine(dataDir, "products.json"), JsonSerializer.Serialize(catalog, Json));
 
         /// <summary>
         /// Records the image (the call's &lt;image&gt;) for its product: a new one with the next free id when its
@@ -321,7 +330,7 @@ public static class ProductService
                 image.ImageID = catalog.Products.SelectMany(p => p.Images).Max(i => (int?)i.ImageID).GetValueOrDefault() + 1;
                 Find(image.ProductID).Images.Add(image);
             }
-            File.WriteAllText(Path.Combine(dataDir, "products.json"), JsonSerializer.Serialize(catalog, Json));
+            Save();
             return image.ImageID;
         }
     }
