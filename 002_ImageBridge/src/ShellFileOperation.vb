@@ -1,3 +1,5 @@
+Imports System.IO
+
 ''' <summary>
 ''' Moves, copies or deletes a set of files in one operation, as the file lists' drag and drop,
 ''' paste and delete ask.
@@ -21,7 +23,42 @@ Public Class ShellFileOperation
     Public SourceFiles As String()
     Public DestFiles As String()
 
+    ''' <summary>
+    ''' Copies or moves SourceFiles(i) to DestFiles(i), replacing what is there, or deletes SourceFiles:
+    ''' with FOF_ALLOWUNDO into the recycler folder of the options (a plain delete when none is set). A
+    ''' file that fails is reported, as the shell would, and the others go on.
+    ''' </summary>
     Public Sub DoOperation()
-        Throw New NotImplementedException() ' TODO(issue 8)
+        Dim recycler As String = frmOptions.GetRecyclerPath()
+        For i As Integer = 0 To SourceFiles.Length - 1
+            Dim source As String = SourceFiles(i)
+            Try
+                Select Case Operation
+                    Case FileOperations.FO_COPY
+                        If Not SamePath(source, DestFiles(i)) Then File.Copy(source, DestFiles(i), True)
+                    Case FileOperations.FO_MOVE
+                        MoveFile(source, DestFiles(i))
+                    Case FileOperations.FO_DELETE
+                        If (OperationFlags And ShellFileOperationFlags.FOF_ALLOWUNDO) <> 0 AndAlso Not String.IsNullOrEmpty(recycler) Then
+                            Directory.CreateDirectory(recycler)
+                            MoveFile(source, Path.Combine(recycler, Path.GetFileName(source)))
+                        Else
+                            File.Delete(source)
+                        End If
+                End Select
+            Catch ex As Exception
+                MessageBox.Show(ex.Message, "Imagebridge", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            End Try
+        Next
     End Sub
+
+    Private Shared Sub MoveFile(ByVal source As String, ByVal dest As String)
+        If SamePath(source, dest) Then Return
+        If File.Exists(dest) Then File.Delete(dest)
+        File.Move(source, dest)
+    End Sub
+
+    Private Shared Function SamePath(ByVal a As String, ByVal b As String) As Boolean
+        Return String.Equals(Path.GetFullPath(a), Path.GetFullPath(b), StringComparison.Ordinal)
+    End Function
 End Class

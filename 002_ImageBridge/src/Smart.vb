@@ -1,3 +1,5 @@
+Imports System.IO
+
 ''' <summary>
 ''' Lists the image files of a folder, raising FoundFile for each as it is found.
 ''' </summary>
@@ -9,7 +11,21 @@ Public Class Smart
     ''' </summary>
     Public Files As String()
 
+    ''' <summary>
+    ''' The types the lists show, as the FTP listing takes them (compared upper-cased).
+    ''' </summary>
+    Private Shared ReadOnly imageExtensions As String() = {".JPG", ".GIF", ".TIF", ".PNG", ".PDF", ".TIFF", ".JPEG", ".BMP"}
+
+    ''' <summary>
+    ''' Full paths of the folder's own image files (no subfolders), in the order the file system gives them.
+    ''' </summary>
     Public Sub GetFiles(ByVal path As String)
-        Throw New NotImplementedException() ' TODO(issue 8)
+        Dim found As New List(Of String)()
+        For Each f As String In Directory.EnumerateFiles(path)
+            If Array.IndexOf(imageExtensions, IO.Path.GetExtension(f).ToUpperInvariant()) < 0 Then Continue For
+            found.Add(f)
+            RaiseEvent FoundFile(Me, New FoundFileEventArgs(f))
+        Next
+        Files = found.ToArray()
     End Sub
 End Class

@@ -903,6 +903,23 @@ ByVal e As System.Windows.Forms.DragEventArgs) Handles lvExpl.DragDrop
         End If
     End Sub
 
+    Private Sub fsWatcher_Error(ByVal sender As Object, ByVal e As System.IO.ErrorEventArgs) Handles fsWatcher.Error
+        ' The watcher lost events (or its folder): the list is read again, as when an event fails.
+        Me.RefreshList()
+    End Sub
+
+    Private Sub lvExpl_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles lvExpl.ColumnClick
+        ' A click on the sorted column reverses the order; another column sorts by it, ascending.
+        If e.Column = lvwColumnSorter.SortColumn Then
+            lvwColumnSorter.Order = If(lvwColumnSorter.Order = SortOrder.Ascending, SortOrder.Descending, SortOrder.Ascending)
+        Else
+            lvwColumnSorter.SortColumn = e.Column
+            lvwColumnSorter.Order = SortOrder.Ascending
+        End If
+        lvExpl.ListViewItemSorter = lvwColumnSorter
+        lvExpl.Sort()
+    End Sub
+
     Public Sub MarkRows(Optional ByVal lvis As List(Of ListViewItem) = Nothing)
         ' The loop stops early if _allDone becomes True while it runs; it is set True only when a
         ' MarkRows call finishes.
@@ -1150,9 +1167,9 @@ theEnd:
         Cursor.Current = Cursors.WaitCursor
         If lvExpl.SelectedItems.Count > 0 Then
             Dim strName As String = CStr(lvExpl.SelectedItems(0).Tag)
-            ' Forward slashes are turned into backslashes before the folder check. A folder is
-            ' opened in the list; anything else goes to the shell.
-            strName = strName.Replace("/", "\")
+            ' Forward slashes are turned into the system's separator before the folder check. A
+            ' folder is opened in the list; anything else goes to the shell.
+            strName = strName.Replace("/"c, Path.DirectorySeparatorChar)
             ' Check if we have a directory
             If Directory.Exists(strName) Then
                 UpdateListView(strName, True)
@@ -1322,9 +1339,9 @@ Public Sub Sort(ByVal column As String, ByVal asc As Boolean)
                         Dim fiName As String = CStr(fi(fi.Count - 1))
                         Dim fiSize As Integer = CInt(Val(fi(4)))
                         Dim fiMod As DateTime = DateTime.Now
-                        ' When the three date parts do not parse, TryParse sets fiMod to
-                        ' DateTime.MinValue, so the Now default is not kept.
-                        DateTime.TryParse(fi(5).ToString() & " " & fi(6).ToString() & " " & fi(7).ToString(), fiMod)
+                        ' The parts read "Dec 15 16:54" or "Dec 15 2023". When they do not parse,
+                        ' TryParseExact sets fiMod to DateTime.MinValue, so the Now default is not kept.
+                        DateTime.TryParseExact(fi(5).ToString() & " " & fi(6).ToString() & " " & fi(7).ToString(), {"MMM d H:mm", "MMM d yyyy"}, CultureInfo.InvariantCulture, DateTimeStyles.None, fiMod)
                         imgFileSize(fiName) = fiSize
                         imgFileData(fiName) = fiMod
                         ' This also skips the "." and ".." entries.

@@ -1050,6 +1050,7 @@ Partial Public Class frmRoot
         '
         'tpWebPage
         '
+        Me.tpWebPage.Controls.Add(New ImageBridge.WebPageViewer() With {.Dock = System.Windows.Forms.DockStyle.Fill})
         Me.tpWebPage.Location = New System.Drawing.Point(4, 22)
         Me.tpWebPage.Name = "tpWebPage"
         Me.tpWebPage.Padding = New System.Windows.Forms.Padding(3)

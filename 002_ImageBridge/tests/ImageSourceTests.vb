@@ -1,0 +1,177 @@
+Imports System.Drawing
+Imports System.IO
+Imports System.Net.Sockets
+Imports System.Text
+Imports System.Windows.Forms
+Imports Xunit
+
+''' <summary>
+''' The image source lists of the main window (local folder, FTP, web search) and the thumbnail cache. They
+''' change the shared settings, so they run alone.
+''' </summary>
+<CollectionDefinition("Image sources", DisableParallelization:=True)>
+Public Class ImageSourcesCollection
+End Class
+
+<Collection("Image sources")>
+Public Class ImageSourceTests
+
+    Private ReadOnly folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "imagebridge-src-" & Guid.NewGuid().ToString("N"))).FullName
+
+    Public Sub New()
+        frmOptions.SetValue("UseWeb", True)
+        frmOptions.SetValue("UseMagento", False)
+        frmOptions.SetValue("WebServiceURL", StubServer.Instance.Url & "/SCService.asmx")
+        frmOptions.SetValue("TeamName", "demo")
+        frmOptions.SetValue("BRSUsername", "shop")
+        frmOptions.SetValue("BRSPassword", "shop")
+        frmOptions.SetValue("LastSearch", "")
+        frmOptions.SetValue("FTPEnabled", False)
+        frmOptions.SetValue("ImagesDisabled", True) ' no usage marks: their threads would outlive the window
+        frmOptions.SetValue("SourcePath", Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "imagebridge-empty")).FullName)
+    End Sub
+
+    Private Function NewImage(name As String, width As Integer, modified As Date) As String
+        Dim file = Path.Combine(folder, name)
+        Dim rnd As New Random(width)
+        Using bmp As New Bitmap(width, 50) ' noise, so that a wider image makes a larger file
+            For x = 0 To width - 1
+                For y = 0 To 49
+                    bmp.SetPixel(x, y, Color.FromArgb(rnd.Next()))
+                Next
+            Next
+            bmp.Save(file)
+        End Using
+        IO.File.SetLastWriteTime(file, modified)
+        Return file
+    End Function
+
+    Private Shared Sub WaitFor(done As Func(Of Boolean))
+        Dim deadline = Date.Now.AddSeconds(30)
+        Do Until done()
+            If Date.Now > deadline Then Throw New TimeoutException()
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+    End Sub
+
+    Private Shared Function Names(list As ThumbnailListView) As String()
+        Return list.lvExpl.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub LocalFolderListsItsImagesWithThumbnailsAndSorts()
+        NewImage("b.png", 300, #1/2/2024#)
+        NewImage("C.gif", 10, #1/3/2024#)
+        NewImage("a.jpg", 100, #1/1/2024#)
+        IO.File.WriteAllText(Path.Combine(folder, "notes.txt"), "not an image")
+        Using frm As New frmRoot
+            frm.Show()
+            frm.lvExpl.UpdateListView(folder, True)
+            WaitFor(Function() frm.lvExpl.lvExpl.Items.Count = 3)
+            Assert.Equal({"a.jpg", "b.png", "C.gif"}, Names(frm.lvExpl))
+            For Each lvi As ListViewItem In frm.lvExpl.lvExpl.Items
+                Assert.Equal(New Size(72, 72), ThumbnailListView.ilImages.Images(lvi.ImageIndex).Size)
+            Next
+            Assert.True(IO.File.Exists(Path.Combine(folder, "brsthumbs.db")))
+
+            frm.lvExpl.Sort("SIZE", False)
+            Assert.Equal("b.png", Names(frm.lvExpl)(0))
+            frm.lvExpl.Sort("DATE", False)
+            Assert.Equal({"C.gif", "b.png", "a.jpg"}, Names(frm.lvExpl))
+            frm.lvExpl.Sort("TYPE", True)
+            Assert.Equal({"C.gif", "a.jpg", "b.png"}, Names(frm.lvExpl))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CacheKeepsAThumbnailUntilTheFileChanges()
+        Dim file = NewImage("x.jpg", 640, #1/1/2024#)
+        Dim dims As Size, dpi As SizeF
+        Using thumb As New Bitmap(72, 36)
+            Cache.Write(file, thumb, New Size(640, 50), New SizeF(96, 96))
+            Assert.Equal(New Size(72, 36), Cache.Read(file, dims, dpi).Size)
+
+            ' Another program run finds it in the folder's database, with the original's size.
+            Dim other = NewImage("y.jpg", 200, #1/1/2024#)
+            Dim fi As New FileInfo(other)
+            Using writer As New BinaryWriter(Cache.GetDBStream(Cache.GetDBFile(other)), Encoding.Unicode)
+                Cache.WriteItem(writer, New CacheItem With {.FileName = "Y.JPG", .TimeStamp = fi.LastWriteTimeUtc.ToBinary(), .FileSize = fi.Length,
+                                .Width = 200, .Height = 50, .DpiX = 72, .DpiY = 72}, thumb)
+            End Using
+            Assert.NotNull(Cache.Read(other, dims, dpi))
+            Assert.Equal(New Size(200, 50), dims)
+        End Using
+        IO.File.SetLastWriteTime(file, #2/1/2024#)
+        Assert.Null(Cache.Read(file, dims, dpi))
+    End Sub
+
+    <Fact>
+    Public Sub FtpTabListsTheServersImagesAndDownloadsOne()
+        NewImage("LAMP.JPG", 30, Date.Now)
+        NewImage("blue mug.png", 20, Date.Now)
+        IO.File.SetLastWriteTimeUtc(NewImage("chair.jpg", 10, Date.Now), Date.UtcNow.Date.AddDays(-1).AddHours(16).AddMinutes(54))
+        IO.File.WriteAllText(Path.Combine(folder, "notes.txt"), "not an image")
+        Directory.CreateDirectory(Path.Combine(folder, "archive"))
+        Dim listener As New TcpListener(Net.IPAddress.Loopback, 0)
+        listener.Start()
+        Dim port = CType(listener.LocalEndpoint, Net.IPEndPoint).Port
+        listener.Stop()
+        Dim ftp = Process.Start(New ProcessStartInfo("bash", String.Format("stubs/ftp/start-ftp.sh {0} ""{1}""", port, folder)) With {.UseShellExecute = False, .WorkingDirectory = StubServer.RootDir})
+        Try
+            WaitFor(Function()
+                        Try
+                            Using client As New TcpClient("127.0.0.1", port)
+                                Return True
+                            End Using
+                        Catch
+                            Return False
+                        End Try
+                    End Function)
+            frmOptions.SetValue("FTPUrl", "127.0.0.1")
+            frmOptions.SetValue("FTPServerPort", port.ToString())
+            frmOptions.SetValue("FTPUsername", "anonymous")
+            frmOptions.SetValue("FTPPassword", "guest")
+            frmOptions.SetValue("FTPRemoteDir", "")
+            frmOptions.SetValue("FTPPassive", "1")
+            Using frm As New frmRoot
+                frm.Show()
+                frm.lvExplFtp.ListFtp()
+                Assert.Equal({"blue mug.png", "chair.jpg", "LAMP.JPG"}, Names(frm.lvExplFtp))
+                Dim chair = frm.lvExplFtp.lvExpl.Items(1)
+                Assert.Equal("ftp://127.0.0.1/chair.jpg", chair.Tag)
+                Assert.Equal("16:54", Date.Parse(chair.SubItems(3).Text).ToString("HH:mm"))
+            End Using
+
+            Dim con = ThumbnailListView.GetFtp()
+            Using ms As New MemoryStream()
+                con.GetStream("chair.jpg", ms, FTPClient.FTPFileTransferType.Image)
+                con.Close()
+                Assert.Equal(IO.File.ReadAllBytes(Path.Combine(folder, "chair.jpg")), ms.ToArray())
+            End Using
+        Finally
+            ftp.Kill()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub WebSearchShowsAPageOfResultsAndTurnsPages()
+        Environment.SetEnvironmentVariable("GOOGLE_IMAGE_SEARCH_URL", StubServer.Instance.Url & "/google/customsearch/v1element?q={0}&start={1}&num=20")
+        Using frm As New frmRoot
+            frm.Show()
+            frm.tcImages.SelectedTab = frm.tpWeb
+            frm.lvWeb.UpdateListViewFromWeb("", ThumbnailListView.SearchEngineType.Google, True)
+            WaitFor(Function() frm.lvWeb.lvExpl.Items.Count = 20 AndAlso frm.lvWeb.lblResults.Text = "Showing results 1-20")
+            Assert.True(frm.lvWeb.btnNext.Visible)
+            Assert.False(frm.lvWeb.btnPrevious.Visible)
+
+            frm.lvWeb.btnNext.PerformClick()
+            WaitFor(Function() frm.lvWeb.lvExpl.Items.Count = 4 AndAlso frm.lvWeb.lblResults.Text = "Showing results 21-24")
+            Assert.True(frm.lvWeb.btnPrevious.Visible)
+
+            frm.lvWeb.btnPrevious.PerformClick()
+            WaitFor(Function() frm.lvWeb.lvExpl.Items.Count = 20 AndAlso frm.lvWeb.lblResults.Text = "Showing results 1-20")
+        End Using
+    End Sub
+
+End Class
