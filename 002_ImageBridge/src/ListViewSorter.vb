@@ -1,12 +1,16 @@
 ''' <summary>
 ''' Compares the items of a file list by one column: 0 name, 1 size in bytes, 2 type, 3 date.
-''' Equal values fall back to the name; Order None leaves the items as they are.
+''' Equal values fall back to the name.
 ''' </summary>
 Public Class ListViewSorter
     Implements IComparer
 
     Public SortColumn As Integer
-    Public Order As SortOrder
+    ''' <summary>
+    ''' The order as ThumbnailListView names it: its SortOrder is System.Data.SqlClient's (it imports that
+    ''' namespace), so Ascending, Descending or Unspecified (unsorted).
+    ''' </summary>
+    Public Order As SqlClient.SortOrder
 
     Public Function Compare(ByVal x As Object, ByVal y As Object) As Integer Implements IComparer.Compare
         Dim a As ListViewItem = DirectCast(x, ListViewItem)
@@ -22,8 +26,8 @@ Public Class ListViewSorter
         End Select
         If result = 0 Then result = String.Compare(a.Text, b.Text, StringComparison.CurrentCultureIgnoreCase)
 
-        If Order = SortOrder.Descending Then Return -result
-        If Order = SortOrder.None Then Return 0
+        If Order = SqlClient.SortOrder.Descending Then Return -result
+        If Order = SqlClient.SortOrder.Unspecified Then Return 0
         Return result
     End Function
 

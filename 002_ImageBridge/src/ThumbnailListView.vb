@@ -353,8 +353,10 @@ Public Class ThumbnailListView
         End Sub
 
         Public Sub CLSetVisible(ByVal c As Control, ByVal v As Boolean)
-            If c.InvokeRequired Then
-                c.Invoke(New CLSetVisibleDelegate(AddressOf CLSetVisible), c, v)
+            ' The list decides: a hidden button may have no window yet, and Mono then answers that it
+            ' needs no Invoke, so its window would be made on the calling thread and hang it.
+            If owner.InvokeRequired Then
+                owner.Invoke(New CLSetVisibleDelegate(AddressOf CLSetVisible), c, v)
             Else
                 c.Visible = v
             End If

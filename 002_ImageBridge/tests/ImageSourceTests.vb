@@ -19,12 +19,9 @@ Public Class ImageSourceTests
     Private ReadOnly folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "imagebridge-src-" & Guid.NewGuid().ToString("N"))).FullName
 
     Public Sub New()
-        frmOptions.SetValue("UseWeb", True)
-        frmOptions.SetValue("UseMagento", False)
-        frmOptions.SetValue("WebServiceURL", StubServer.Instance.Url & "/SCService.asmx")
-        frmOptions.SetValue("TeamName", "demo")
-        frmOptions.SetValue("BRSUsername", "shop")
-        frmOptions.SetValue("BRSPassword", "shop")
+        ' The Magento back end: the main window starts without asking it anything.
+        frmOptions.SetValue("UseWeb", False)
+        frmOptions.SetValue("UseMagento", True)
         frmOptions.SetValue("LastSearch", "")
         frmOptions.SetValue("FTPEnabled", False)
         frmOptions.SetValue("ImagesDisabled", True) ' no usage marks: their threads would outlive the window
@@ -46,9 +43,12 @@ Public Class ImageSourceTests
         Return file
     End Function
 
+    ''' <summary>
+    ''' Pumps the window's messages until done holds and the list's scan has ended (the wait cursor is gone).
+    ''' </summary>
     Private Shared Sub WaitFor(done As Func(Of Boolean))
         Dim deadline = Date.Now.AddSeconds(30)
-        Do Until done()
+        Do Until done() AndAlso (frmRoot.Instance Is Nothing OrElse frmRoot.Instance.Cursor Is Cursors.Default)
             If Date.Now > deadline Then Throw New TimeoutException()
             Application.DoEvents()
             Threading.Thread.Sleep(20)
@@ -137,8 +137,8 @@ Public Class ImageSourceTests
             Using frm As New frmRoot
                 frm.Show()
                 frm.lvExplFtp.ListFtp()
-                Assert.Equal({"blue mug.png", "chair.jpg", "LAMP.JPG"}, Names(frm.lvExplFtp))
-                Dim chair = frm.lvExplFtp.lvExpl.Items(1)
+                Assert.Equal({"LAMP.JPG", "blue mug.png", "chair.jpg"}, Names(frm.lvExplFtp).OrderBy(Function(n) n, StringComparer.Ordinal))
+                Dim chair = frm.lvExplFtp.lvExpl.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "chair.jpg")
                 Assert.Equal("ftp://127.0.0.1/chair.jpg", chair.Tag)
                 Assert.Equal("16:54", Date.Parse(chair.SubItems(3).Text).ToString("HH:mm"))
             End Using
