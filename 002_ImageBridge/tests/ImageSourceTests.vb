@@ -6,14 +6,8 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' The image source lists of the main window (local folder, FTP, web search) and the thumbnail cache. They
-''' change the shared settings, so they run alone.
+''' The image source lists of the main window (local folder, FTP, web search) and the thumbnail cache.
 ''' </summary>
-<CollectionDefinition("Image sources", DisableParallelization:=True)>
-Public Class ImageSourcesCollection
-End Class
-
-<Collection("Image sources")>
 Public Class ImageSourceTests
 
     Private ReadOnly folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "imagebridge-src-" & Guid.NewGuid().ToString("N"))).FullName
