@@ -57,7 +57,8 @@ Public Class ImageSourceTests
     Public Sub LocalFolderListsItsImagesWithThumbnailsAndSorts()
         NewImage("b.png", 300, #1/2/2024#)
         NewImage("C.gif", 10, #1/3/2024#)
-        NewImage("a.jpg", 100, #1/1/2024#)
+        IO.File.Copy(Path.Combine(StubServer.RootDir, "stubs", "data", "web-images", "hat-red.jpg"), Path.Combine(folder, "a.jpg")) ' a JPEG that names no DPI
+        IO.File.SetLastWriteTime(Path.Combine(folder, "a.jpg"), #1/1/2024#)
         IO.File.WriteAllText(Path.Combine(folder, "notes.txt"), "not an image")
         Using frm As New frmRoot
             frm.Show()
@@ -65,7 +66,9 @@ Public Class ImageSourceTests
             WaitFor(Function() frm.lvExpl.lvExpl.Items.Count = 3)
             Assert.Equal({"a.jpg", "b.png", "C.gif"}, Names(frm.lvExpl))
             For Each lvi As ListViewItem In frm.lvExpl.lvExpl.Items
-                Assert.Equal(New Size(72, 72), ThumbnailListView.ilImages.Images(lvi.ImageIndex).Size)
+                Dim thumb = CType(ThumbnailListView.ilImages.Images(lvi.ImageIndex), Bitmap)
+                Assert.Equal(New Size(72, 72), thumb.Size)
+                Assert.Equal(Color.LightGray.ToArgb(), thumb.GetPixel(0, 0).ToArgb()) ' drawn, with its frame
             Next
             Assert.True(IO.File.Exists(Path.Combine(folder, "brsthumbs.db")))
 
