@@ -357,7 +357,8 @@ ReCheck:
                     ' drawing.
                     bmpIcon = New Bitmap(72, 72, PixelFormat.Format24bppRgb)
                     ' CORREZIONE DELLA RISOLUZIONE DELLA THUMB IN DPI ORIGINALI
-                    bmpIcon.SetResolution(originalDpi.Width, originalDpi.Height)
+                    ' libgdiplus reads 0 for a file that names no DPI (where GDI+ reads 96) and refuses it.
+                    If originalDpi.Width > 0 AndAlso originalDpi.Height > 0 Then bmpIcon.SetResolution(originalDpi.Width, originalDpi.Height)
 
                     Dim g As Graphics = Graphics.FromImage(bmpIcon)
                     g.InterpolationMode = InterpolationMode.High
