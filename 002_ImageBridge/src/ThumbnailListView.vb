@@ -701,8 +701,8 @@ ByVal e As System.Windows.Forms.DragEventArgs) Handles lvExpl.DragDrop
         miCopy.Visible = miOpen.Visible
         miDelete.Visible = miOpen.Visible
         miSep1.Visible = miOpen.Visible
-        Dim clipObj As IDataObject = Clipboard.GetDataObject()
-        miPaste.Visible = clipObj.GetDataPresent(DataFormats.FileDrop)
+        ' An empty clipboard has no data object under Mono.
+        miPaste.Visible = Clipboard.ContainsFileDropList()
         miSep.Visible = (miPaste.Visible OrElse miOpen.Visible)
 
         ' The owner lookup is offered only for a single item that MarkRow coloured as used.
