@@ -74,6 +74,9 @@ Partial Friend Class frmEditImage
         ' set image
         Me.imgOriginal = img
 
+        ' The boxes' 5000 limit bounds resizing; they still take a larger original's size.
+        Me.nudWidth.Maximum = Math.Max(Me.nudWidth.Maximum, CDec(img.Width))
+        Me.nudHeight.Maximum = Math.Max(Me.nudHeight.Maximum, CDec(img.Height))
         Me.nudWidth.Value = CDec(img.Width)
         Me.nudHeight.Value = CDec(img.Height)
         ' Height divided by width, e.g. an 800x600 image gives 0.75. The resize handler uses this

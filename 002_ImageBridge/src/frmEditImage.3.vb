@@ -320,10 +320,10 @@ Partial Class frmEditImage
                     ' If no directory is specified, default to Options -> Path
                     If String.IsNullOrEmpty(dir) Then dir = frmOptions.GetSourcePath()
 
-                    ' The original is overwritten only when the overwrite choice is visible and
-                    ' one of its options is checked. Otherwise the first free numbered name in dir
-                    ' is used.
-                    If rbSaveOverwrite.Visible AndAlso (rbSaveOverwrite.Checked = True OrElse rbSaveOverwriteAlways.Checked = True) Then
+                    ' The original is overwritten only for a local-folder image (the only source
+                    ' offered the overwrite choice) with one of its options checked. Otherwise the
+                    ' first free numbered name in dir is used.
+                    If Me.source = ImageZoomSource.LocalFolder AndAlso (rbSaveOverwrite.Checked = True OrElse rbSaveOverwriteAlways.Checked = True) Then
                         oldPath = Me.urlOriginal
                     Else
                         ' Any trailing parenthesised suffix is stripped, not only numbers, so

@@ -1,11 +1,11 @@
-// Stands in for Telerik.WinControls (RadItem, RootRadElement, RadAutoSizeMode, TickStyles): declarations pending issue 10.
+// Stands in for Telerik.WinControls (RadItem, RootRadElement, RadAutoSizeMode, TickStyles): the item base, root element and enums the designers set.
 namespace Telerik.WinControls
 {
     /// <summary>An item of a Telerik control's item collection (RadTabStrip.Items holds TabItems).</summary>
     public class RadItem
     {
         public string Name { get; set; }
-        public string Text { get; set; }
+        public virtual string Text { get; set; }
     }
 
     public enum RadAutoSizeMode { Auto, FitToAvailableSize, WrapAroundChildren }
