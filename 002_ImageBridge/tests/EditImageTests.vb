@@ -10,13 +10,20 @@ Imports Xunit
 ''' </summary>
 Public Class EditImageTests
 
-    ''' <summary>A grey 200 x 100 picture said to come from a local folder.</summary>
-    Private Shared Function Open(Optional crop As Boolean = False, Optional mark As Boolean = False) As frmEditImage
+    ''' <summary>
+    ''' A 200 x 100 picture of random pixels, said to be dir/pic.png of a local folder; the stored
+    ''' watermark is the text "MARK" at the bottom right.
+    ''' </summary>
+    Private Shared Function Open(dir As String, Optional crop As Boolean = False) As frmEditImage
+        frmOptions.SetWatermakingPrefs(False, "", "MARK", "0;0;BR;@", 100, 100, True, Color.White.ToArgb(), New Font(FontFamily.GenericSansSerif, 20), Color.Black.ToArgb(), 90, Size.Empty, False)
         Dim img As New Bitmap(200, 100)
-        Using g = Graphics.FromImage(img)
-            g.Clear(Color.Gray)
-        End Using
-        Return New frmEditImage(img, "/tmp/pic.png", ImageZoomSource.LocalFolder, -1, "", crop, mark)
+        Dim random As New Random(1)
+        For x = 0 To 199
+            For y = 0 To 99
+                img.SetPixel(x, y, Color.FromArgb(random.Next(256), random.Next(256), random.Next(256)))
+            Next
+        Next
+        Return New frmEditImage(img, Path.Combine(dir, "pic.png"), ImageZoomSource.LocalFolder, -1, "", crop, False)
     End Function
 
     ''' <summary>Calls a control's protected On... method, so its event reaches the form.</summary>
@@ -26,8 +33,7 @@ Public Class EditImageTests
 
     <Fact>
     Public Sub ResizeAndRotateChangeTheSize()
-        Using form = Open()
-            Assert.Equal(New Size(200, 100), form.pbImage.Image.Size)
+        Using form = Open(Path.GetTempPath())
             form.cmbResizeImage.SelectedIndex = 1
             Assert.Equal(New Size(100, 50), form.pbImage.Image.Size)
             form.cmbResizeImage.SelectedIndex = 4
@@ -40,20 +46,42 @@ Public Class EditImageTests
 
     <Fact>
     Public Sub TextWatermarkChangesThePixelsWhereItIsPlaced()
-        Using form = Open(mark:=True)
-            form.rbMarkText.Checked = True
-            form.tbMarkText.Text = "MARK"
-            form.cmbPosition.SelectedIndex = 0
-            Dim img = DirectCast(form.pbImage.Image, Bitmap)
-            Dim changed = 0
-            For x = 0 To 40
-                For y = 0 To 20
-                    If img.GetPixel(x, y).ToArgb() <> Color.Gray.ToArgb() Then changed += 1
-                Next
-            Next
-            Assert.True(changed > 20, changed & " pixels changed")
-            Assert.Equal(Color.Gray.ToArgb(), img.GetPixel(199, 99).ToArgb())
+        Using form = Open(Path.GetTempPath())
+            Dim before = New Bitmap(form.pbImage.Image)
+            form.cbMark.Checked = True
+            Dim after = DirectCast(form.pbImage.Image, Bitmap)
+            Dim changed = Function(x As Integer, y As Integer) before.GetPixel(x, y) <> after.GetPixel(x, y)
+            ' The bottom right corner (mark text is wider than 20 px and taller than 10) changes, the top left does not.
+            Assert.Contains(True, From x In Enumerable.Range(180, 20) From y In Enumerable.Range(90, 10) Select changed(x, y))
+            Assert.DoesNotContain(True, From x In Enumerable.Range(0, 100) From y In Enumerable.Range(0, 50) Select changed(x, y))
         End Using
+    End Sub
+
+    ''' <summary>
+    ''' Two saves of a cropped local-folder image as JPG, at qualities 90 and 10: new files in the
+    ''' folder the main form shows, the crop's size, the lower quality smaller.
+    ''' </summary>
+    <Fact>
+    Public Sub SaveWritesTheCroppedImageToItsFolder()
+        Dim dir = Path.Combine(Path.GetTempPath(), "editimage-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(dir)
+        If frmRoot.Instance Is Nothing Then frmRoot.Instance = New frmRoot()
+        frmRoot.Instance.lvExpl.lvExpl.Tag = dir
+        For Each quality In {90, 10}
+            Using form = Open(dir, crop:=True)
+                Raise(form.pbImage, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 20, 10, 0))
+                Raise(form.pbImage, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 1, 140, 70, 0))
+                Raise(form.pbImage, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 140, 70, 0))
+                form.cmbChangeFormat.SelectedIndex = 0
+                form.rbSaveNew.Checked = True
+                form.trbQuality.Value = quality
+                Raise(form.btnSave, "OnClick", EventArgs.Empty)
+            End Using
+        Next
+        Using img = Image.FromFile(Path.Combine(dir, "pic.jpg"))
+            Assert.Equal(New Size(120, 60), img.Size)
+        End Using
+        Assert.True(New FileInfo(Path.Combine(dir, "pic (1).jpg")).Length < New FileInfo(Path.Combine(dir, "pic.jpg")).Length)
     End Sub
 
 End Class
