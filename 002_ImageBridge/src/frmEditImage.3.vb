@@ -204,8 +204,8 @@ Partial Class frmEditImage
                     Using img As Bitmap = DirectCast(Me.pbImage.Image.Clone(), Bitmap)
 
                         ' The original's DPI is copied onto the resized bitmap so the saved file
-                        ' keeps it.
-                        img.SetResolution(Me.imgOriginal.HorizontalResolution, Me.imgOriginal.VerticalResolution)
+                        ' keeps it. Mono reads 0 from a file that states none, and refuses 0.
+                        If Me.imgOriginal.HorizontalResolution > 0 AndAlso Me.imgOriginal.VerticalResolution > 0 Then img.SetResolution(Me.imgOriginal.HorizontalResolution, Me.imgOriginal.VerticalResolution)
 
                         If (imgChangeFormat.ToUpperInvariant() = "JPG") Then
 
@@ -354,7 +354,7 @@ Partial Class frmEditImage
 
                     Using img As Bitmap = DirectCast(Me.pbImage.Image.Clone(), Bitmap)
 
-                        img.SetResolution(Me.imgOriginal.HorizontalResolution, Me.imgOriginal.VerticalResolution)
+                        If Me.imgOriginal.HorizontalResolution > 0 AndAlso Me.imgOriginal.VerticalResolution > 0 Then img.SetResolution(Me.imgOriginal.HorizontalResolution, Me.imgOriginal.VerticalResolution)
 
                         If (imgChangeFormat.ToUpperInvariant() = "JPG") Then
 
