@@ -84,4 +84,33 @@ Public Class EditImageTests
         Assert.True(New FileInfo(Path.Combine(dir, "pic (1).jpg")).Length < New FileInfo(Path.Combine(dir, "pic.jpg")).Length)
     End Sub
 
+    ''' <summary>
+    ''' Save of a product image at half size writes it back to its back end: the web service's file
+    ''' (PEN-100's image 12), or a new Magento gallery image in place of the old one (product 3's).
+    ''' </summary>
+    <Fact>
+    Public Sub SaveWritesAProductImageBackToItsBackEnd()
+        Dim url = StubServer.Instance.Url, data = StubServer.Instance.DataDir
+        If frmRoot.Instance Is Nothing Then frmRoot.Instance = New frmRoot()
+        For Each isMagento In {False, True}
+            Dim settings As New Dictionary(Of String, Object) From {{"UseWeb", Not isMagento}, {"UseMagento", isMagento}, {"WebImageRoot", url & "/images"},
+                {"WebServiceURL", url & If(isMagento, "/magento/api/xmlrpc", "/SCService.asmx")}, {"TeamName", "demo"}, {"BRSUsername", "shop"}, {"BRSPassword", "shop"}}
+            For Each setting In settings
+                frmOptions.SetValue(setting.Key, setting.Value)
+            Next
+            Dim file = Path.Combine(data, If(isMagento, "magento/media/g/r/green-tee.jpg", "product-images/PEN-100/pen-blue.jpg"))
+            Dim img As New Bitmap(file)
+            Dim size = img.Size
+            Using form As New frmEditImage(New Bitmap(img), url & If(isMagento, "/magento/media/catalog/product/g/r/green-tee.jpg", "/images/PEN-100/pen-blue.jpg"), ImageZoomSource.BRS, 12, If(isMagento, "3", "PEN-100"), False, False)
+                img.Dispose()
+                form.cmbResizeImage.SelectedIndex = 1
+                Raise(form.btnSave, "OnClick", EventArgs.Empty)
+            End Using
+            If isMagento Then file = Path.Combine(data, "magento/media" & ShipBridge.Magento.ProductImage.List(Magento.Url, Magento.Session, New Object() {"3"}).Single(Function(i) i.label = "Front").file)
+            Using saved = Image.FromFile(file)
+                Assert.Equal(New Size(size.Width \ 2, size.Height \ 2), saved.Size)
+            End Using
+        Next
+    End Sub
+
 End Class
