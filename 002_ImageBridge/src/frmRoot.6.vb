@@ -177,7 +177,7 @@ Partial Public Class frmRoot
             If Not String.IsNullOrEmpty(imgPath) AndAlso Not String.IsNullOrEmpty(url) Then
                 If Not Directory.Exists(imgPath) Then Directory.CreateDirectory(imgPath)
 
-                Dim fameOnly As String = url
+                Dim fameOnly As String = Path.GetFileName(url)
                 Dim isFile As Boolean = False
                 Try
                     If url.Length <> 0 AndAlso Path.IsPathRooted(frmOptions.GetWebImageRoot) Then
@@ -771,13 +771,13 @@ Partial Public Class frmRoot
         End If
     End Sub
 
-    Private Sub cbSort_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub cbSort_CheckedChanged(sender As Object, e As EventArgs) Handles cbSort.CheckedChanged
         ' Resorts on both check and uncheck.
         Me.cmbSort.Enabled = Me.cbSort.Checked
         Me.ResortLocalImageSource()
     End Sub
 
-    Private Sub cmbSort_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cmbSort_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbSort.SelectedIndexChanged
         ' Entries starting with "-" are separators, and no selection means index -1. Both move on
         ' to the next index, which raises this event again.
         If Me.cmbSort.SelectedItem Is Nothing OrElse CStr(Me.cmbSort.SelectedItem).StartsWith("-") Then
