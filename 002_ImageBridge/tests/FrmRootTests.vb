@@ -60,7 +60,7 @@ Public Class FrmRootTests
         End Using
     End Sub
 
-    <Fact(Skip:="until issue 9's product image slots are on main (passes merged with h9)")>
+    <Fact>
     Public Sub SelectingAProductFillsItsSlots()
         Using frm = ShowRoot()
             frm.tbSKU.Text = "MUG"
