@@ -20,6 +20,9 @@ Namespace My
 
             ' ShowForm leaves the splash hidden until its kick-in time has passed, so a quick start never
             ' shows it; its timers tick while its thread pumps messages.
+            ' Under Mono the first window made in the program marks the thread that background work
+            ' reports back to, so it must be made on this (the main form's) thread, not the splash's.
+            Dim mainThreadWindow As Global.System.IntPtr = New Global.System.Windows.Forms.Control().Handle
             Dim splash As Global.ImageBridge.frmSplashScreen = Nothing
             Dim loaded As Boolean = False
             Dim created As New Global.System.Threading.ManualResetEvent(False)
