@@ -98,10 +98,28 @@ Partial Public Class frmRoot
     End Sub
 
     ''' <summary>
-    ''' Creates the remote-support client when UseRTC holds, hands its events on and connects.
+    ''' Creates the remote-support client when UseRTC holds, hands its events on and connects. The client
+    ''' is made here, on the UI thread, whose context it keeps for its menu item and list; it connects on
+    ''' a worker thread. Pushed settings are applied without asking (ImageBridge gives no current values).
     ''' </summary>
     Private Sub ConnectToRTC()
-        ' TODO(issue 13): until then the program starts without remote support.
+        If Not UseRTC() Then Return
+
+        Dim client = RTCClient
+        AddHandler client.LogMessage, Function(message As String)
+                                          Log.ToMain(message)
+                                          Return Threading.Tasks.Task.CompletedTask
+                                      End Function
+        AddHandler client.FilesRequested, Function(filters As EvnoLia.RealTimeSupport.Rest.ResponseModels.CollectableFilesFilters)
+                                              Dim request = CreateCollectRequest(filters)
+                                              Dim content = CollectFiles(request)
+                                              Return client.SendRequestedFilesAsync(filters.CorrelationId, IO.Path.GetFileName(request.FileName), content)
+                                          End Function
+        AddHandler client.ApplySettings, Function(settings As EvnoLia.RealTimeSupport.Client.WinForms.ApplySettingsEventArgs)
+                                             ApplySettings(settings)
+                                             Return Threading.Tasks.Task.CompletedTask
+                                         End Function
+        Threading.Tasks.Task.Run(Function() client.ConnectAsync())
     End Sub
 
     ''' <summary>

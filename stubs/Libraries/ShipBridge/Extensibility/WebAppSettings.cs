@@ -1,14 +1,16 @@
-// Stands in for the maker's ShipBridge.Extensibility.WebAppSettings: declaration pending issue 13.
+// Stands in for the maker's ShipBridge.Extensibility.WebAppSettings: a setting is the environment variable of its name (e.g. EnableRTS=true).
 using System;
+using System.ComponentModel;
 
 namespace ShipBridge.Extensibility
 {
     public static class WebAppSettings
     {
-        /// <summary>The setting's value as T.</summary>
+        /// <summary>The environment variable named name, converted to T (invariant culture); unset or empty, T's default.</summary>
         public static T Get<T>(string name)
         {
-            throw new NotImplementedException(); // TODO(issue 13)
+            var value = Environment.GetEnvironmentVariable(name);
+            return string.IsNullOrEmpty(value) ? default(T) : (T)TypeDescriptor.GetConverter(typeof(T)).ConvertFromInvariantString(value);
         }
     }
 }
