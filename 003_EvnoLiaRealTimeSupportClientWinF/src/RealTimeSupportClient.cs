@@ -280,7 +280,7 @@ namespace EvnoLia.RealTimeSupport.Client.WinForms
                 // attempted on a connection that is not idle.
                 if (connection.State != HubConnectionState.Connected)
                 {
-                    await LogStatusAsync(string.Format(_TEXT_CONNECTING_TO, _URL));
+                    await LogStatusAsync(string.Format(_TEXT_CONNECTING_TO, Environment.GetEnvironmentVariable("RTS_HUB_URL") ?? _URL));
                     // The retry policy reports each failure and its next delay through
                     // LogConnectionErrorAsync.
                     await _retryPolicy.UsePolicy(() => connection.StartAsync(), LogConnectionErrorAsync);
