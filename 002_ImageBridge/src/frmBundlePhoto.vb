@@ -124,6 +124,9 @@ Public Class frmBundlePhoto
     Private imgFilename As String
 
     Private Sub frmBundlePhoto_Load(sender As Object, e As EventArgs) Handles Me.Load
+        ' Mono shrinks the auto-sized button bar to nothing, as its buttons are anchored to its
+        ' bottom; it keeps the designer's height.
+        pnlEdit.MinimumSize = New Size(0, 34)
 
         Dim quality As Integer = 100
         Dim renameTarget As Boolean = True
@@ -161,6 +164,16 @@ Public Class frmBundlePhoto
         rseQuality.Value = trbQuality.Value
         lockSlider = False
         ShowImage()
+    End Sub
+
+    ''' <summary>
+    ''' The spin editor moves the slider, whose handler redraws.
+    ''' </summary>
+    Private Sub rseQuality_ValueChanged(sender As Object, e As EventArgs) Handles rseQuality.ValueChanged
+        If lockSlider = True Then
+            Exit Sub
+        End If
+        trbQuality.Value = CInt(rseQuality.Value)
     End Sub
 
     Private Sub cmbChangeFormat_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbChangeFormat.SelectedIndexChanged
