@@ -705,8 +705,9 @@ ByVal e As System.Windows.Forms.DragEventArgs) Handles lvExpl.DragDrop
         miPaste.Visible = Clipboard.ContainsFileDropList()
         miSep.Visible = (miPaste.Visible OrElse miOpen.Visible)
 
-        ' The owner lookup is offered only for a single item that MarkRow coloured as used.
-        miImgOwner.Visible = miOpen.Visible AndAlso (lvExpl.SelectedItems.Count = 1) AndAlso (lvExpl.SelectedItems(0).BackColor = Color.Tomato) AndAlso frmOptions.GetUseMagento
+        ' The owner lookup is offered only for a single item that MarkRow coloured as used, and
+        ' not with Magento, where it looks nothing up.
+        miImgOwner.Visible = miOpen.Visible AndAlso (lvExpl.SelectedItems.Count = 1) AndAlso (lvExpl.SelectedItems(0).BackColor = Color.Tomato) AndAlso Not frmOptions.GetUseMagento
         miSep3.Visible = miImgOwner.Visible
 
     End Sub
