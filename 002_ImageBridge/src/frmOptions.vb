@@ -36,7 +36,12 @@ Public Class frmOptions
         Return value = "1" OrElse String.Equals(value, Boolean.TrueString, StringComparison.OrdinalIgnoreCase)
     End Function
 
+    ''' <summary>
+    ''' The web service is the back end until another is chosen: SQL Server needs a connection
+    ''' string first, and without one each listed image's check would end the program.
+    ''' </summary>
     Public Shared Function GetUseWeb() As Boolean
+        If RegistryManager.GetValue("UseWeb") Is Nothing Then Return Not GetUseMagento()
         Return GetBoolean("UseWeb")
     End Function
 

@@ -51,7 +51,10 @@ Public Class SettingsTests
 
     <Fact>
     Public Sub OptionsRoundTripThroughTheRegistryWithTheirDefaults()
-        Forget("UseWeb", "FTPEnabled", "SourcePath", "WebServiceURL", "FTPPassive", "GalleryImageSizeReq")
+        Forget("UseWeb", "UseMagento", "FTPEnabled", "SourcePath", "WebServiceURL", "FTPPassive", "GalleryImageSizeReq")
+        ' Neither back end chosen: the web service, not SQL Server (nor both once Magento is chosen).
+        Assert.True(frmOptions.GetUseWeb())
+        frmOptions.SetValue("UseMagento", True)
         Assert.False(frmOptions.GetUseWeb())
         Assert.False(frmOptions.GetFTPEnabled())
         Assert.True(Directory.Exists(frmOptions.GetSourcePath()))
