@@ -62,6 +62,15 @@ Public Module BRSHelper
         Return If(separator.Success, entry.Substring(separator.Index + 1), entry)
     End Function
 
+    ''' <summary>
+    ''' The thumbnail's address of a search result: the part of the entry before ExtractUrl's
+    ''' address (a Flickr entry is its own thumbnail).
+    ''' </summary>
+    Public Function ExtractThumbnailUrl(ByVal entry As String, ByVal type As ThumbnailListView.SearchEngineType) As String
+        Dim url As String = ExtractUrl(entry, type)
+        Return If(url.Length < entry.Length, entry.Substring(0, entry.Length - url.Length - 1), entry)
+    End Function
+
     Public ReadOnly Property SupportsKits() As Boolean
         Get
             Return HasUserInfo AndAlso UserInfo.SupportsKits

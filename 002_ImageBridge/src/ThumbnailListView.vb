@@ -1574,7 +1574,7 @@ theEnd:
                                 Catch
                                 End Try
                                 ' Entries are stored as "thumbnailUrl:fullUrl" and split again by
-                                ' BRSHelper.ExtractUrl together with the search type. When tbUrl
+                                ' BRSHelper.ExtractThumbnailUrl and ExtractUrl together with the search type. When tbUrl
                                 ' cannot be read, the full url is used for both parts.
                                 val = val & ":" & result.url
                                 images.Add(val)
@@ -1817,7 +1817,7 @@ theEnd:
                     ' The item is added to the list only after its thumbnail icon has been fetched
                     ' on its own thread. The list order therefore follows download completion
                     ' rather than search rank.
-                    StartGetThumbnailWebThread(lvi, strFile)
+                    StartGetThumbnailWebThread(lvi, BRSHelper.ExtractThumbnailUrl(strFile, type))
 
                     lvi.Tag = BRSHelper.ExtractUrl(strFile, type)
                 Catch

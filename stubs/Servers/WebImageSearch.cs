@@ -15,8 +15,7 @@ public static class WebImageSearch
 
     /// <summary>
     /// Maps the three searches (q = keywords, every word a part of the file name) and the images:
-    /// /web-images/NAME (full size) and /web-images/th?id=NAME (from web-images/thumbs; other parameters are
-    /// ignored, since ImageBridge fetches a whole "thumb:full" entry as its thumbnail).
+    /// /web-images/NAME (full size) and /web-images/th?id=NAME (from web-images/thumbs).
     /// </summary>
     public static void MapWebImageSearch(this WebApplication app, string dataDir)
     {
@@ -27,7 +26,7 @@ public static class WebImageSearch
             Results.Json(new
             {
                 results = Search(folder, q).Skip(start ?? 0).Take(num ?? 10)
-                    .Select(name => new { url = FullUrl(request, name), tbUrl = ThumbUrl(request, name) + "&pid=1" }),
+                    .Select(name => new { url = FullUrl(request, name), tbUrl = ThumbUrl(request, name) }),
             }));
 
         // Flickr: one thumbnail <img> a line inside the ResultsThumbs div, then the total in the Results div.
@@ -46,7 +45,7 @@ public static class WebImageSearch
         {
             var items = Search(folder, q).Skip(Math.Max(first ?? 1, 1) - 1).Take(count ?? 35).Select(name =>
             {
-                var m = $"{{ms:\"images\",turl:\"{ThumbUrl(request, name)}&pid=1\",imgurl:\"{FullUrl(request, name)}\",t:\"{Title(name)}\"}}";
+                var m = $"{{ms:\"images\",turl:\"{ThumbUrl(request, name)}\",imgurl:\"{FullUrl(request, name)}\",t:\"{Title(name)}\"}}";
                 return $"<div class=\"imgpt\"><a class=\"iusc\" m=\"{WebUtility.HtmlEncode(m)}\" href=\"{FullUrl(request, name)}\">"
                     + $"<img class=\"mimg\" src=\"{WebUtility.HtmlEncode(ThumbUrl(request, name))}\" alt=\"{Title(name)}\" /></a></div>\n";
             });
@@ -72,8 +71,10 @@ public static class WebImageSearch
 
     private static IResult Image(string folder, string name)
     {
-        var path = Path.Combine(folder, Path.GetFileName(name ?? ""));
-        return File.Exists(path) && Types.TryGetContentType(path, out var type) ? Results.File(path, type) : Results.NotFound();
+        // Only a plain file name of the folder names an image (nothing before or after it).
+        var path = Path.Combine(folder, name ?? "");
+        return name == Path.GetFileName(name) && File.Exists(path) && Types.TryGetContentType(path, out var type)
+            ? Results.File(path, type) : Results.NotFound();
     }
 
     private static string Origin(HttpRequest request) => $"{request.Scheme}://{request.Host}";
