@@ -1659,6 +1659,8 @@ theEnd:
                             ' FlickrEndItem.
                             If cachedata.Count.ToString = ResultEnd.Match(str, intPosBegin).Groups(1).Value Then
                                 moreimages = False
+                                ' All results fit up to this page: it is the last (Next would ask past them).
+                                noMoreImages = cachedata.Count <= startFrom + imagesPage
                             End If
                         End If
                     End If
