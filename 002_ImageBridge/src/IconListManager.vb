@@ -496,6 +496,15 @@ ReCheck:
     End Function
 
     ''' <summary>
+    ''' Forgets the tiles kept for a file whose content changed under the same path, so the next
+    ''' AddFileIcon draws it anew.
+    ''' </summary>
+    Public Shared Sub RemoveFileIcon(filePath As String)
+        _extensionList.Remove(filePath.ToUpper())
+        _extensionList.Remove(filePath.ToUpper() & "_USED")
+    End Sub
+
+    ''' <summary>
     ''' Cached placeholder tiles go too and are redrawn on next use. The original-size and DPI
     ''' tables are not cleared.
     ''' </summary>

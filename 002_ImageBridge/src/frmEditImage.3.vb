@@ -309,6 +309,9 @@ Partial Class frmEditImage
                     ' name.
                     If frmOptions.GetUseWeb() Then imgFilename = frmRoot.GetUrl(strPath, productId) Else imgFilename = frmRoot.GetFileName(strPath, productId)
                     Me.Visible = False
+                    ' The saved image may keep its address: its slot's tile and the zoom are read anew.
+                    IconListManager.RemoveFileIcon(imgFilename)
+                    frmRoot.Instance.strImageZoomUri = Nothing
                     frmRoot.Instance.ShowImageZoom(imgFilename, ImageZoomSource.BRS, imageId, False, SCOrdersWebService.FileType.Image)
 
                 Case ImageZoomSource.Ftp, ImageZoomSource.LocalFolder, ImageZoomSource.Web
@@ -371,7 +374,10 @@ Partial Class frmEditImage
                     End Using
 
 
-                    ' The saved file is shown as a local file whatever the source was.
+                    ' The saved file is shown as a local file whatever the source was; an overwritten
+                    ' one keeps its path, so its tile and the zoom are read anew.
+                    IconListManager.RemoveFileIcon(oldPath)
+                    frmRoot.Instance.strImageZoomUri = Nothing
                     frmRoot.Instance.ShowImageZoom(oldPath, ImageZoomSource.LocalFolder, -1, False, SCOrdersWebService.FileType.Image)
 
             End Select

@@ -101,7 +101,10 @@ Public Class EditImageTests
             Dim file = Path.Combine(data, If(isMagento, "magento/media/g/r/green-tee.jpg", "product-images/PEN-100/pen-blue.jpg"))
             Dim img As New Bitmap(file)
             Dim size = img.Size
-            Using form As New frmEditImage(New Bitmap(img), url & If(isMagento, "/magento/media/catalog/product/g/r/green-tee.jpg", "/images/PEN-100/pen-blue.jpg"), ImageZoomSource.BRS, 12, If(isMagento, "3", "PEN-100"), False, False)
+            ' The web service product's slot draws its tile (kept by address) as ProductImage.LoadImage does.
+            Dim address = url & "/images/PEN-100/pen-blue.jpg"
+            If Not isMagento Then IconListManager.GetFileIcon(address, False, Nothing, Nothing, True, "pen-blue.jpg", "PEN-100")
+            Using form As New frmEditImage(New Bitmap(img), If(isMagento, url & "/magento/media/catalog/product/g/r/green-tee.jpg", address), ImageZoomSource.BRS, 12, If(isMagento, "3", "PEN-100"), False, False)
                 img.Dispose()
                 form.cmbResizeImage.SelectedIndex = 1
                 Raise(form.btnSave, "OnClick", EventArgs.Empty)
@@ -110,6 +113,10 @@ Public Class EditImageTests
             Using saved = Image.FromFile(file)
                 Assert.Equal(New Size(size.Width \ 2, size.Height \ 2), saved.Size)
             End Using
+            If isMagento Then Continue For
+            ' The saved image keeps its address; the slot shows it, not the tile drawn before.
+            IconListManager.GetFileIcon(address, False, Nothing, Nothing, True, "pen-blue.jpg", "PEN-100")
+            Assert.Equal(New Size(size.Width \ 2, size.Height \ 2), IconListManager.GetOriginalImageDimensions(address))
         Next
     End Sub
 
