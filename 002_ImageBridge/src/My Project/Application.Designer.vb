@@ -23,6 +23,9 @@ Namespace My
             ' Under Mono the first window made in the program marks the thread that background work
             ' reports back to, so it must be made on this (the main form's) thread, not the splash's.
             Dim mainThreadWindow As Global.System.IntPtr = New Global.System.Windows.Forms.Control().Handle
+            ' The web service's first sign-in may ask for a second factor: its dialog shows here, on this
+            ' thread, before the splash's thread starts, as a dialog shown while that one runs hangs under Mono.
+            Dim signedIn As Boolean = Global.ImageBridge.frmOptions.GetUseWeb() AndAlso Global.ImageBridge.BRSHelper.HasUserInfo
             Dim splash As Global.ImageBridge.frmSplashScreen = Nothing
             Dim loaded As Boolean = False
             Dim created As New Global.System.Threading.ManualResetEvent(False)
