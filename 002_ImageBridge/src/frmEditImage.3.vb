@@ -278,6 +278,8 @@ Partial Class frmEditImage
                         ' Create the new product image
                         Dim label As String = ShipBridge.Magento.ProductImage.Create(Magento.Url, sessionId, productId,
                                                                                      image)
+                        ' The new image's address, as its slot shows it (the temporary copy could not be edited again).
+                        strPath = ShipBridge.Magento.ProductImage.Info(Magento.Url, sessionId, productId, label).url
 
                     Else
                         ' Copy image to all pictures - magento copy
@@ -305,9 +307,9 @@ Partial Class frmEditImage
 
                     End If
 
-                    ' The web service is shown by URL; the other targets are shown by local file
+                    ' The web service and Magento are shown by URL; SQL Server by local file
                     ' name.
-                    If frmOptions.GetUseWeb() Then imgFilename = frmRoot.GetUrl(strPath, productId) Else imgFilename = frmRoot.GetFileName(strPath, productId)
+                    If frmOptions.GetUseWeb() OrElse frmOptions.GetUseMagento() Then imgFilename = frmRoot.GetUrl(strPath, productId) Else imgFilename = frmRoot.GetFileName(strPath, productId)
                     Me.Visible = False
                     ' The saved image may keep its address: its slot's tile and the zoom are read anew.
                     IconListManager.RemoveFileIcon(imgFilename)

@@ -77,6 +77,10 @@ Public Class EditImageTests
                 form.trbQuality.Value = quality
                 Raise(form.btnSave, "OnClick", EventArgs.Empty)
             End Using
+            Dim zoomed = frmRoot.Instance.strImageZoomUri, deadline = Date.Now.AddSeconds(10)
+            Do While frmRoot.Instance.imgImageZoom Is Nothing AndAlso Date.Now < deadline ' the zoom loads it
+                Application.DoEvents()
+            Loop
         Next
         Using img = Image.FromFile(Path.Combine(dir, "pic.jpg"))
             Assert.Equal(New Size(120, 60), img.Size)
@@ -109,7 +113,15 @@ Public Class EditImageTests
                 form.cmbResizeImage.SelectedIndex = 1
                 Raise(form.btnSave, "OnClick", EventArgs.Empty)
             End Using
-            If isMagento Then file = Path.Combine(data, "magento/media" & ShipBridge.Magento.ProductImage.List(Magento.Url, Magento.Session, New Object() {"3"}).Single(Function(i) i.label = "Front").file)
+            Dim zoomed = frmRoot.Instance.strImageZoomUri, deadline = Date.Now.AddSeconds(10)
+            Do While frmRoot.Instance.imgImageZoom Is Nothing AndAlso Date.Now < deadline ' the zoom loads it
+                Application.DoEvents()
+            Loop
+            If isMagento Then
+                Dim front = ShipBridge.Magento.ProductImage.List(Magento.Url, Magento.Session, New Object() {"3"}).Single(Function(i) i.label = "Front")
+                file = Path.Combine(data, "magento/media" & front.file)
+                Assert.Equal(front.url, zoomed) ' the zoom shows the new image, to be edited again
+            End If
             Using saved = Image.FromFile(file)
                 Assert.Equal(New Size(size.Width \ 2, size.Height \ 2), saved.Size)
             End Using
