@@ -705,8 +705,9 @@ ByVal e As System.Windows.Forms.DragEventArgs) Handles lvExpl.DragDrop
         miPaste.Visible = Clipboard.ContainsFileDropList()
         miSep.Visible = (miPaste.Visible OrElse miOpen.Visible)
 
-        ' The owner lookup is offered only for a single item that MarkRow coloured as used.
-        miImgOwner.Visible = miOpen.Visible AndAlso (lvExpl.SelectedItems.Count = 1) AndAlso (lvExpl.SelectedItems(0).BackColor = Color.Tomato) AndAlso frmOptions.GetUseMagento
+        ' The owner lookup is offered only for a single item that MarkRow coloured as used, and
+        ' not with Magento, where it looks nothing up.
+        miImgOwner.Visible = miOpen.Visible AndAlso (lvExpl.SelectedItems.Count = 1) AndAlso (lvExpl.SelectedItems(0).BackColor = Color.Tomato) AndAlso Not frmOptions.GetUseMagento
         miSep3.Visible = miImgOwner.Visible
 
     End Sub
@@ -1573,7 +1574,7 @@ theEnd:
                                 Catch
                                 End Try
                                 ' Entries are stored as "thumbnailUrl:fullUrl" and split again by
-                                ' BRSHelper.ExtractUrl together with the search type. When tbUrl
+                                ' BRSHelper.ExtractThumbnailUrl and ExtractUrl together with the search type. When tbUrl
                                 ' cannot be read, the full url is used for both parts.
                                 val = val & ":" & result.url
                                 images.Add(val)
@@ -1658,6 +1659,8 @@ theEnd:
                             ' FlickrEndItem.
                             If cachedata.Count.ToString = ResultEnd.Match(str, intPosBegin).Groups(1).Value Then
                                 moreimages = False
+                                ' All results fit up to this page: it is the last (Next would ask past them).
+                                noMoreImages = cachedata.Count <= startFrom + imagesPage
                             End If
                         End If
                     End If
@@ -1816,7 +1819,7 @@ theEnd:
                     ' The item is added to the list only after its thumbnail icon has been fetched
                     ' on its own thread. The list order therefore follows download completion
                     ' rather than search rank.
-                    StartGetThumbnailWebThread(lvi, strFile)
+                    StartGetThumbnailWebThread(lvi, BRSHelper.ExtractThumbnailUrl(strFile, type))
 
                     lvi.Tag = BRSHelper.ExtractUrl(strFile, type)
                 Catch

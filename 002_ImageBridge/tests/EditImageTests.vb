@@ -77,6 +77,10 @@ Public Class EditImageTests
                 form.trbQuality.Value = quality
                 Raise(form.btnSave, "OnClick", EventArgs.Empty)
             End Using
+            Dim zoomed = frmRoot.Instance.strImageZoomUri, deadline = Date.Now.AddSeconds(10)
+            Do While frmRoot.Instance.imgImageZoom Is Nothing AndAlso Date.Now < deadline ' the zoom loads it
+                Application.DoEvents()
+            Loop
         Next
         Using img = Image.FromFile(Path.Combine(dir, "pic.jpg"))
             Assert.Equal(New Size(120, 60), img.Size)
@@ -101,15 +105,30 @@ Public Class EditImageTests
             Dim file = Path.Combine(data, If(isMagento, "magento/media/g/r/green-tee.jpg", "product-images/PEN-100/pen-blue.jpg"))
             Dim img As New Bitmap(file)
             Dim size = img.Size
-            Using form As New frmEditImage(New Bitmap(img), url & If(isMagento, "/magento/media/catalog/product/g/r/green-tee.jpg", "/images/PEN-100/pen-blue.jpg"), ImageZoomSource.BRS, 12, If(isMagento, "3", "PEN-100"), False, False)
+            ' The web service product's slot draws its tile (kept by address) as ProductImage.LoadImage does.
+            Dim address = url & "/images/PEN-100/pen-blue.jpg"
+            If Not isMagento Then IconListManager.GetFileIcon(address, False, Nothing, Nothing, True, "pen-blue.jpg", "PEN-100")
+            Using form As New frmEditImage(New Bitmap(img), If(isMagento, url & "/magento/media/catalog/product/g/r/green-tee.jpg", address), ImageZoomSource.BRS, 12, If(isMagento, "3", "PEN-100"), False, False)
                 img.Dispose()
                 form.cmbResizeImage.SelectedIndex = 1
                 Raise(form.btnSave, "OnClick", EventArgs.Empty)
             End Using
-            If isMagento Then file = Path.Combine(data, "magento/media" & ShipBridge.Magento.ProductImage.List(Magento.Url, Magento.Session, New Object() {"3"}).Single(Function(i) i.label = "Front").file)
+            Dim zoomed = frmRoot.Instance.strImageZoomUri, deadline = Date.Now.AddSeconds(10)
+            Do While frmRoot.Instance.imgImageZoom Is Nothing AndAlso Date.Now < deadline ' the zoom loads it
+                Application.DoEvents()
+            Loop
+            If isMagento Then
+                Dim front = ShipBridge.Magento.ProductImage.List(Magento.Url, Magento.Session, New Object() {"3"}).Single(Function(i) i.label = "Front")
+                file = Path.Combine(data, "magento/media" & front.file)
+                Assert.Equal(front.url, zoomed) ' the zoom shows the new image, to be edited again
+            End If
             Using saved = Image.FromFile(file)
                 Assert.Equal(New Size(size.Width \ 2, size.Height \ 2), saved.Size)
             End Using
+            If isMagento Then Continue For
+            ' The saved image keeps its address; the slot shows it, not the tile drawn before.
+            IconListManager.GetFileIcon(address, False, Nothing, Nothing, True, "pen-blue.jpg", "PEN-100")
+            Assert.Equal(New Size(size.Width \ 2, size.Height \ 2), IconListManager.GetOriginalImageDimensions(address))
         Next
     End Sub
 
