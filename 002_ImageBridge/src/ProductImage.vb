@@ -138,17 +138,18 @@ Public Class ProductImage
 #Region " State "
 
     Public Sub ResetState(ByVal row As DataRow, ByVal img As SCOrdersWebService.ProductImage, ByVal isDualRole As Boolean)
-        Clear()
-        If row IsNot Nothing Then
-            Fill(row)
-        ElseIf img IsNot Nothing Then
-            Fill(img)
-        End If
-        IsDualDefaultMain = isDualRole
-        LoadImage()
+        Reset(row, img, isDualRole)
     End Sub
 
     Public Sub ResetStateInfo(ByVal row As DataRow, ByVal img As SCOrdersWebService.ProductImageInfo, ByVal isDualRole As Boolean)
+        Reset(row, img, isDualRole)
+    End Sub
+
+    ''' <summary>
+    ''' Shows the row's image, else the web-service image (ProductImage or ProductImageInfo, which
+    ''' Fill reads alike), else an empty slot.
+    ''' </summary>
+    Private Sub Reset(ByVal row As DataRow, ByVal img As Object, ByVal isDualRole As Boolean)
         Clear()
         If row IsNot Nothing Then
             Fill(row)
