@@ -36,6 +36,18 @@ Public Class RegistryManager
         End SyncLock
     End Function
 
+    ''' <summary>
+    ''' The names of the values stored (none before the first SetValue).
+    ''' </summary>
+    Public Shared Function GetValueNames() As String()
+        SyncLock SyncRoot
+            Using rk As RegistryKey = Registry.CurrentUser.OpenSubKey(KeyPath)
+                If rk Is Nothing Then Return New String() {}
+                Return rk.GetValueNames()
+            End Using
+        End SyncLock
+    End Function
+
     Public Shared Sub SetValue(ByVal key As String, ByVal value As String)
         SyncLock SyncRoot
             Using rk As RegistryKey = Registry.CurrentUser.CreateSubKey(KeyPath)

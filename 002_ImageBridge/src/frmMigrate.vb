@@ -1,5 +1,4 @@
 Imports System.Xml.Linq
-Imports Microsoft.Win32
 
 ''' <summary>
 ''' Imports and exports ImageBridge's settings: every value RegistryManager keeps, to and from an XML
@@ -10,13 +9,9 @@ Public Class frmMigrate
     Private Sub btnExport_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnExport.Click
         If sfdSettings.ShowDialog() <> DialogResult.OK Then Return
         Dim settings As New XElement("Settings")
-        Using rk As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\" & RegistryManager.ProductName)
-            If rk IsNot Nothing Then
-                For Each name As String In rk.GetValueNames()
-                    settings.Add(New XElement("Setting", New XAttribute("Name", name), CStr(rk.GetValue(name))))
-                Next
-            End If
-        End Using
+        For Each name As String In RegistryManager.GetValueNames()
+            settings.Add(New XElement("Setting", New XAttribute("Name", name), RegistryManager.GetValue(name)))
+        Next
         settings.Save(sfdSettings.FileName)
         MessageBox.Show(String.Format("{0} settings exported.", settings.Elements().Count()), Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
