@@ -1,5 +1,3 @@
-Imports Microsoft.Win32
-
 ''' <summary>
 ''' Keeps ImageBridge's values in the current user's registry, under Software\ImageBridge. Calls may
 ''' come from worker threads, so each one takes a lock.
@@ -27,7 +25,7 @@ Public Class RegistryManager
     ''' </summary>
     Public Shared Function GetValue(ByVal key As String) As String
         SyncLock SyncRoot
-            Using rk As RegistryKey = Registry.CurrentUser.OpenSubKey(KeyPath)
+            Using rk As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(KeyPath)
                 If rk Is Nothing Then Return Nothing
                 Dim value As Object = rk.GetValue(key)
                 If value Is Nothing Then Return Nothing
@@ -41,7 +39,7 @@ Public Class RegistryManager
     ''' </summary>
     Public Shared Function GetValueNames() As String()
         SyncLock SyncRoot
-            Using rk As RegistryKey = Registry.CurrentUser.OpenSubKey(KeyPath)
+            Using rk As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(KeyPath)
                 If rk Is Nothing Then Return New String() {}
                 Return rk.GetValueNames()
             End Using
@@ -50,8 +48,8 @@ Public Class RegistryManager
 
     Public Shared Sub SetValue(ByVal key As String, ByVal value As String)
         SyncLock SyncRoot
-            Using rk As RegistryKey = Registry.CurrentUser.CreateSubKey(KeyPath)
-                rk.SetValue(key, If(value, String.Empty), RegistryValueKind.String)
+            Using rk As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey(KeyPath)
+                rk.SetValue(key, If(value, String.Empty), Microsoft.Win32.RegistryValueKind.String)
             End Using
         End SyncLock
     End Sub

@@ -1,5 +1,3 @@
-Imports System.IO
-
 ''' <summary>
 ''' Moves, copies or deletes a set of files in one operation, as the file lists' drag and drop,
 ''' paste and delete ask.
@@ -35,15 +33,15 @@ Public Class ShellFileOperation
             Try
                 Select Case Operation
                     Case FileOperations.FO_COPY
-                        If Not SamePath(source, DestFiles(i)) Then File.Copy(source, DestFiles(i), True)
+                        If Not SamePath(source, DestFiles(i)) Then IO.File.Copy(source, DestFiles(i), True)
                     Case FileOperations.FO_MOVE
                         MoveFile(source, DestFiles(i))
                     Case FileOperations.FO_DELETE
                         If (OperationFlags And ShellFileOperationFlags.FOF_ALLOWUNDO) <> 0 AndAlso Not String.IsNullOrEmpty(recycler) Then
-                            Directory.CreateDirectory(recycler)
-                            MoveFile(source, Path.Combine(recycler, Path.GetFileName(source)))
+                            IO.Directory.CreateDirectory(recycler)
+                            MoveFile(source, IO.Path.Combine(recycler, IO.Path.GetFileName(source)))
                         Else
-                            File.Delete(source)
+                            IO.File.Delete(source)
                         End If
                 End Select
             Catch ex As Exception
@@ -54,11 +52,11 @@ Public Class ShellFileOperation
 
     Private Shared Sub MoveFile(ByVal source As String, ByVal dest As String)
         If SamePath(source, dest) Then Return
-        If File.Exists(dest) Then File.Delete(dest)
-        File.Move(source, dest)
+        If IO.File.Exists(dest) Then IO.File.Delete(dest)
+        IO.File.Move(source, dest)
     End Sub
 
     Private Shared Function SamePath(ByVal a As String, ByVal b As String) As Boolean
-        Return String.Equals(Path.GetFullPath(a), Path.GetFullPath(b), StringComparison.Ordinal)
+        Return String.Equals(IO.Path.GetFullPath(a), IO.Path.GetFullPath(b), StringComparison.Ordinal)
     End Function
 End Class

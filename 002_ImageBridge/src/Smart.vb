@@ -1,5 +1,3 @@
-Imports System.IO
-
 ''' <summary>
 ''' Lists the image files of a folder, raising FoundFile for each as it is found.
 ''' </summary>
@@ -21,7 +19,7 @@ Public Class Smart
     ''' </summary>
     Public Sub GetFiles(ByVal path As String)
         Dim found As New List(Of String)()
-        For Each f As String In Directory.EnumerateFiles(path)
+        For Each f As String In IO.Directory.EnumerateFiles(path)
             If Array.IndexOf(imageExtensions, IO.Path.GetExtension(f).ToUpperInvariant()) < 0 Then Continue For
             found.Add(f)
             RaiseEvent FoundFile(Me, New FoundFileEventArgs(f))

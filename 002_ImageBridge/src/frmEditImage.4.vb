@@ -1,7 +1,3 @@
-Imports System.Drawing.Drawing2D
-Imports System.Drawing.Imaging
-Imports System.IO
-
 Partial Class frmEditImage
 
     ''' <summary>
@@ -16,7 +12,7 @@ Partial Class frmEditImage
         Try
             ' Large sizes (up to 5000x5000 at 4 bytes a pixel) can fail to allocate. The preview
             ' then keeps its last image.
-            img = New Bitmap(width, height, PixelFormat.Format32bppArgb)
+            img = New Bitmap(width, height, Imaging.PixelFormat.Format32bppArgb)
         Catch
             MessageBox.Show("The selected size is too large, please decrease it.", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Return
@@ -28,7 +24,7 @@ Partial Class frmEditImage
         Dim brightness As Single = (Me.trbBrightness.Value - 100) / 200.0F
         Dim contrast As Single = Me.trbContrast.Value / 100.0F
         Dim warmth As Single = (Me.nudColorTemp.Value - 100) / 400.0F
-        Dim matrix As New ColorMatrix()
+        Dim matrix As New Imaging.ColorMatrix()
         matrix.Matrix00 = contrast * (1 + warmth)
         matrix.Matrix11 = contrast
         matrix.Matrix22 = contrast * (1 - warmth)
@@ -36,10 +32,10 @@ Partial Class frmEditImage
         matrix.Matrix41 = matrix.Matrix40
         matrix.Matrix42 = matrix.Matrix40
 
-        Using g As Graphics = Graphics.FromImage(img), attributes As New ImageAttributes()
-            g.InterpolationMode = InterpolationMode.HighQualityBicubic
+        Using g As Graphics = Graphics.FromImage(img), attributes As New Imaging.ImageAttributes()
+            g.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
             attributes.SetColorMatrix(matrix)
-            attributes.SetWrapMode(WrapMode.TileFlipXY)
+            attributes.SetWrapMode(Drawing2D.WrapMode.TileFlipXY)
             g.DrawImage(Me.imgOriginal, New Rectangle(0, 0, width, height), 0, 0, Me.imgOriginal.Width, Me.imgOriginal.Height, GraphicsUnit.Pixel, attributes)
         End Using
 
@@ -77,8 +73,8 @@ Partial Class frmEditImage
                 End If
 
                 If Me.isMarking OrElse Me.isMarked Then
-                    Using g As Graphics = Graphics.FromImage(img), attributes As New ImageAttributes()
-                        Dim opacity As New ColorMatrix()
+                    Using g As Graphics = Graphics.FromImage(img), attributes As New Imaging.ImageAttributes()
+                        Dim opacity As New Imaging.ColorMatrix()
                         opacity.Matrix33 = CSng(Me.nudOpacity.Value) / 100.0F
                         attributes.SetColorMatrix(opacity)
                         g.DrawImage(mark, New Rectangle(Me.markLocation.X - cropped.X, Me.markLocation.Y - cropped.Y, mark.Width, mark.Height), 0, 0, mark.Width, mark.Height, GraphicsUnit.Pixel, attributes)
@@ -90,14 +86,14 @@ Partial Class frmEditImage
         ' On the Save tab the preview is encoded with the chosen format and quality, so the size
         ' label tells the real output and the compression loss shows.
         If Not Me.isSaving AndAlso Me.ribbonSavingTab.IsSelected Then
-            Using encoded As New MemoryStream
+            Using encoded As New IO.MemoryStream
                 If CStr(Me.cmbChangeFormat.SelectedItem) = "JPG" Then
-                    Dim enc As New EncoderParameters(1)
-                    enc.Param(0) = New EncoderParameter(Encoder.Quality, CInt(Me.trbQuality.Value))
+                    Dim enc As New Imaging.EncoderParameters(1)
+                    enc.Param(0) = New Imaging.EncoderParameter(Imaging.Encoder.Quality, CInt(Me.trbQuality.Value))
                     img.Save(encoded, GetEncoderInfo("image/jpeg"), enc)
                 Else
                     ' The format indexes are 0 JPG, 1 GIF, 2 PNG and 3 BMP.
-                    img.Save(encoded, {ImageFormat.Jpeg, ImageFormat.Gif, ImageFormat.Png, ImageFormat.Bmp}(Math.Max(0, Me.cmbChangeFormat.SelectedIndex)))
+                    img.Save(encoded, {Imaging.ImageFormat.Jpeg, Imaging.ImageFormat.Gif, Imaging.ImageFormat.Png, Imaging.ImageFormat.Bmp}(Math.Max(0, Me.cmbChangeFormat.SelectedIndex)))
                 End If
                 Me.lblEstimated.Text = "Estimated file size: " & frmRoot.GetFileSize(encoded.Length, True)
                 img.Dispose()
@@ -130,9 +126,9 @@ Partial Class frmEditImage
         If Me.rbMarkImage.Checked Then
             If Me.imgMarkImageCache Is Nothing Then Return Nothing
             Dim size As New Size(Math.Max(1, CInt(Me.imgMarkImageCache.Width * scale)), Math.Max(1, CInt(Me.imgMarkImageCache.Height * scale)))
-            Dim res As New Bitmap(size.Width, size.Height, PixelFormat.Format32bppArgb)
+            Dim res As New Bitmap(size.Width, size.Height, Imaging.PixelFormat.Format32bppArgb)
             Using g As Graphics = Graphics.FromImage(res)
-                g.InterpolationMode = InterpolationMode.HighQualityBicubic
+                g.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
                 g.DrawImage(Me.imgMarkImageCache, New Rectangle(Point.Empty, size))
             End Using
             Return res
@@ -150,7 +146,7 @@ Partial Class frmEditImage
                 size = Size.Ceiling(g.MeasureString(text, font))
             End Using
 
-            Dim res As New Bitmap(size.Width + 2 * glow, size.Height + 2 * glow, PixelFormat.Format32bppArgb)
+            Dim res As New Bitmap(size.Width + 2 * glow, size.Height + 2 * glow, Imaging.PixelFormat.Format32bppArgb)
             Using g As Graphics = Graphics.FromImage(res)
                 g.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAlias
                 ' The dialogs' colours are drawn opaque; nudOpacity sets how much shows.
@@ -187,9 +183,9 @@ Partial Class frmEditImage
         Dim radians As Double = angle * Math.PI / 180
         Dim cos As Double = Math.Abs(Math.Cos(radians))
         Dim sin As Double = Math.Abs(Math.Sin(radians))
-        Dim res As New Bitmap(Math.Max(1, CInt(img.Width * cos + img.Height * sin)), Math.Max(1, CInt(img.Width * sin + img.Height * cos)), PixelFormat.Format32bppArgb)
+        Dim res As New Bitmap(Math.Max(1, CInt(img.Width * cos + img.Height * sin)), Math.Max(1, CInt(img.Width * sin + img.Height * cos)), Imaging.PixelFormat.Format32bppArgb)
         Using g As Graphics = Graphics.FromImage(res)
-            g.InterpolationMode = InterpolationMode.HighQualityBicubic
+            g.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
             g.TranslateTransform(res.Width / 2.0F, res.Height / 2.0F)
             g.RotateTransform(angle)
             g.DrawImage(img, -img.Width / 2.0F, -img.Height / 2.0F, img.Width, img.Height)
@@ -203,7 +199,7 @@ Partial Class frmEditImage
     ''' source is disposed.
     ''' </summary>
     Private Shared Function Redraw(ByVal img As Bitmap, ByVal size As Size, ByVal offset As Point, ByVal background As Color) As Bitmap
-        Dim res As New Bitmap(size.Width, size.Height, PixelFormat.Format32bppArgb)
+        Dim res As New Bitmap(size.Width, size.Height, Imaging.PixelFormat.Format32bppArgb)
         Using g As Graphics = Graphics.FromImage(res)
             g.Clear(background)
             g.DrawImage(img, offset.X, offset.Y, img.Width, img.Height)

@@ -1,8 +1,3 @@
-Imports System.ComponentModel
-Imports System.Data.SqlClient
-Imports System.IO
-Imports System.Threading
-
 ''' <summary>
 ''' The General options dialog, and the settings every form reads and writes through its Shared
 ''' members (kept by RegistryManager). The Shared members touch no control, so worker threads may
@@ -71,7 +66,7 @@ Public Class frmOptions
     ''' </summary>
     Public Shared Function GetSourcePath() As String
         Dim pictures As String = Environment.GetFolderPath(Environment.SpecialFolder.MyPictures)
-        If String.IsNullOrEmpty(pictures) OrElse Not Directory.Exists(pictures) Then
+        If String.IsNullOrEmpty(pictures) OrElse Not IO.Directory.Exists(pictures) Then
             pictures = Environment.GetFolderPath(Environment.SpecialFolder.UserProfile)
         End If
         Return GetValue("SourcePath", pictures)
@@ -157,7 +152,7 @@ Public Class frmOptions
         If Not String.IsNullOrEmpty(value) Then
             ' Stored with the invariant culture, e.g. "Arial, 12pt, style=Bold".
             Try
-                font = CType(TypeDescriptor.GetConverter(GetType(Font)).ConvertFromInvariantString(value), Font)
+                font = CType(ComponentModel.TypeDescriptor.GetConverter(GetType(Font)).ConvertFromInvariantString(value), Font)
             Catch
             End Try
         End If
@@ -176,7 +171,7 @@ Public Class frmOptions
         SetValue("WatermarkScale", scale)
         SetValue("WatermarkGlow", glow)
         SetValue("WatermarkGlowColor", glowColor)
-        If font IsNot Nothing Then SetValue("WatermarkFont", TypeDescriptor.GetConverter(GetType(Font)).ConvertToInvariantString(font))
+        If font IsNot Nothing Then SetValue("WatermarkFont", ComponentModel.TypeDescriptor.GetConverter(GetType(Font)).ConvertToInvariantString(font))
         SetValue("WatermarkFontColor", fontColor)
         SetWatermakingPrefsCore(quality, size, replace)
     End Sub
@@ -281,14 +276,14 @@ Public Class frmOptions
 
         Using frm As New frmTesting(rbSqlServer.Checked)
             AddHandler frm.Shown, Sub()
-                                      Dim worker As New Thread(Sub()
-                                                                   Try
-                                                                       outcome = test()
-                                                                   Catch ex As Exception
-                                                                       failure = ex
-                                                                   End Try
-                                                                   frm.BeginInvoke(New MethodInvoker(AddressOf frm.Close))
-                                                               End Sub)
+                                      Dim worker As New Threading.Thread(Sub()
+                                                                             Try
+                                                                                 outcome = test()
+                                                                             Catch ex As Exception
+                                                                                 failure = ex
+                                                                             End Try
+                                                                             frm.BeginInvoke(New MethodInvoker(AddressOf frm.Close))
+                                                                         End Sub)
                                       worker.IsBackground = True
                                       worker.Start()
                                   End Sub
@@ -334,7 +329,7 @@ Public Class frmOptions
         Else
             Dim connectionString As String = tbConnectionString.Text.Trim()
             Return Function()
-                       Using conn As New SqlConnection(connectionString)
+                       Using conn As New SqlClient.SqlConnection(connectionString)
                            conn.Open()
                        End Using
                        Return "Connection to SQL Server was successful."
