@@ -14,9 +14,8 @@ Public Class BundlePhotoTests
     Private ReadOnly source As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "imagebridge-bundle-" & Guid.NewGuid().ToString("N"))).FullName
 
     Public Sub New()
-        For Each kv In {("UseWeb", "True"), ("UseMagento", "False"), ("WebServiceURL", StubServer.Instance.Url & "/SCService.asmx"),
-                        ("WebImageRoot", StubServer.Instance.Url & "/images"), ("TeamName", "demo"), ("BRSUsername", "shop"),
-                        ("BRSPassword", "shop"), ("FTPEnabled", "False"), ("LastSearch", ""), ("SourcePath", source)}
+        StubServer.UseWebService()
+        For Each kv In {("FTPEnabled", "False"), ("LastSearch", ""), ("SourcePath", source)}
             frmOptions.SetValue(kv.Item1, kv.Item2)
         Next
     End Sub

@@ -13,13 +13,7 @@ Public Class FrmRootTests
     Private ReadOnly instanceBefore As frmRoot = frmRoot.Instance
 
     Public Sub New()
-        frmOptions.SetValue("UseWeb", True)
-        frmOptions.SetValue("UseMagento", False)
-        frmOptions.SetValue("WebServiceURL", StubServer.Instance.Url & "/SCService.asmx")
-        frmOptions.SetValue("WebImageRoot", StubServer.Instance.Url & "/images")
-        frmOptions.SetValue("TeamName", "demo")
-        frmOptions.SetValue("BRSUsername", "shop")
-        frmOptions.SetValue("BRSPassword", "shop")
+        StubServer.UseWebService()
         frmOptions.SetValue("FTPEnabled", False)
         frmOptions.SetValue("LastSearch", "")
         frmOptions.SetValue("SourcePath", Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "imagebridge-empty")).FullName)

@@ -14,13 +14,7 @@ Public Class ProductImageTests
     ''' their thumbnails through its icon list).
     ''' </summary>
     Private Shared Sub UseWebService()
-        frmOptions.SetValue("UseWeb", True)
-        frmOptions.SetValue("UseMagento", False)
-        frmOptions.SetValue("WebServiceURL", StubServer.Instance.Url & "/SCService.asmx")
-        frmOptions.SetValue("WebImageRoot", StubServer.Instance.Url & "/images")
-        frmOptions.SetValue("TeamName", "demo")
-        frmOptions.SetValue("BRSUsername", "shop")
-        frmOptions.SetValue("BRSPassword", "shop")
+        StubServer.UseWebService()
         frmOptions.SetValue("DestinationPath", Destination)
         frmOptions.SetValue("AutoResizeOnDrop", False)
         If frmRoot.Instance Is Nothing Then frmRoot.Instance = New frmRoot()

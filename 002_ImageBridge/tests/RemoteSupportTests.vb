@@ -34,9 +34,9 @@ Public Class RemoteSupportTests
         Dim url = StubServer.Instance.Url
         Dim variables As New Dictionary(Of String, String) From {{"RTS_HUB_URL", url}, {"RTS_TOKEN_API_URL", url}, {"RTS_HUB_SCHEME", "http"}, {"EnableRTS", "true"}}
         For Each v In variables : Environment.SetEnvironmentVariable(v.Key, v.Value) : Next
-        For Each o In {"UseWeb|True", "UseMagento|False", "WebServiceURL|" & url & "/SCService.asmx", "TeamName|demo", "BRSUsername|shop", "BRSPassword|shop", "FTPEnabled|False", "LastSearch|"}
-            frmOptions.SetValue(o.Split("|"c)(0), o.Split("|"c)(1))
-        Next
+        StubServer.UseWebService()
+        frmOptions.SetValue("FTPEnabled", False)
+        frmOptions.SetValue("LastSearch", "")
         Dim line = "support test " & Guid.NewGuid().ToString()
         Log.ToMain(line)
         Dim marker = RealTimeSupportClient.GetHubMarker(InstallationProduct.ImageBridge20.ToString())

@@ -40,6 +40,19 @@ Public NotInheritable Class StubServer
         Loop
     End Sub
 
+    ''' <summary>
+    ''' ImageBridge's settings for the product web service stand-in: team demo, user shop with the password.
+    ''' </summary>
+    Public Shared Sub UseWebService(Optional password As String = "shop")
+        frmOptions.SetValue("UseWeb", True)
+        frmOptions.SetValue("UseMagento", False)
+        frmOptions.SetValue("WebServiceURL", Instance.Url & "/SCService.asmx")
+        frmOptions.SetValue("WebImageRoot", Instance.Url & "/images")
+        frmOptions.SetValue("TeamName", "demo")
+        frmOptions.SetValue("BRSUsername", "shop")
+        frmOptions.SetValue("BRSPassword", password)
+    End Sub
+
     Private Shared Function FindRoot() As String
         Dim dir = New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
         Do Until File.Exists(Path.Combine(dir.FullName, "ImageBridge.sln"))

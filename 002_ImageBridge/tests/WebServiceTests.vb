@@ -12,17 +12,7 @@ Imports Xunit
 Public Class WebServiceTests
 
     Public Sub New()
-        SignIn("shop")
-    End Sub
-
-    Private Shared Sub SignIn(password As String)
-        frmOptions.SetValue("UseWeb", True)
-        frmOptions.SetValue("UseMagento", False)
-        frmOptions.SetValue("WebServiceURL", StubServer.Instance.Url & "/SCService.asmx")
-        frmOptions.SetValue("WebImageRoot", StubServer.Instance.Url & "/images")
-        frmOptions.SetValue("TeamName", "demo")
-        frmOptions.SetValue("BRSUsername", "shop")
-        frmOptions.SetValue("BRSPassword", password)
+        StubServer.UseWebService()
     End Sub
 
     <Fact>
@@ -94,7 +84,7 @@ Public Class WebServiceTests
         Assert.Equal(1, BRSHelper.UserInfo.CompanyID)
         Assert.Equal("Demo Outlet", BRSHelper.GetCompanyName(2))
         Assert.Equal("", BRSHelper.GetCompanyName(99))
-        SignIn("wrong")
+        StubServer.UseWebService("wrong")
         Assert.False(BRSHelper.HasUserInfo)
         Assert.Equal("", BRSHelper.GetCompanyName(2))
     End Sub
