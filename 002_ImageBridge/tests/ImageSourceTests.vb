@@ -1,6 +1,5 @@
 Imports System.Drawing
 Imports System.IO
-Imports System.Net.Sockets
 Imports System.Text
 Imports System.Windows.Forms
 Imports Xunit
@@ -110,21 +109,10 @@ Public Class ImageSourceTests
         IO.File.SetLastWriteTimeUtc(NewImage("chair.jpg", 10, Date.Now), Date.UtcNow.Date.AddDays(-1).AddHours(16).AddMinutes(54))
         IO.File.WriteAllText(Path.Combine(folder, "notes.txt"), "not an image")
         Directory.CreateDirectory(Path.Combine(folder, "archive"))
-        Dim listener As New TcpListener(Net.IPAddress.Loopback, 0)
-        listener.Start()
-        Dim port = CType(listener.LocalEndpoint, Net.IPEndPoint).Port
-        listener.Stop()
+        Dim port = StubServer.FreePort()
         Dim ftp = Process.Start(New ProcessStartInfo("bash", String.Format("stubs/ftp/start-ftp.sh {0} ""{1}""", port, folder)) With {.UseShellExecute = False, .WorkingDirectory = StubServer.RootDir})
         Try
-            WaitFor(Function()
-                        Try
-                            Using client As New TcpClient("127.0.0.1", port)
-                                Return True
-                            End Using
-                        Catch
-                            Return False
-                        End Try
-                    End Function)
+            WaitFor(Function() StubServer.Listening(port))
             frmOptions.SetValue("FTPUrl", "127.0.0.1")
             frmOptions.SetValue("FTPServerPort", port.ToString())
             frmOptions.SetValue("FTPUsername", "anonymous")

@@ -71,7 +71,7 @@ Public NotInheritable Class StubServer
         Next
     End Sub
 
-    Private Shared Function FreePort() As Integer
+    Friend Shared Function FreePort() As Integer
         Dim listener As New TcpListener(Net.IPAddress.Loopback, 0)
         listener.Start()
         Dim port = CType(listener.LocalEndpoint, Net.IPEndPoint).Port
@@ -79,7 +79,7 @@ Public NotInheritable Class StubServer
         Return port
     End Function
 
-    Private Shared Function Listening(port As Integer) As Boolean
+    Friend Shared Function Listening(port As Integer) As Boolean
         Try
             Using client As New TcpClient("127.0.0.1", port)
                 Return True
