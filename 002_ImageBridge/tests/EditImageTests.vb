@@ -31,6 +31,14 @@ Public Class EditImageTests
         GetType(Control).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {e})
     End Sub
 
+    ''' <summary>Pumps messages while the main form's zoom loads the saved image (at most 10 s).</summary>
+    Private Shared Sub AwaitZoom()
+        Dim deadline = Date.Now.AddSeconds(10)
+        Do While frmRoot.Instance.imgImageZoom Is Nothing AndAlso Date.Now < deadline
+            Application.DoEvents()
+        Loop
+    End Sub
+
     <Fact>
     Public Sub ResizeAndRotateChangeTheSize()
         Using form = Open(Path.GetTempPath())
@@ -77,10 +85,7 @@ Public Class EditImageTests
                 form.trbQuality.Value = quality
                 Raise(form.btnSave, "OnClick", EventArgs.Empty)
             End Using
-            Dim zoomed = frmRoot.Instance.strImageZoomUri, deadline = Date.Now.AddSeconds(10)
-            Do While frmRoot.Instance.imgImageZoom Is Nothing AndAlso Date.Now < deadline ' the zoom loads it
-                Application.DoEvents()
-            Loop
+            AwaitZoom()
         Next
         Using img = Image.FromFile(Path.Combine(dir, "pic.jpg"))
             Assert.Equal(New Size(120, 60), img.Size)
@@ -113,10 +118,8 @@ Public Class EditImageTests
                 form.cmbResizeImage.SelectedIndex = 1
                 Raise(form.btnSave, "OnClick", EventArgs.Empty)
             End Using
-            Dim zoomed = frmRoot.Instance.strImageZoomUri, deadline = Date.Now.AddSeconds(10)
-            Do While frmRoot.Instance.imgImageZoom Is Nothing AndAlso Date.Now < deadline ' the zoom loads it
-                Application.DoEvents()
-            Loop
+            Dim zoomed = frmRoot.Instance.strImageZoomUri
+            AwaitZoom()
             If isMagento Then
                 Dim front = ShipBridge.Magento.ProductImage.List(Magento.Url, Magento.Session, New Object() {"3"}).Single(Function(i) i.label = "Front")
                 file = Path.Combine(data, "magento/media" & front.file)
