@@ -6,9 +6,9 @@ Public Class frmMigrate
 
     Private Sub btnExport_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnExport.Click
         If sfdSettings.ShowDialog() <> DialogResult.OK Then Return
-        Dim settings As New Xml.Linq.XElement("Settings")
+        Dim settings As New XElement("Settings")
         For Each name As String In RegistryManager.GetValueNames()
-            settings.Add(New Xml.Linq.XElement("Setting", New Xml.Linq.XAttribute("Name", name), RegistryManager.GetValue(name)))
+            settings.Add(New XElement("Setting", New XAttribute("Name", name), RegistryManager.GetValue(name)))
         Next
         settings.Save(sfdSettings.FileName)
         MessageBox.Show(String.Format("{0} settings exported.", settings.Elements().Count()), Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -16,8 +16,8 @@ Public Class frmMigrate
 
     Private Sub btnImport_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnImport.Click
         If ofdSettings.ShowDialog() <> DialogResult.OK Then Return
-        Dim settings = Xml.Linq.XElement.Load(ofdSettings.FileName).Elements("Setting").ToList()
-        For Each setting As Xml.Linq.XElement In settings
+        Dim settings = XElement.Load(ofdSettings.FileName).Elements("Setting").ToList()
+        For Each setting As XElement In settings
             RegistryManager.SetValue(setting.Attribute("Name").Value, setting.Value)
         Next
         MessageBox.Show(String.Format("{0} settings imported.", settings.Count), Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
