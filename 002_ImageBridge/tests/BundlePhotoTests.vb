@@ -1,8 +1,3 @@
-Imports System.IO
-Imports System.Reflection
-Imports System.Windows.Forms
-Imports Xunit
-
 ''' <summary>
 ''' The bundle (group) photo of a kit's item images, on the web-service stand-in (kit GIFT-SET: MUG-100, CAP-100).
 ''' </summary>

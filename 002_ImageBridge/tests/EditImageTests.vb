@@ -1,9 +1,3 @@
-Imports System.Drawing
-Imports System.IO
-Imports System.Reflection
-Imports System.Windows.Forms
-Imports Xunit
-
 ''' <summary>
 ''' frmEditImage on a generated picture: its controls change the preview (pbImage), Save writes the
 ''' edited image.

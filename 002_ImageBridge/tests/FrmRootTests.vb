@@ -1,8 +1,3 @@
-Imports System.IO
-Imports System.Windows.Forms
-Imports ImageBridge
-Imports Xunit
-
 ''' <summary>
 ''' The main window as the program starts it, on the web-service stand-in (signed in as shop, company 1).
 ''' </summary>

@@ -1,9 +1,3 @@
-Imports System.Drawing
-Imports System.IO
-Imports System.Text
-Imports System.Windows.Forms
-Imports Xunit
-
 ''' <summary>
 ''' The image source lists of the main window (local folder, FTP, web search) and the thumbnail cache.
 ''' </summary>

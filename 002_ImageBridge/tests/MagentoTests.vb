@@ -1,8 +1,3 @@
-Imports System.Net
-Imports CookComputing.XmlRpc
-Imports ShipBridge.Magento
-Imports Xunit
-
 ''' <summary>
 ''' The Magento back end as the program calls it (Magento.Url and Magento.Session from the options) against the
 ''' store stand-in. In the Settings collection: the options are the one registry key other tests set too.

@@ -1,6 +1,3 @@
-Imports System.IO
-Imports Xunit
-
 ''' <summary>
 ''' Product image slots against the product web service stand-in.
 ''' </summary>

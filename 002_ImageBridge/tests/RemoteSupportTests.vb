@@ -1,15 +1,3 @@
-Imports System.IO
-Imports System.IO.Compression
-Imports System.Threading
-Imports System.Threading.Tasks
-Imports EvnoLia.RealTimeSupport.Client.SignalR.Concrete
-Imports EvnoLia.RealTimeSupport.Client.WinForms
-Imports EvnoLia.RealTimeSupport.Enums
-Imports ImageBridge
-Imports Xunit
-Imports Req = EvnoLia.RealTimeSupport.Rest.RequestModels
-Imports Res = EvnoLia.RealTimeSupport.Rest.ResponseModels
-
 ''' <summary>
 ''' Remote support as the program starts it: EnableRTS on, the RTS_* variables at the hub stand-in, signed in
 ''' as shop; a ReceiverHubClient (support/support) is the support side.

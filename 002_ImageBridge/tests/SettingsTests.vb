@@ -1,9 +1,3 @@
-Imports System.IO
-Imports System.Drawing
-Imports System.Windows.Forms
-Imports Microsoft.Win32
-Imports Xunit
-
 ''' <summary>
 ''' Settings live in the one registry key (and the log in the one folder) the whole run shares, so these
 ''' tests run alone, after the others, and put the key back as they found it.

@@ -1,6 +1,3 @@
-Imports System.IO
-Imports System.Net.Sockets
-
 ''' <summary>
 ''' Starts the stand-in servers (stubs/Servers) once per test run, on a free port of 127.0.0.1 and with a
 ''' copy of stubs/data (tests write to it); they stop when the test run's process ends.

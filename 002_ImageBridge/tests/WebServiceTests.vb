@@ -1,10 +1,3 @@
-Imports System.Drawing
-Imports System.Net
-Imports System.Web.Services.Protocols
-Imports ImageBridge
-Imports ImageBridge.SCOrdersWebService
-Imports Xunit
-
 ''' <summary>
 ''' The web-service back end: SCService from BRSHelper.GetWebService() against the stand-in.
 ''' </summary>
@@ -56,11 +49,11 @@ Public Class WebServiceTests
             png = stream.ToArray()
         End Using
         Using ws = BRSHelper.GetWebService()
-            ws.UpdateImageBytes(1, png, FileType.Image)
+            ws.UpdateImageBytes(1, png, SCOrdersWebService.FileType.Image)
             Dim fileName = ws.GetImageInfoDetails(1).FileName
             Assert.Equal("tote-bag.png", fileName)
             Assert.Equal(png, New WebClient().DownloadData(frmRoot.GetUrl(fileName, "BAG-100")))
-            Dim info As New ImageSizeInfo()
+            Dim info As New SCOrdersWebService.ImageSizeInfo()
             ws.GetThumbnail(72, fileName, "BAG-100", info)
             Assert.Equal({30, 20}, {info.Width, info.Height})
         End Using
