@@ -278,7 +278,7 @@ Partial Class frmEditImage
                         ' Create the new product image
                         Dim label As String = ShipBridge.Magento.ProductImage.Create(Magento.Url, sessionId, productId,
                                                                                      image)
-                        ' The new image's address, as its slot shows it (the temporary copy could not be edited again).
+                        ' The new image is shown by its store address, as its slot shows it.
                         strPath = ShipBridge.Magento.ProductImage.Info(Magento.Url, sessionId, productId, label).url
 
                     Else
