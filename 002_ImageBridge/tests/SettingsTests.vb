@@ -127,6 +127,22 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
+    Public Sub ConnectionTestTriesTheWebServiceValuesOnScreenWithNothingStored()
+        Forget("WebServiceURL", "TeamName", "BRSUsername", "BRSPassword")
+        Using frm As New frmOptions()
+            frm.rbWebService.Checked = True
+            frm.tbWebServiceURL.Text = StubServer.Instance.Url & "/SCService.asmx"
+            frm.tbTeamName.Text = "demo"
+            frm.tbUsername.Text = "shop"
+            frm.tbPassword.Text = "shop"
+            Dim test = Function() CType(GetType(frmOptions).GetMethod("GetConnectionTest", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, Nothing), Func(Of String))()
+            Assert.Equal("Connection to the web service was successful.", test())
+            frm.tbPassword.Text = "wrong"
+            Assert.Contains("Invalid team name, user name or password.", Assert.Throws(Of SoapException)(Function() test()).Message)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub SizeRulesParseAndPrintThroughTheSizeDialog()
         frmOptions.SetValue("GalleryImageSizeReq", "1,800,600,300")
         frmOptions.SetValue("MainImageSizeReq", "2,500,500,96")

@@ -31,6 +31,8 @@ Namespace My
             Dim created As New Global.System.Threading.ManualResetEvent(False)
             Dim splashThread As New Global.System.Threading.Thread(
                 Sub()
+                    ' A window first, so that the kick-in timer, enabled as the splash is made, ticks on this thread under Mono.
+                    Dim splashThreadWindow As Global.System.IntPtr = New Global.System.Windows.Forms.Control().Handle
                     splash = New Global.ImageBridge.frmSplashScreen
                     Dim handle As Global.System.IntPtr = splash.Handle ' CloseForm marshals to this thread through it
                     splash.ShowForm()

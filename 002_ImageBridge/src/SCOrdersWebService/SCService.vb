@@ -26,7 +26,8 @@ Namespace SCOrdersWebService
 
         Public Sub New()
             MyBase.New
-            Me.Url = frmOptions.GetWebServiceURL()
+            ' Mono refuses an empty address: with none stored, the caller sets Url (the connection test).
+            If frmOptions.GetWebServiceURL() <> "" Then Me.Url = frmOptions.GetWebServiceURL()
         End Sub
 
         ''' <summary>
