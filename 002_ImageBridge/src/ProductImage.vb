@@ -389,7 +389,7 @@ Public Class ProductImage
 
     Protected Overrides Sub OnDragEnter(ByVal e As DragEventArgs)
         MyBase.OnDragEnter(e)
-        If Not ShowImageOnly AndAlso GetDroppedFiles(e.Data).Length > 0 Then
+        If Not ShowImageOnly AndAlso Not frmRoot.Instance.IsPreviewMode AndAlso GetDroppedFiles(e.Data).Length > 0 Then
             e.Effect = DragDropEffects.Copy
             Hovered = True
         End If
@@ -409,12 +409,14 @@ Public Class ProductImage
     ''' <summary>
     ''' Takes the first dropped file as the slot's image: fetched when it is not local, resized to
     ''' the slot's rule where the options say so, copied to the destination folder (frmRoot.CopyFile)
-    ''' and recorded for the product. An image that held the slot keeps its other roles (an image
-    ''' left with none shows among the other photos).
+    ''' and recorded for the product, whose images are then shown anew. A failed copy (CopyFile
+    ''' reports it and gives back the source) stops the drop. An image that held the slot keeps its
+    ''' other roles (an image left with none shows among the other photos). A company preview takes
+    ''' no drop.
     ''' </summary>
     Friend Sub Drop(ByVal data As IDataObject)
         Dim files As String() = GetDroppedFiles(data)
-        If ShowImageOnly OrElse files.Length = 0 Then Return
+        If ShowImageOnly OrElse frmRoot.Instance.IsPreviewMode OrElse files.Length = 0 Then Return
         If String.IsNullOrEmpty(ProductID) Then ProductID = If(TryCast(Tag, String), frmRoot.Instance.ProductID)
         If String.IsNullOrEmpty(ProductID) Then Return
         Try
@@ -422,8 +424,8 @@ Public Class ProductImage
             Dim source As String = Fetch(files(0))
             If frmOptions.GetAutoResizeOnDrop() AndAlso Not source.ToUpperInvariant().EndsWith(".PDF") Then source = ResizeToRule(source)
             Dim copy As String = frmRoot.CopyFile(ProductID, source, "", False)
+            If copy = source Then Return
 
-            Dim hadImage As Boolean = Not String.IsNullOrEmpty(FileName)
             If ImageID > 0 Then
                 DropRole()
                 UpdateDatabase(FileType = SCOrdersWebService.FileType.Image, False)
@@ -436,7 +438,7 @@ Public Class ProductImage
             FileName = IO.Path.GetFileName(copy)
             OriginalFilename = IO.Path.GetFileName(files(0))
             UpdateDatabase(Not copy.ToUpperInvariant().EndsWith(".PDF"), True)
-            If hadImage Then frmRoot.Instance.RefreshProductDetails()
+            frmRoot.Instance.RefreshProductDetails()
         Catch ex As Exception
             MessageBox.Show("Could not store the image: " & BRSHelper.CleanUpSoapError(ex.Message), Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Finally

@@ -27,7 +27,7 @@ Public Class ProductImageRecycler
 
     Protected Overrides Sub OnDragEnter(ByVal e As DragEventArgs)
         MyBase.OnDragEnter(e)
-        If e.Data.GetDataPresent(GetType(ProductImage).FullName) Then
+        If Not frmRoot.Instance.IsPreviewMode AndAlso e.Data.GetDataPresent(GetType(ProductImage).FullName) Then
             e.Effect = DragDropEffects.Move
             Hovered = True
         End If
@@ -47,10 +47,10 @@ Public Class ProductImageRecycler
     ''' <summary>
     ''' Keeps a copy of the image in the recycler folder (RecycleFileFromWeb for the web service and
     ''' Magento, RecycleFile for the destination folder), removes it from its product and reloads
-    ''' the product's images.
+    ''' the product's images. A company preview takes no drop.
     ''' </summary>
     Friend Shared Sub Recycle(ByVal pi As ProductImage)
-        If pi Is Nothing OrElse String.IsNullOrEmpty(pi.FileName) Then Return
+        If pi Is Nothing OrElse String.IsNullOrEmpty(pi.FileName) OrElse frmRoot.Instance.IsPreviewMode Then Return
         Try
             If frmOptions.GetUseWeb() Then
                 frmRoot.RecycleFileFromWeb(pi.FileName)

@@ -55,16 +55,47 @@ Public Class ProductImageTests
         Assert.False(pi.Dimensions.IsEmpty)
     End Sub
 
-    <Fact>
-    Public Sub DroppedFileIsCopiedAndRecorded()
-        UseWebService()
+    ''' <summary>
+    ''' A new 40 x 30 PNG file, as dropped from the file manager.
+    ''' </summary>
+    Private Shared Function DroppedFile() As DataObject
         Dim source = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".png")
         Using bmp As New Bitmap(40, 30)
             bmp.Save(source, Drawing.Imaging.ImageFormat.Png)
         End Using
+        Return New DataObject(DataFormats.FileDrop, New String() {source})
+    End Function
+
+    ''' <summary>
+    ''' The main window showing sku as picked from the search list; the Instance before is put back.
+    ''' </summary>
+    Private Shared Sub WithProduct(sku As String, test As Action(Of frmRoot))
+        UseWebService()
+        frmOptions.SetValue("FTPEnabled", False)
+        frmOptions.SetValue("LastSearch", "")
+        frmOptions.SetValue("SourcePath", Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "imagebridge-empty")).FullName)
+        Dim before = frmRoot.Instance
+        Try
+            Using root As New frmRoot
+                root.Show()
+                root.tbSKU.Text = sku
+                root.btnSearchSKU.PerformClick()
+                root.lvSKUsFound.Items(0).Selected = True
+                test(root)
+            End Using
+        Finally
+            frmRoot.Instance = before
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DroppedFileIsCopiedAndRecorded()
+        UseWebService()
+        Dim drop = DroppedFile()
+        Dim source = CType(drop.GetData(DataFormats.FileDrop), String())(0)
         Dim pi As New ProductImage With {.IsMainDescriptionBox = True, .Tag = "TEE-200"}
         pi.ResetState(Nothing, Nothing, False)
-        pi.Drop(New DataObject(DataFormats.FileDrop, New String() {source}))
+        pi.Drop(drop)
 
         Assert.True(File.Exists(Path.Combine(Destination, "TEE-200", pi.FileName)))
         Assert.True(File.Exists(Path.Combine(StubServer.Instance.DataDir, "product-images", "TEE-200", pi.FileName)))
@@ -75,5 +106,44 @@ Public Class ProductImageTests
             Assert.True(stored.IsMainDescriptionImage AndAlso Not stored.IsDefault)
         End Using
         Assert.Equal(New Size(40, 30), pi.Dimensions)
+    End Sub
+
+    <Fact>
+    Public Sub DropOnAnEmptySlotCountsTheNewImage()
+        WithProduct("CAP-200", Sub(root)
+                                   Assert.Equal("0 images in use", root.lblImgCounter.Text)
+                                   root.piGallery.Drop(DroppedFile())
+                                   Assert.Equal("1 image in use", root.lblImgCounter.Text)
+                                   ProductImageRecycler.Recycle(root.piGallery)
+                                   Assert.Equal("0 images in use", root.lblImgCounter.Text)
+                               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub NoDropIsTakenInCompanyPreviewOrWhenTheCopyFails()
+        WithProduct("MUG-300", Sub(root)
+                                   Dim products = Path.Combine(StubServer.Instance.DataDir, "products.json")
+                                   Dim before = File.ReadAllText(products)
+                                   root.rbViewCompany.Checked = True
+                                   root.piGallery.Drop(DroppedFile())
+                                   root.rbViewMain.Checked = True
+
+                                   ' Without a destination folder CopyFile reports the error; nothing is recorded.
+                                   frmOptions.SetValue("DestinationPath", "")
+                                   Dim reported = 0
+                                   Using closer As New Windows.Forms.Timer With {.Interval = 100}
+                                       AddHandler closer.Tick, Sub()
+                                                                   For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
+                                                                       reported += 1
+                                                                       box.Close()
+                                                                   Next
+                                                               End Sub
+                                       closer.Start()
+                                       root.piGallery.Drop(DroppedFile())
+                                   End Using
+                                   Assert.Equal(1, reported)
+                                   Assert.Equal(before, File.ReadAllText(products))
+                                   Assert.Equal("", root.piGallery.FileName)
+                               End Sub)
     End Sub
 End Class
