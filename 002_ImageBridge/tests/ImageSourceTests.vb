@@ -75,6 +75,28 @@ Public Class ImageSourceTests
     End Sub
 
     <Fact>
+    Public Sub PdfIsListedAndZoomedAsItsFirstPage()
+        ' ImageBridge starts pdftoimage.exe from PATH: the stand-in in stubs/pdftoimage, as the README's start has it.
+        Environment.SetEnvironmentVariable("PATH", Path.Combine(StubServer.RootDir, "stubs", "pdftoimage") & Path.PathSeparator & Environment.GetEnvironmentVariable("PATH"))
+        ' A 200 x 100 pt page, white with a red box inside.
+        IO.File.Copy(Path.Combine(StubServer.RootDir, "002_ImageBridge", "tests", "data", "red-page.pdf"), Path.Combine(folder, "page.pdf"))
+        Dim red = Function(c As Color) c.R > 200 AndAlso c.G < 60 AndAlso c.B < 60
+        Using frm As New frmRoot
+            frm.Show()
+            frm.lvExpl.UpdateListView(folder, True)
+            WaitFor(Function() frm.lvExpl.lvExpl.Items.Count = 1)
+            Dim thumb = CType(ThumbnailListView.ilImages.Images(frm.lvExpl.lvExpl.Items(0).ImageIndex), Bitmap)
+            Assert.True(red(thumb.GetPixel(36, 36)) AndAlso Not red(thumb.GetPixel(36, 20)))
+
+            frm.lvExpl.lvExpl.Items(0).Selected = True
+            WaitFor(Function() frm.imgImageZoom IsNot Nothing)
+            Dim page = CType(frm.imgImageZoom, Bitmap)
+            Assert.Equal(2.0, Math.Round(page.Width / page.Height))
+            Assert.True(red(page.GetPixel(page.Width \ 2, page.Height \ 2)) AndAlso Not red(page.GetPixel(2, 2)))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub CacheKeepsAThumbnailUntilTheFileChanges()
         Dim file = NewImage("x.jpg", 640, #1/1/2024#)
         Dim dims As Size, dpi As SizeF
