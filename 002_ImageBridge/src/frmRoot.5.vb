@@ -269,17 +269,21 @@ Partial Public Class frmRoot
 
                     If blnIsWebSource Then
                         Dim rq As Net.WebRequest = Net.WebRequest.Create(strBestPath)
-                        Dim rsp As Net.WebResponse = rq.GetResponse
-                        strm = rsp.GetResponseStream()
+                        Using rsp As Net.WebResponse = rq.GetResponse
+                            strm = New MemoryStream
+                            rsp.GetResponseStream().CopyTo(strm)
+                            strm.Position = 0
+                        End Using
                     Else
                         strm = File.OpenRead(strBestPath)
                     End If
 
                     If strm IsNot Nothing Then
                         ' The stream stays open because an image made by Image.FromStream
-                        ' needs its stream for as long as the image exists. A failure on any
-                        ' single SKU is swallowed, and that SKU is left out of both images and
-                        ' paths.
+                        ' needs its stream for as long as the image exists; a download's bytes
+                        ' are kept in memory, so its connection is given back once they have
+                        ' been read. A failure on any single SKU is swallowed, and that SKU is
+                        ' left out of both images and paths.
                         images.Add(sku, Image.FromStream(strm))
                         paths.Add(sku, strBestPath)
                     End If

@@ -83,4 +83,26 @@ Public Class BundlePhotoTests
             Next
         End Using
     End Sub
+
+    <Fact>
+    Public Sub KitPhotoOpensThreeTimesInARowAndTheServiceStillAnswers()
+        Using root As New frmRoot
+            root.Show()
+            root.tbSKU.Text = "GIFT-SET"
+            root.btnSearchSKU.PerformClick()
+            root.lvSKUsFound.Items(0).Selected = True
+            Dim watch = Stopwatch.StartNew()
+            For i = 1 To 3
+                ' A download that waits for a connection ends in "1 image could not be loaded" after 100 s.
+                Assert.Equal(0, MessageBoxes.CloseWhile(Sub() root.miCreateBundlePhoto.PerformClick()))
+                Using frm = Application.OpenForms.OfType(Of frmBundlePhoto).Single()
+                    Assert.Equal(2, Widgets(frm).Count)
+                End Using
+            Next
+            root.tbSKU.Text = "MUG"
+            root.btnSearchSKU.PerformClick()
+            Assert.Equal(3, root.lvSKUsFound.Items.Count)
+            Assert.True(watch.Elapsed < TimeSpan.FromSeconds(30), watch.Elapsed.ToString())
+        End Using
+    End Sub
 End Class

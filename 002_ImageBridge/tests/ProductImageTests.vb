@@ -130,18 +130,7 @@ Public Class ProductImageTests
 
                                    ' Without a destination folder CopyFile reports the error; nothing is recorded.
                                    frmOptions.SetValue("DestinationPath", "")
-                                   Dim reported = 0
-                                   Using closer As New Windows.Forms.Timer With {.Interval = 100}
-                                       AddHandler closer.Tick, Sub()
-                                                                   For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
-                                                                       reported += 1
-                                                                       box.Close()
-                                                                   Next
-                                                               End Sub
-                                       closer.Start()
-                                       root.piGallery.Drop(DroppedFile())
-                                   End Using
-                                   Assert.Equal(1, reported)
+                                   Assert.Equal(1, MessageBoxes.CloseWhile(Sub() root.piGallery.Drop(DroppedFile())))
                                    Assert.Equal(before, File.ReadAllText(products))
                                    Assert.Equal("", root.piGallery.FileName)
                                End Sub)
