@@ -27,7 +27,8 @@ Namespace SCOrdersWebService
         Public Sub New()
             MyBase.New
             ' Mono refuses an empty address: with none stored, the caller sets Url (the connection test).
-            If frmOptions.GetWebServiceURL() <> "" Then Me.Url = frmOptions.GetWebServiceURL()
+            Dim storedUrl As String = frmOptions.GetWebServiceURL()
+            If storedUrl <> "" Then Me.Url = storedUrl
         End Sub
 
         ''' <summary>
