@@ -90,22 +90,22 @@ Public Class ProductImageTests
 
     <Fact>
     Public Sub DroppedFileIsCopiedAndRecorded()
-        UseWebService()
         Dim drop = DroppedFile()
         Dim source = CType(drop.GetData(DataFormats.FileDrop), String())(0)
-        Dim pi As New ProductImage With {.IsMainDescriptionBox = True, .Tag = "TEE-200"}
-        pi.ResetState(Nothing, Nothing, False)
-        pi.Drop(drop)
+        WithProduct("TEE-200", Sub(root)
+                                   Dim pi = root.piMainDesc
+                                   pi.Drop(drop)
 
-        Assert.True(File.Exists(Path.Combine(Destination, "TEE-200", pi.FileName)))
-        Assert.True(File.Exists(Path.Combine(StubServer.Instance.DataDir, "product-images", "TEE-200", pi.FileName)))
-        Using ws = BRSHelper.GetWebService()
-            Dim stored = ws.ListProductImageInfo("TEE-200").Single()
-            Assert.Equal(pi.ImageID, stored.ImageID)
-            Assert.Equal(Path.GetFileName(source), stored.OriginalFileName)
-            Assert.True(stored.IsMainDescriptionImage AndAlso Not stored.IsDefault)
-        End Using
-        Assert.Equal(New Size(40, 30), pi.Dimensions)
+                                   Assert.True(File.Exists(Path.Combine(Destination, "TEE-200", pi.FileName)))
+                                   Assert.True(File.Exists(Path.Combine(StubServer.Instance.DataDir, "product-images", "TEE-200", pi.FileName)))
+                                   Using ws = BRSHelper.GetWebService()
+                                       Dim stored = ws.ListProductImageInfo("TEE-200").Single()
+                                       Assert.Equal(pi.ImageID, stored.ImageID)
+                                       Assert.Equal(Path.GetFileName(source), stored.OriginalFileName)
+                                       Assert.True(stored.IsMainDescriptionImage AndAlso Not stored.IsDefault)
+                                   End Using
+                                   Assert.Equal(New Size(40, 30), pi.Dimensions)
+                               End Sub)
     End Sub
 
     <Fact>

@@ -184,7 +184,8 @@ public class RealTimeSupportClientTests : IDisposable
             e.AppliedSettings = new Dictionary<string, string>(e.Settings);
             return Task.CompletedTask;
         };
-        var pushing = Push(false);
+        // On its own thread: a push answered at once would otherwise wait for its reply on this one, which accepts the dialog.
+        var pushing = Task.Run(() => Push(false));
         AcceptSettingsDialog dialog = null;
         Assert.True(SpinWait.SpinUntil(() => (dialog = Ui.Run(() => Application.OpenForms.OfType<AcceptSettingsDialog>().FirstOrDefault())) != null, 10000));
         Ui.Run(() =>
