@@ -23,22 +23,10 @@ Public Class BundlePhotoTests
         Return GetType(frmBundlePhoto).GetField("widgets", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm)
     End Function
 
-    ''' <summary>
-    ''' The main window with the kit GIFT-SET picked from the search list.
-    ''' </summary>
-    Private Shared Function ShowKit() As frmRoot
-        Dim root As New frmRoot
-        root.Show()
-        root.tbSKU.Text = "GIFT-SET"
-        root.btnSearchSKU.PerformClick()
-        root.lvSKUsFound.Items(0).Selected = True
-        Return root
-    End Function
-
     <Fact>
     Public Sub KitPhotoOpensFromTheProductListWithItsItemsAndSavesToTheSourceFolder()
         frmOptions.SetValue("BundlePhotoSize", "600|400")
-        Using root = ShowKit()
+        Using root = FrmRootTests.ShowRoot("GIFT-SET")
             root.miCreateBundlePhoto.PerformClick()
             Dim frm = Application.OpenForms.OfType(Of frmBundlePhoto).Single()
             Dim items = Widgets(frm)
@@ -94,7 +82,7 @@ Public Class BundlePhotoTests
 
     <Fact>
     Public Sub KitPhotoOpensThreeTimesInARowAndTheServiceStillAnswers()
-        Using root = ShowKit()
+        Using root = FrmRootTests.ShowRoot("GIFT-SET")
             Dim watch = Stopwatch.StartNew()
             For i = 1 To 3
                 ' A download that waits for a connection ends in "1 image could not be loaded" after 100 s.

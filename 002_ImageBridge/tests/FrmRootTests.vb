@@ -21,9 +21,17 @@ Public Class FrmRootTests
         frmRoot.Instance = instanceBefore
     End Sub
 
-    Private Shared Function ShowRoot() As frmRoot
+    ''' <summary>
+    ''' The main window, shown; with a sku, the first product its search lists is picked.
+    ''' </summary>
+    Friend Shared Function ShowRoot(Optional sku As String = Nothing) As frmRoot
         Dim frm As New frmRoot
         frm.Show()
+        If sku IsNot Nothing Then
+            frm.tbSKU.Text = sku
+            frm.btnSearchSKU.PerformClick()
+            frm.lvSKUsFound.Items(0).Selected = True
+        End If
         Return frm
     End Function
 
@@ -51,10 +59,7 @@ Public Class FrmRootTests
 
     <Fact>
     Public Sub SelectingAProductFillsItsSlots()
-        Using frm = ShowRoot()
-            frm.tbSKU.Text = "MUG"
-            frm.btnSearchSKU.PerformClick()
-            frm.lvSKUsFound.Items(0).Selected = True
+        Using frm = ShowRoot("MUG")
             Assert.Equal("Ceramic mug, white" & vbCrLf & "SKU: MUG-100", frm.lblProductName.Text)
             Assert.Equal("5 images in use", frm.lblImgCounter.Text)
             Assert.Equal("mug-white-front.jpg", frm.piGallery.FileName)

@@ -76,11 +76,7 @@ Public Class ProductImageTests
         frmOptions.SetValue("SourcePath", Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "imagebridge-empty")).FullName)
         Dim before = frmRoot.Instance
         Try
-            Using root As New frmRoot
-                root.Show()
-                root.tbSKU.Text = sku
-                root.btnSearchSKU.PerformClick()
-                root.lvSKUsFound.Items(0).Selected = True
+            Using root = FrmRootTests.ShowRoot(sku)
                 test(root)
             End Using
         Finally
