@@ -42,7 +42,8 @@ namespace EvnoLia.XmlJson
         private static IDictionary<string, object> ToDictionary(this IEnumerable<XElement> elements)
             => elements
                     .Select(element => element.ToKeyValuePair())
-                    .ToDictionary(pair => pair.Key, pair => pair.Value);
+                    .GroupBy(pair => pair.Key)
+                    .ToDictionary(group => group.Key, group => group.Count() > 1 ? (object)group.Select(pair => pair.Value).ToArray() : group.First().Value);
 
 
         /// <summary>
