@@ -142,7 +142,10 @@ namespace EvnoLia.RealTimeSupport.Client.WinForms
                             pnlList.SuspendLayout();
                             try
                             {
+                                var oldCards = pnlList.Controls.Cast<Control>().ToList();
                                 pnlList.Controls.Clear();
+                                foreach (var old in oldCards)
+                                    old.Dispose();
                                 foreach (var a in filtered)
                                 {
                                     var wasRead = _read.Contains(a.Id);
@@ -176,7 +179,7 @@ namespace EvnoLia.RealTimeSupport.Client.WinForms
                                 pnlList.ResumeLayout(true);
                                 // Restored only after ResumeLayout, once the panel knows its new
                                 // scroll range.
-                                pnlList.VerticalScroll.Value = scrollTop;
+                                pnlList.VerticalScroll.Value = Math.Min(scrollTop, pnlList.VerticalScroll.Maximum);
                                 SetCounters();
                                 pnlList.Focus();
                             }
@@ -209,7 +212,10 @@ namespace EvnoLia.RealTimeSupport.Client.WinForms
         {
             using (new Disabler(pnlMain))
             {
+                var oldCards = pnlList.Controls.Cast<Control>().ToList();
                 pnlList.Controls.Clear();
+                foreach (var old in oldCards)
+                    old.Dispose();
                 pnlList.Refresh();
                 LoadAnnouncements();
             }

@@ -144,8 +144,10 @@ public class RealTimeSupportClientTests : IDisposable
         Assert.True(Ui.Run(() => list.Visible));
         Assert.Equal(2, Cards());
         Assert.Equal(new[] { "2 total", "1 new", "1 dismissed" }, Ui.Run(() => new[] { Item("lblCountTotal").Text, Item("btnCountNew").Text, Item("lblDismissed").Text }));
+        var oldCard = Ui.Run(() => list.Controls.Find("pnlList", true)[0].Controls[0]);
         Ui.Run(() => ((ToolStripButton)Item("btnShowAll")).Checked = true);
         Assert.Equal(3, Cards());
+        Assert.True(Ui.Run(() => oldCard.IsDisposed));
         Ui.Run(() => ((ToolStripButton)Item("btnCountNew")).Checked = true);
         Assert.Equal(1, Cards());
 
