@@ -34,8 +34,7 @@ namespace EvnoLia.RealTimeSupport.Client.WinForms
         public RTSSettings(string productName)
         {
             _productName = productName;
-            // The folder is never created here. If it does not exist, the save fails and is only
-            // logged.
+            // The folder is not created here. SaveXml creates it on the first save if it is missing.
             _xmlFilePath = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), _productName, _SETTINGS_FILENAME);
             LoadSettings();
         }
@@ -71,7 +70,10 @@ namespace EvnoLia.RealTimeSupport.Client.WinForms
             try
             {
                 lock (_settingsLock)
+                {
+                    Directory.CreateDirectory(Path.GetDirectoryName(_xmlFilePath));
                     doc.Save(_xmlFilePath);
+                }
             }
             catch (Exception ex)
             {

@@ -1,6 +1,4 @@
-using System.Collections.Generic;
 using System.IO;
-using System.Threading.Tasks;
 using EvnoLia.RealTimeSupport.Client.WinForms;
 using Xunit;
 
@@ -43,15 +41,11 @@ public class RTSSettingsTests
     }
 
     [Fact]
-    public void SavingWithoutTheFolderIsLoggedAndKeepsTheValue()
+    public void SavingWithoutTheFolderCreatesItAndKeepsTheValue()
     {
-        var settings = new RTSSettings(Ui.NewProduct(createFolder: false));
-        var log = new List<string>();
-        settings.LogMessage += m => { log.Add(m); return Task.CompletedTask; };
+        var product = Ui.NewProduct(createFolder: false);
+        new RTSSettings(product).SetInt(Setting.AnnouncementListWidth, 400);
 
-        settings.SetInt(Setting.AnnouncementListWidth, 400);
-
-        Assert.Equal(400, settings.GetInt(Setting.AnnouncementListWidth));
-        Assert.Contains(log, m => m.StartsWith("Couldn't save settings"));
+        Assert.Equal(400, new RTSSettings(product).GetInt(Setting.AnnouncementListWidth));
     }
 }
