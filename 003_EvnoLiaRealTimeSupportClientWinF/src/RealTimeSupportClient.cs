@@ -132,7 +132,7 @@ namespace EvnoLia.RealTimeSupport.Client.WinForms
                         // while holding the lock; when not connected this yields an empty list,
                         // which is cached and not refetched until an AnnouncementsChanged round
                         // replaces it.
-                        _activeAnnouncements = GetActiveAnnouncements().Result;
+                        _activeAnnouncements = Task.Run(() => GetActiveAnnouncements()).Result;
                     }
                     return _activeAnnouncements;
                 }
@@ -413,7 +413,7 @@ namespace EvnoLia.RealTimeSupport.Client.WinForms
                         // Places the panel against the parent's right inner edge at full client
                         // height; the anchor keeps it there on resize. Position is set only when
                         // it is first added.
-                        ctrl.Left = parent.Right - parent.Padding.Right - ctrl.Width;
+                        ctrl.Left = parent.ClientSize.Width - parent.Padding.Right - ctrl.Width;
                         ctrl.Top = 0;
                         ctrl.Height = parent.ClientSize.Height;
                         ctrl.Anchor = AnchorStyles.Top | AnchorStyles.Bottom | AnchorStyles.Right;
