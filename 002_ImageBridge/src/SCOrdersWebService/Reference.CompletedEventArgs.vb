@@ -10,7 +10,7 @@ Namespace SCOrdersWebService
 
     ''' <summary>
     ''' Completion data of the asynchronous calls whose completion types the handler delegates in
-    ''' Reference.2.vb name. Their result types are not in this reference, so Result is an Object.
+    ''' Reference.EnumsAndDelegates.vb name. Their result types are not in this reference, so Result is an Object.
     ''' </summary>
     <CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9037.0"), DebuggerStepThroughAttribute(), ComponentModel.DesignerCategoryAttribute("code")>  _
     Public Class AssignParentSkuToShadowSkuCompletedEventArgs
