@@ -200,8 +200,7 @@ namespace EvnoLia.RealTimeSupport.Client.SignalR.Concrete
         /// </summary>
         public async Task<RestResult<UnshipResult>> UnshipOrderById(string markerId, int orderId)
         {
-            var result = await connection.InvokeAsync<RestResult<UnshipResult>>(HubMethods.RequestUnshipOrderById, markerId, orderId);
-            return result;
+            return await connection.InvokeAsync<RestResult<UnshipResult>>(HubMethods.RequestUnshipOrderById, markerId, orderId);
         }
 
         public async Task<Result> MarkFilesReceivedSuccessfully(Guid correlationId, string fileName)

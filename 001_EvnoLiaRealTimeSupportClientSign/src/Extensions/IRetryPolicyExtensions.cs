@@ -27,8 +27,7 @@ namespace EvnoLia.RealTimeSupport.Client.SignalR.Extensions
                 {
                     // Elapsed time is measured from the first failure, so the first context
                     // reports roughly zero.
-                    DateTime timestamp = firstRetryTimestamp ?? DateTime.UtcNow;
-                    firstRetryTimestamp ??= timestamp;
+                    firstRetryTimestamp ??= DateTime.UtcNow;
 
                     var elapsedTime = DateTime.UtcNow - firstRetryTimestamp.Value;
                     RetryContext context = ConstructRetryContext(retries, elapsedTime, exception);
@@ -46,8 +45,7 @@ namespace EvnoLia.RealTimeSupport.Client.SignalR.Extensions
                         throw;
                     }
 
-                    TimeSpan delay = rawDelay.Value;
-                    await Task.Delay(delay);
+                    await Task.Delay(rawDelay.Value);
                     // The counter is raised after waiting, so the policy sees 0 on the first
                     // failure.
                     retries++;

@@ -29,7 +29,7 @@ namespace EvnoLia.RealTimeSupport.Client.SignalR.Policies
         private bool IsUnauthorized(Exception exception)
         {
             // A 401 is detected only by "401" appearing somewhere in the exception message text.
-            return exception?.Message.Contains($"{401}") == true;
+            return exception?.Message.Contains("401") == true;
         }
     }
 }

@@ -42,7 +42,7 @@ namespace EvnoLia.RealTimeSupport.Client.SignalR.Policies
 
         public bool IsUnauthorized(Exception exception)
         {
-            return exception?.Message.Contains($"{401}") == true;
+            return exception?.Message.Contains("401") == true;
         }
     }
 }

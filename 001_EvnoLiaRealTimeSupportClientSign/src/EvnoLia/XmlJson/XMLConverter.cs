@@ -18,8 +18,7 @@ namespace EvnoLia.XmlJson
         public static string ToJson(string xmlValue)
         {
             var dictionaryFormat = ToDictionary(xmlValue);                
-            var resultJsonString = JsonConvert.SerializeObject(dictionaryFormat, Formatting.Indented);
-            return resultJsonString;
+            return JsonConvert.SerializeObject(dictionaryFormat, Formatting.Indented);
         }
 
         public static IDictionary<string, object> ToDictionary(this string xmlValue)
@@ -35,8 +34,7 @@ namespace EvnoLia.XmlJson
         private static IDictionary<string, object> ParseXmlValueAsDictionary(this string xmlString)
         {
             var xDocument = XDocument.Parse(xmlString);
-            var dictionaryFormat = ToDictionary(xDocument.Elements());
-            return dictionaryFormat;
+            return ToDictionary(xDocument.Elements());
         }
 
         private static IDictionary<string, object> ToDictionary(this IEnumerable<XElement> elements)
@@ -101,8 +99,7 @@ namespace EvnoLia.XmlJson
             // Whitespace is trimmed first so that indented embedded XML is still recognised. Only
             // the first and last characters are checked.
             var str = value.Trim(TRIM_CHARS);
-            var isXmlValue = str.StartsWith(TAG_START) && str.EndsWith(TAG_END);
-            return isXmlValue;
+            return str.StartsWith(TAG_START) && str.EndsWith(TAG_END);
         }
     }
 }
