@@ -136,8 +136,7 @@ namespace EvnoLia.RealTimeSupport.Client.WinForms
                         using (new WaitCursor(this))
                         using (new Disabler(pnlMain))
                         {
-                            var anns = _active;
-                            var filtered = FilterList(anns);
+                            var filtered = FilterList(_active);
 
                             pnlList.SuspendLayout();
                             try

@@ -566,14 +566,13 @@ namespace EvnoLia.RealTimeSupport.Client.WinForms
 
         private InstallationMeta ConstructInstallationMeta(string markerId)
         {
-            var installationMeta = new InstallationMeta
+            return new InstallationMeta
             {
                 Product = _product,
                 ProductVersion = _productVersion,
                 MachineName = string.Format(_MACHINE_NAME, markerId),
                 MarkerId = markerId
             };
-            return installationMeta;
         }
 
         private async Task RegisterInstallation()
@@ -629,9 +628,8 @@ namespace EvnoLia.RealTimeSupport.Client.WinForms
                 return;
             }
 
-            // Counts are taken before marshalling to the UI thread, so they reflect the state at
+            // The count is taken before marshalling to the UI thread, so it reflects the state at
             // call time.
-            var count = VisibleAnnouncementsCount;
             var countNew = NewAnnouncementsCount;
 
             try
