@@ -195,7 +195,7 @@ public class RealTimeSupportClientTests : IDisposable
             var items = dialog.Controls.OfType<ListView>().Single().Items;
             Assert.Equal(new[] { "a", "old a", "1" }, items["a"].SubItems.Cast<ListViewItem.ListViewSubItem>().Select(s => s.Text));
             items["a"].Checked = false;
-            ((Button)dialog.AcceptButton).PerformClick();
+            dialog.AcceptButton.PerformClick();
         });
         Assert.Equal(new Dictionary<string, object> { { "b", "2" } }, await pushing);
         Assert.Equal(new[] { "a", "b" }, asked);

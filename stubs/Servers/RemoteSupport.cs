@@ -400,7 +400,7 @@ public class ReceiverHub(SupportDesk desk) : Hub
             {
                 await desk.Senders.Clients.Client(installation.ConnectionId).SendAsync("ReceiverLeft", me.Meta);
             }
-            var meta = (object)installation ?? new Res.InstallationMeta { MarkerId = markerId };
+            var meta = installation ?? new Res.InstallationMeta { MarkerId = markerId };
             await Clients.OthersInGroup(markerId).SendAsync("AnotherReceiverLeft", meta, me.Meta);
             await Clients.Group(markerId).SendAsync("AnyReceiverLeft", meta, me.Meta);
         }
