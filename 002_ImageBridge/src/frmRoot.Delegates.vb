@@ -54,15 +54,15 @@ Partial Public Class frmRoot
 
     Private Delegate Sub RefreshProductDetailsDelegate()
     'Prepare delegate		
-    Private Delegate Sub prepare01_delegate(ByVal count As Integer, ByRef lvi As ListViewItem)
-    Private Delegate Sub prepare02_delegate()
+    Private Delegate Sub prepareImageLoadingDelegate(ByVal count As Integer, ByRef lvi As ListViewItem)
+    Private Delegate Sub incrementPbImagesDelegate()
     'Finish delegate
-    Private Delegate Sub finish_delegate(ByVal count As Integer)
+    Private Delegate Sub finishImageLoadingDelegate(ByVal count As Integer)
     ''' <summary>
     ''' Bundles the product, its images, the list item and the selection count so one call carries
     ''' them all.
     ''' </summary>
-    Private Delegate Sub accessControlDelegate(ByVal productInfo As ShipBridge.Magento.Product, ByVal selectedItemsCount As Integer, ByVal lvi As ListViewItem, ByVal images As ShipBridge.Magento.ProductImage())
+    Private Delegate Sub showMagentoImagesDelegate(ByVal productInfo As ShipBridge.Magento.Product, ByVal selectedItemsCount As Integer, ByVal lvi As ListViewItem, ByVal images As ShipBridge.Magento.ProductImage())
     
     ''' <summary>
     ''' Passes the whole product array in one call rather than one product at a time.

@@ -42,7 +42,7 @@ Partial Public Class frmRoot
 
         Try
             ' LastSearch is pipe-separated as user|setting|search|page|. The trailing field
-            ' receives the product ID in accessControl. A failure to save must not stop results
+            ' receives the product ID in showMagentoImages. A failure to save must not stop results
             ' from showing.
             frmOptions.SetValue("LastSearch", _userId & "|" & _settingName & "|" & tbSKU.Text & "|" & pageNumber & "|")
         Catch ex As Exception
@@ -57,7 +57,7 @@ Partial Public Class frmRoot
                     For Each prdct As Product In magento_products
                         Dim lvi As New ListViewItem
                         ' Column 0 holds product_id, 1 the name and 2 the upper-cased SKU.
-                        ' prepare01 and the link handlers read these indices.
+                        ' prepareImageLoading and the link handlers read these indices.
                         lvi.Text = prdct.product_id
                         lvi.SubItems.Add(prdct.name)
                         lvi.SubItems.Add(prdct.sku.ToUpperInvariant)
@@ -97,7 +97,7 @@ Partial Public Class frmRoot
             ' attempting to restart thread to update products on load products result 1
             If thread0 IsNot Nothing Then
                 If thread0.IsAlive Then
-                    ' threadLoadImages and accessControl catch ThreadAbortException, so an aborted
+                    ' threadLoadImages and showMagentoImages catch ThreadAbortException, so an aborted
                     ' earlier load ends silently.
                     thread0.Abort()
                 End If
@@ -170,9 +170,9 @@ Partial Public Class frmRoot
         End Try
     End Sub
 
-    Private Sub prepare01(ByVal count As Integer, ByRef lvi As ListViewItem)
+    Private Sub prepareImageLoading(ByVal count As Integer, ByRef lvi As ListViewItem)
         If InvokeRequired Then
-            Invoke(New prepare01_delegate(AddressOf prepare01), New Object() {count, lvi})
+            Invoke(New prepareImageLoadingDelegate(AddressOf prepareImageLoading), New Object() {count, lvi})
             Return
         End If
 
@@ -199,7 +199,7 @@ Partial Public Class frmRoot
 
     Private Sub incrementPbImages()
         If pbImages.InvokeRequired Then
-            pbImages.Invoke(New prepare02_delegate(AddressOf incrementPbImages))
+            pbImages.Invoke(New incrementPbImagesDelegate(AddressOf incrementPbImages))
         Else
             ' The bound check keeps Value from exceeding Maximum, which would throw
             ' ArgumentOutOfRangeException.
@@ -207,9 +207,9 @@ Partial Public Class frmRoot
         End If
     End Sub
 
-    Private Sub finish_this(ByVal count As Integer)
+    Private Sub finishImageLoading(ByVal count As Integer)
         If InvokeRequired Then
-            Invoke(New finish_delegate(AddressOf finish_this), New Object() {count})
+            Invoke(New finishImageLoadingDelegate(AddressOf finishImageLoading), New Object() {count})
             Return
         End If
 
@@ -225,9 +225,9 @@ Partial Public Class frmRoot
     ''' Runs entirely on the UI thread. Application.DoEvents keeps the form responsive while slots
     ''' load and lets StopLoading change mid-loop.
     ''' </summary>
-    Private Sub accessControl(ByVal productInfo As Product, ByVal selectedItemsCount As Integer, ByVal lvi As ListViewItem, ByVal images As ShipBridge.Magento.ProductImage())
+    Private Sub showMagentoImages(ByVal productInfo As Product, ByVal selectedItemsCount As Integer, ByVal lvi As ListViewItem, ByVal images As ShipBridge.Magento.ProductImage())
         If Me.InvokeRequired Then
-            Me.Invoke(New accessControlDelegate(AddressOf accessControl), New Object() {productInfo, selectedItemsCount, lvi, images})
+            Me.Invoke(New showMagentoImagesDelegate(AddressOf showMagentoImages), New Object() {productInfo, selectedItemsCount, lvi, images})
         Else
             Try
                 If selectedItemsCount > 0 Then
@@ -251,7 +251,7 @@ Partial Public Class frmRoot
                         ' miOptionsSizeReq_Click, skips controls derived from ProductImage.
                         If c.GetType Is GetType(ProductImage) Then
                             CType(c, ProductImage).ResetState(Nothing, Nothing, False)
-                            ' Exit Try skips straight past the loading, but finish_this below
+                            ' Exit Try skips straight past the loading, but finishImageLoading below
                             ' still runs.
                             If global_vars.StopLoading Then Exit Try
                             Application.DoEvents()
@@ -262,7 +262,7 @@ Partial Public Class frmRoot
 
                     Dim pos As Integer = 0
                     ' Sets the progress bar maximum before the loop starts incrementing it.
-                    prepare01(count, lvi)
+                    prepareImageLoading(count, lvi)
 
                     If frmOptions.GetUseMagento Then
                         If images IsNot Nothing Then
@@ -355,7 +355,7 @@ Partial Public Class frmRoot
 
             ' Runs on every path out of the Try, including stop and error, so the stop button and
             ' cursor are always reset.
-            finish_this(selectedItemsCount)
+            finishImageLoading(selectedItemsCount)
         End If
     End Sub
 
@@ -375,7 +375,7 @@ Partial Public Class frmRoot
 
 
             ' Invoke is synchronous, so this worker waits until every slot has been filled.
-            accessControl(magento_product, selectedItemsCount, lvi, magento_images)
+            showMagentoImages(magento_product, selectedItemsCount, lvi, magento_images)
         Catch ex As Threading.ThreadAbortException
         Catch ex2 As Exception
             MessageBox.Show(BRSHelper.CleanUpSoapError(ex2.Message) & vbCrLf & vbCrLf & _

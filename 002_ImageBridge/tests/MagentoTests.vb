@@ -45,7 +45,7 @@ Public Class MagentoTests
         Dim images = ShipBridge.Magento.ProductImage.List(Magento.Url, Magento.Session, New Object() {"1"})
         Assert.Equal({1, 2, 3}, images.Select(Function(i) CType(i.position, Integer)))
         Assert.Equal({"Front", "Side", "Top"}, images.Select(Function(i) i.label))
-        ' accessControl reads the roles by reflection.
+        ' showMagentoImages reads the roles by reflection.
         Dim types = CType(images(0).GetType().InvokeMember("types", Reflection.BindingFlags.GetProperty, Nothing, images(0), Nothing), String())
         Assert.Equal({"image", "small_image", "thumbnail"}, types)
         Assert.Equal(StubServer.Instance.Url & "/magento/media/catalog/product/b/l/blue-mug-side.jpg", images(1).url)
