@@ -145,7 +145,7 @@ Partial Friend Class frmEditImage
             Dim fontColor As Integer = 0
             Dim markTextFont As Font = Nothing
             Dim resizeto As String = Nothing
-            Dim sceducing As Size = Size.Empty
+            Dim resizeSize As Size = Size.Empty
             Dim quality As Integer = 100
             ' The default is the designer state of the always-overwrite option.
             Dim AllwaysOverwrite As Boolean = Me.rbSaveOverwriteAlways.Checked
@@ -167,18 +167,18 @@ Partial Friend Class frmEditImage
                     ' unchanged.
                     Dim xy() As String = resizeto.Split(","c)
 
-                    sceducing.Width = CInt(xy(0))
-                    sceducing.Height = CInt(xy(1))
+                    resizeSize.Width = CInt(xy(0))
+                    resizeSize.Height = CInt(xy(1))
 
                     ' IsEmpty is true only when both parts are zero, so "0,0" means no preset
                     ' size.
-                    If Not sceducing.IsEmpty Then
+                    If Not resizeSize.IsEmpty Then
                         ' Index 4 is the only resize choice under which nudWidth_ValueChanged
                         ' acts. Setting it first lets the width assignment below derive the height
                         ' when proportions are kept.
                         Me.cmbResizeImage.SelectedIndex = 4
 
-                        Me.nudWidth.Value = sceducing.Width
+                        Me.nudWidth.Value = resizeSize.Width
 
                     End If
 
@@ -249,7 +249,7 @@ Partial Friend Class frmEditImage
 
                 ' The codes map row by row to combo indexes 0 to 8, so the cmbPosition items must
                 ' stay in this order.
-                Select Case xy(2).ToString
+                Select Case xy(2)
 
                     Case "TL"
 
@@ -393,7 +393,7 @@ Partial Friend Class frmEditImage
             If Me.cbRetainAspect.Checked Then
                 If (cntl Is Me.nudWidth) Then
                     ' set height
-                    h = CType(w * imgRatio, Single)
+                    h = w * imgRatio
 
                     ' NumericUpDown.Value throws when set outside Minimum..Maximum, so the derived
                     ' value is clamped first.
@@ -408,7 +408,7 @@ Partial Friend Class frmEditImage
                 ElseIf (cntl Is Me.nudHeight) Then
 
                     ' set width
-                    w = CType(h / imgRatio, Single)
+                    w = h / imgRatio
 
                     If (w < Convert.ToSingle(Me.nudWidth.Minimum)) Then
                         Me.nudWidth.Value = Me.nudWidth.Minimum
