@@ -158,8 +158,8 @@ Partial Public Class frmRoot
                 End If
 
                 If File.Exists(fn) Then
-                    Dim newSrc As String = Path.Combine(imgPath, Path.GetFileName(fn))
-                    File.Move(fn, newSrc)
+                    Dim recycledPath As String = Path.Combine(imgPath, Path.GetFileName(fn))
+                    File.Move(fn, recycledPath)
                 End If
             End If
         Catch
@@ -187,13 +187,13 @@ Partial Public Class frmRoot
                     End If
                 Catch
                 End Try
-                Dim newSrc As String = Path.Combine(imgPath, fameOnly)
+                Dim recycledPath As String = Path.Combine(imgPath, fameOnly)
                 If isFile Then
-                    File.Copy(url, newSrc)
+                    File.Copy(url, recycledPath)
                 Else
                     Dim web As New WebClient
                     url = GetUrl(url)
-                    web.DownloadFileAsync(New Uri(url), newSrc)
+                    web.DownloadFileAsync(New Uri(url), recycledPath)
                 End If
 
             End If
@@ -293,7 +293,7 @@ Partial Public Class frmRoot
         imgImageZoom = Nothing
         srcImageZoomSource = source
         strImageZoomProductID = ProductID
-        strImageZoomIsPDF = fileType = FileType.PDF
+        imageZoomIsPDF = fileType = FileType.PDF
 
         ' With no url the zoom panel hides and the left pane spans all three rows. Otherwise the
         ' left pane gives one row back to the zoom panel.
@@ -426,19 +426,19 @@ Partial Public Class frmRoot
     ''' current culture.
     ''' </summary>
     Public Shared Function GetFileSize(length As Long, Optional round As Boolean = False) As String
-        Dim dblValue As Single = length
+        Dim scaledLength As Single = length
         Dim i As Integer = 0
         Dim suffix As String() = {"bytes", "KB", "MB", "GB", "TB", "PB"}
 
-        Do While dblValue > 1024
-            dblValue /= 1024 : i += 1
+        Do While scaledLength > 1024
+            scaledLength /= 1024 : i += 1
         Loop
 
         If round Then
-            Return String.Format("{0:N0} {1}", dblValue, suffix(i))
+            Return String.Format("{0:N0} {1}", scaledLength, suffix(i))
         End If
 
-        Return String.Format("{0:N3} {1}", dblValue, suffix(i))
+        Return String.Format("{0:N3} {1}", scaledLength, suffix(i))
     End Function
 
 
@@ -587,9 +587,9 @@ Partial Public Class frmRoot
             MessageBox.Show(BRSHelper.CleanUpSoapError(ex.Message) & vbNewLine & vbNewLine & ex.StackTrace, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
 
-        For Each cClmtHead As ColumnHeader In Me.lvSKUsFound.Columns
+        For Each ch As ColumnHeader In Me.lvSKUsFound.Columns
             ' -2 autosizes each column to its heading.
-            cClmtHead.Width = -2
+            ch.Width = -2
         Next
 
         ' If only one result (any search), select it

@@ -95,21 +95,21 @@ Partial Public Class frmRoot
             lblImages.Text = "Getting image list from store for product ID " & lvSKUsFound.Items(0).Text & ". Please wait..."
 
             ' attempting to restart thread to update products on load products result 1
-            If thread0 IsNot Nothing Then
-                If thread0.IsAlive Then
+            If imageLoadThread IsNot Nothing Then
+                If imageLoadThread.IsAlive Then
                     ' threadLoadImages and showMagentoImages catch ThreadAbortException, so an aborted
                     ' earlier load ends silently.
-                    thread0.Abort()
+                    imageLoadThread.Abort()
                 End If
             End If
 
             Dim li As ListViewItem = lvSKUsFound.Items(0)
 
-            thread0 = New Threading.Thread(AddressOf threadLoadImages)
+            imageLoadThread = New Threading.Thread(AddressOf threadLoadImages)
             pbImages.Visible = False
             ' Index 0 is the selected count and index 1 the item. threadLoadImages reads them in
             ' that order.
-            thread0.Start(New Object() {lvSKUsFound.SelectedItems.Count, li})
+            imageLoadThread.Start(New Object() {lvSKUsFound.SelectedItems.Count, li})
 
         Else
             lblResults.Text = String.Format("Showing results {0} products", _rowCount)

@@ -40,7 +40,7 @@ Partial Public Class frmRoot
             ' --------------------------------------------------------------------------------------
             ' - CR: Search must cancel getting full product list.                                  -
             ' --------------------------------------------------------------------------------------
-            If (Not thread0 Is Nothing) AndAlso thread0.IsAlive Then thread0.Abort()
+            If (Not imageLoadThread Is Nothing) AndAlso imageLoadThread.IsAlive Then imageLoadThread.Abort()
 
             pbImages.Visible = False
             lblImages.Text = "Searching for products. Please wait..."
@@ -111,11 +111,11 @@ Partial Public Class frmRoot
     End Sub
 
     Private Sub btnStopImages_Click(sender As Object, e As EventArgs) Handles btnStopImages.Click
-        ' The loading loops check StopLoading. The Magento load also runs on thread0, so that
+        ' The loading loops check StopLoading. The Magento load also runs on imageLoadThread, so that
         ' thread is aborted.
         global_vars.StopLoading = True
 
-        If (Not thread0 Is Nothing) AndAlso thread0.IsAlive Then thread0.Abort()
+        If (Not imageLoadThread Is Nothing) AndAlso imageLoadThread.IsAlive Then imageLoadThread.Abort()
     End Sub
 #End Region
 
@@ -167,7 +167,7 @@ Partial Public Class frmRoot
 
     ''' <summary>
     ''' Selecting a SKU reloads the whole details area. In Magento mode it first raises StopLoading
-    ''' and aborts thread0 so no earlier load keeps filling the panels. The loading loops below call
+    ''' and aborts imageLoadThread so no earlier load keeps filling the panels. The loading loops below call
     ''' DoEvents, so this handler can run again while a previous run is still inside one of them.
     ''' </summary>
     Private Sub lvSKUsFound_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lvSKUsFound.SelectedIndexChanged
@@ -178,7 +178,7 @@ Partial Public Class frmRoot
             ' --------------------------------------------------------------------------------------
             ' - CR: Search must Refresh loading Progress                                           -
             ' --------------------------------------------------------------------------------------
-            If (Not thread0 Is Nothing) AndAlso thread0.IsAlive Then thread0.Abort()
+            If (Not imageLoadThread Is Nothing) AndAlso imageLoadThread.IsAlive Then imageLoadThread.Abort()
             ' Thread.Abort does not wait for the thread to end, so the pause gives the aborted
             ' load a moment to unwind before StopLoading is cleared again.
             Thread.Sleep(100)
@@ -222,13 +222,13 @@ Partial Public Class frmRoot
                     pnlBottomRight.Visible = False
                     Application.DoEvents()
 
-                    thread0 = New Thread(New ParameterizedThreadStart(AddressOf threadLoadImages))
+                    imageLoadThread = New Thread(New ParameterizedThreadStart(AddressOf threadLoadImages))
                     lblImages.Text = "Getting image list from store for product '" & lvic.SubItems(1).Text & "'. Please wait..."
                     pbImages.Visible = False
                     ' The thread gets an array of the selection count and the selected item. Exit
                     ' Sub skips the "Ready" and cursor reset at the end, so the wait cursor and
                     ' hidden panels set above stay as they are here.
-                    thread0.Start(New Object() {lvSKUsFound.SelectedItems.Count, lvic})
+                    imageLoadThread.Start(New Object() {lvSKUsFound.SelectedItems.Count, lvic})
 
                     Exit Sub
                 End If
@@ -236,35 +236,35 @@ Partial Public Class frmRoot
                 Dim imagesCount As Integer = 0
                 Dim pis As DataTable = Nothing
 
-                Dim pi1 As SCOrdersWebService.ProductImage() = Nothing
-                Dim pi2 As SCOrdersWebService.ProductImageInfo() = Nothing
+                Dim productImages As SCOrdersWebService.ProductImage() = Nothing
+                Dim imageInfos As SCOrdersWebService.ProductImageInfo() = Nothing
 
-                Dim kii As SCOrdersWebService.KitInfo = Nothing
-                Dim kiiImagesCount As Integer = 0
+                Dim kit As SCOrdersWebService.KitInfo = Nothing
+                Dim kitImagesCount As Integer = 0
 
-                ' ListProductImageInfo is tried first. If it throws, ListProductImages fills pi1
+                ' ListProductImageInfo is tried first. If it throws, ListProductImages fills productImages
                 ' instead and no kit info is read. If that call fails too, the outer Catch shows
                 ' the error.
                 If frmOptions.GetUseWeb Then
                     Using ws = BRSHelper.GetWebService()
                         Try
-                            pi2 = ws.ListProductImageInfo(lvic.Text)
+                            imageInfos = ws.ListProductImageInfo(lvic.Text)
 
-                            imagesCount = pi2.Length
+                            imagesCount = imageInfos.Length
 
                             If BRSHelper.SupportsKits Then
                                 Try
-                                    kii = ws.GetKitInfo(lvic.Text)
+                                    kit = ws.GetKitInfo(lvic.Text)
 
-                                    If kii IsNot Nothing Then
-                                        For Each kitItem In kii.Items
+                                    If kit IsNot Nothing Then
+                                        For Each kitItem In kit.Items
                                             For Each img In kitItem.Images
                                                 ' Only default, main-description and supplement
                                                 ' images of kit items are counted, matching the
                                                 ' images the kit loop below advances the progress
                                                 ' bar for.
                                                 If img.IsDefault OrElse img.IsMainDescriptionImage OrElse img.IsSupplementImage Then
-                                                    kiiImagesCount += 1
+                                                    kitImagesCount += 1
                                                 End If
                                             Next
                                         Next
@@ -272,8 +272,8 @@ Partial Public Class frmRoot
                                 Catch : End Try
                             End If
                         Catch
-                            pi1 = ws.ListProductImages(lvic.Text)
-                            imagesCount = pi1.Length
+                            productImages = ws.ListProductImages(lvic.Text)
+                            imagesCount = productImages.Length
                         End Try
                     End Using
                 Else
@@ -288,9 +288,9 @@ Partial Public Class frmRoot
                 ' Example: 1 gives "1 image in use", 3 gives "3 images in use".
                 lblImgCounter.Text = String.Format("{0} image{1} in use", imagesCount, IIf(imagesCount = 1, "", "s"))
 
-                If kii IsNot Nothing Then
+                If kit IsNot Nothing Then
                     ' Appended only when kit info was read, e.g. " + 2 by kit items".
-                    lblImgCounter.Text &= String.Format(" + {0} by kit items", kiiImagesCount)
+                    lblImgCounter.Text &= String.Format(" + {0} by kit items", kitImagesCount)
                 End If
 
                 ' Every box is cleared before filling, so a product with fewer images shows none
@@ -318,8 +318,8 @@ Partial Public Class frmRoot
 
                 ' With no images the old Maximum is kept. The Value < Maximum checks below keep
                 ' Value from going past Maximum, which would throw.
-                If (imagesCount + kiiImagesCount) > 0 Then
-                    pbImages.Maximum = imagesCount + kiiImagesCount
+                If (imagesCount + kitImagesCount) > 0 Then
+                    pbImages.Maximum = imagesCount + kitImagesCount
                     pbImages.Value = 0
                     btnStopImages.Enabled = True
                 End If
@@ -330,8 +330,8 @@ Partial Public Class frmRoot
                 If pnlImages.VerticalScroll.Maximum >= topInd Then pnlImages.VerticalScroll.Value = topInd
 
                 If frmOptions.GetUseWeb Then
-                    If pi2 IsNot Nothing Then
-                        For Each img In pi2
+                    If imageInfos IsNot Nothing Then
+                        For Each img In imageInfos
                             If global_vars.StopLoading Then GoTo StopLoadImages
 
                             Dim isDefault = img.IsDefault
@@ -373,7 +373,7 @@ Partial Public Class frmRoot
                         ' Second pass: images with no fixed role go to the "other" panel. One
                         ' whose ImageID is already there is not added twice, but it still advances
                         ' the progress bar so the bar can reach the total.
-                        For Each img In pi2
+                        For Each img In imageInfos
                             If global_vars.StopLoading Then GoTo StopLoadImages
 
                             Dim isDefault = img.IsDefault
@@ -382,20 +382,20 @@ Partial Public Class frmRoot
                             Dim supImgOrder = img.SupplementImageOrder
 
                             If Not isDefault AndAlso Not isMainDesc AndAlso Not isSupImg Then
-                                Dim isAviable = False
+                                Dim alreadyShown = False
                                 Dim imgP As New ProductImage(img)
                                 imgP.ShowImageOnly = True
 
                                 For Each c As Control In pnlpiOther.Controls
                                     If TypeOf c Is ProductImage Then
                                         If CType(c, ProductImage).ImageID = imgP.ImageID Then
-                                            isAviable = True
+                                            alreadyShown = True
                                             Exit For
                                         End If
                                     End If
                                 Next
 
-                                If Not isAviable Then
+                                If Not alreadyShown Then
                                     pnlpiOther.Controls.Add(imgP)
                                 End If
 
@@ -406,15 +406,15 @@ Partial Public Class frmRoot
 
                         If pnlImages.VerticalScroll.Maximum >= topInd Then pnlImages.VerticalScroll.Value = topInd
 
-                        If kii IsNot Nothing Then
+                        If kit IsNot Nothing Then
                             Dim lbl As New Label
                             lbl.Dock = DockStyle.Top
                             lbl.Font = lblProductName.Font
 
-                            If kii.Items.Length = 0 Then
+                            If kit.Items.Length = 0 Then
                                 lbl.Text = "Kit does not contain any items"
                             Else
-                                lbl.Text = String.Format("{0} item{1} in kit", kii.Items.Length, IIf(kii.Items.Length <> 1, "s", ""))
+                                lbl.Text = String.Format("{0} item{1} in kit", kit.Items.Length, IIf(kit.Items.Length <> 1, "s", ""))
                             End If
 
                             lbl.TextAlign = ContentAlignment.MiddleCenter
@@ -424,7 +424,7 @@ Partial Public Class frmRoot
                             ' Each docked control is brought to the front after adding. Docking
                             ' handles the front-most control last, so each new block stacks below
                             ' the ones added before it.
-                            For Each kItem In kii.Items
+                            For Each kItem In kit.Items
                                 Dim pnl As New Panel
                                 pnl.Dock = DockStyle.Top
                                 pnl.AutoSize = True
@@ -555,7 +555,7 @@ Partial Public Class frmRoot
                             Next
                         End If
                     Else
-                        For Each img In pi1
+                        For Each img In productImages
                             If global_vars.StopLoading Then GoTo StopLoadImages
 
                             Dim isDefault = img.IsDefault
@@ -584,7 +584,7 @@ Partial Public Class frmRoot
 
                         If pnlImages.VerticalScroll.Maximum >= topInd Then pnlImages.VerticalScroll.Value = topInd
 
-                        For Each img In pi1
+                        For Each img In productImages
                             If global_vars.StopLoading Then GoTo StopLoadImages
 
                             Dim isDefault = img.IsDefault
@@ -593,20 +593,20 @@ Partial Public Class frmRoot
                             Dim supImgOrder = img.SupplementImageOrder
 
                             If Not isDefault AndAlso Not isMainDesc AndAlso Not isSupImg Then
-                                Dim isAviable = False
+                                Dim alreadyShown = False
                                 Dim imgP As New ProductImage(img)
                                 imgP.ShowImageOnly = True
 
                                 For Each c As Control In pnlpiOther.Controls
                                     If TypeOf c Is ProductImage Then
                                         If CType(c, ProductImage).ImageID = imgP.ImageID Then
-                                            isAviable = True
+                                            alreadyShown = True
                                             Exit For
                                         End If
                                     End If
                                 Next
 
-                                If Not isAviable Then
+                                If Not alreadyShown Then
                                     pnlpiOther.Controls.Add(imgP)
                                 End If
 
@@ -646,20 +646,20 @@ Partial Public Class frmRoot
                             End If
                             indexSup += 1
                         Else
-                            Dim isAviable = False
+                            Dim alreadyShown = False
                             Dim imgP As New ProductImage(row)
                             imgP.ShowImageOnly = True
 
                             For Each c As Control In pnlpiOther.Controls
                                 If TypeOf c Is ProductImage Then
                                     If CType(c, ProductImage).ImageID = imgP.ImageID Then
-                                        isAviable = True
+                                        alreadyShown = True
                                         Exit For
                                     End If
                                 End If
                             Next
 
-                            If Not isAviable Then
+                            If Not alreadyShown Then
                                 pnlpiOther.Controls.Add(imgP)
                             End If
                         End If
@@ -685,9 +685,6 @@ StopLoadImages:
         lblImages.Text = "Ready"
         btnStopImages.Enabled = False
 
-        Dim mp = MousePosition
-        mp = lvSKUsFound.PointToClient(mp)
-
         ' With nothing selected the details are hidden by the timer rather than at once.
         If lvSKUsFound.SelectedItems.Count = 0 Then
             timerHideDetails.Start()
@@ -712,7 +709,7 @@ StopLoadImages:
         global_vars.StopLoading = True
         ClosingDown = True
 
-        If (Not thread0 Is Nothing) AndAlso thread0.IsAlive Then thread0.Abort()
+        If (Not imageLoadThread Is Nothing) AndAlso imageLoadThread.IsAlive Then imageLoadThread.Abort()
         If (Not thread1 Is Nothing) AndAlso thread1.IsAlive Then thread1.Abort()
     End Sub
 

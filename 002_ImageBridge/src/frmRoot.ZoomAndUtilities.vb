@@ -33,7 +33,7 @@ Partial Public Class frmRoot
                     pbImageZoom.SizeMode = PictureBoxSizeMode.Zoom
                 End If
 
-                Dim blnCanEdit As Boolean = Not strImageZoomIsPDF
+                Dim blnCanEdit As Boolean = Not imageZoomIsPDF
                 ' Images from the BRS source are view only in preview mode.
                 If IsPreviewMode AndAlso srcImageZoomSource = ImageZoomSource.BRS Then blnCanEdit = False
                 btnEdit.Visible = blnCanEdit ' Enable editing if it is not a PDF
@@ -619,11 +619,11 @@ Partial Public Class frmRoot
         If Not Directory.Exists(dPath) Then Directory.CreateDirectory(dPath)
 
         ' Make sure the product ID exists as a subfolder
-        If Not Directory.Exists(Path.Combine(dPath, productID.ToString)) Then Directory.CreateDirectory(Path.Combine(dPath, productID.ToString))
+        If Not Directory.Exists(Path.Combine(dPath, productID)) Then Directory.CreateDirectory(Path.Combine(dPath, productID))
 
         ' Example: destination "D:\out", product "AB12", file "a.jpg" gives
         ' "D:\out\AB12\a.jpg".
-        Return Path.Combine(Path.Combine(dPath, productID.ToString), fileName)
+        Return Path.Combine(Path.Combine(dPath, productID), fileName)
     End Function
 
     ''' <summary>

@@ -188,10 +188,7 @@ Partial Public Class frmRoot
     Friend strImageZoomUri As String, isImageZoomLoading As Boolean
     Private srcImageZoomSource As ImageZoomSource, iImageZoomId As Integer
 
-    ''' <summary>
-    ''' strImageZoomIsPDF is declared Boolean, whatever its prefix suggests.
-    ''' </summary>
-    Private strImageZoomProductID As String, strImageZoomIsPDF As Boolean
+    Private strImageZoomProductID As String, imageZoomIsPDF As Boolean
     ''' <summary>
     ''' Written out in full because iTextSharp.text, also imported, has its own Image type, and the
     ''' bare name would be ambiguous.
@@ -216,7 +213,7 @@ Partial Public Class frmRoot
     ''' <summary>
     ''' Both names share the one As clause, so each is a Thread, and each is Nothing until assigned.
     ''' </summary>
-    Friend thread0, thread1 As Thread
+    Friend imageLoadThread, thread1 As Thread
     Private _rtcClient As IRealTimeSupportClient
     ''' <summary>
     ''' Until assigned this holds Date.MinValue, so a span measured from it is very large.
