@@ -20,7 +20,7 @@ Public Class frmBundlePhoto
         Dim margin As Integer = 8
         ' Thumbnails are placed left to right, starting after the Auto-arrange button with a 16 px
         ' gap.
-        Dim top As Integer = btnAuto.Right + margin * 2
+        Dim nextLeft As Integer = btnAuto.Right + margin * 2
         Dim max As Integer = 0
         Dim imageKeys As New List(Of String)
         For Each id As String In images.Keys
@@ -48,9 +48,9 @@ Public Class frmBundlePhoto
             cb.Tag = id
             cb.BringToFront()
             AddHandler cb.CheckedChanged, AddressOf CheckBoxes_Checked
-            panel.Location = New Point(top, margin)
+            panel.Location = New Point(nextLeft, margin)
             panel.Parent = ribbonCreateTab.ContentPanel
-            top += panel.Width + margin
+            nextLeft += panel.Width + margin
             max = Math.Max(panel.Bottom, max)
             checkBoxes.Add(id, cb)
             item.ProductID = id
@@ -114,8 +114,8 @@ Public Class frmBundlePhoto
     Private cropAntOffset As Integer
     Private minimumCropLength As Integer = 16
     Private resizeTreshold As Integer = 16
-    Private handlePart1 As Integer = 16
-    Private handlePart2 As Integer = 4
+    Private handleLength As Integer = 16
+    Private handleThickness As Integer = 4
 
     Private resizeMoveHandle As ImageHandler = ImageHandler.None
     Private widgets As New List(Of Widget)
@@ -129,24 +129,24 @@ Public Class frmBundlePhoto
         pnlEdit.MinimumSize = New Size(0, 34)
 
         Dim quality As Integer = 100
-        Dim renameTarget As Boolean = True
-        Dim customStr As String = Nothing
-        Dim autoText As String = Nothing
-        Dim manualText As String = ""
-        Dim vPos As Integer = 100
-        Dim hPos As Integer = 100
-        Dim satInfo As Boolean = False
-        Dim satInfoColor As Integer = &HFFFFFF
-        Dim satInfoFont As Font = Nothing
-        Dim satInfoOffset As Integer = 0
-        Dim watermark As String = Nothing
-        Dim watermarkInFront As Boolean = False
+        Dim useImage As Boolean = True
+        Dim imagePath As String = Nothing
+        Dim markText As String = Nothing
+        Dim position As String = ""
+        Dim opacity As Integer = 100
+        Dim scale As Integer = 100
+        Dim glow As Boolean = False
+        Dim glowColor As Integer = &HFFFFFF
+        Dim markTextFont As Font = Nothing
+        Dim fontColor As Integer = 0
+        Dim resizeTo As String = Nothing
+        Dim alwaysOverwrite As Boolean = False
         ' Only quality is used from the watermarking preferences; the other variables exist to
         ' satisfy the call.
-        frmOptions.GetWatermakingPrefs(renameTarget, customStr, autoText,
-                            manualText, vPos, hPos, satInfo,
-                            satInfoColor, satInfoFont, satInfoOffset, quality,
-                            watermark, watermarkInFront)
+        frmOptions.GetWatermakingPrefs(useImage, imagePath, markText,
+                            position, opacity, scale, glow,
+                            glowColor, markTextFont, fontColor, quality,
+                            resizeTo, alwaysOverwrite)
         ' This fires ValueChanged, which syncs the spin editor and redraws.
         trbQuality.Value = quality
         rseQuality.Value = quality
@@ -619,8 +619,7 @@ Public Class frmBundlePhoto
                 End If
                 ' Limits come from the bitmap size, the same pixel space the selections are stored
                 ' in.
-                Dim dimension As Size = pbImage.Image.Size
-                Dim imageDimension As Size = dimension
+                Dim imageDimension As Size = pbImage.Image.Size
                 Dim remainderX As Integer
                 Dim remainderY As Integer
                 Dim minX As Integer = 0
@@ -706,8 +705,7 @@ Public Class frmBundlePhoto
                             r.Height += mouseDiff.Y
                     End Select
                 End If
-                Dim dimension As Size = pbImage.Image.Size
-                Dim imageDimension As Size = dimension
+                Dim imageDimension As Size = pbImage.Image.Size
                 Dim remainderX As Integer
                 Dim remainderY As Integer
                 Dim minX As Integer = 0
@@ -814,8 +812,7 @@ Public Class frmBundlePhoto
     ''' </summary>
     Private Function FromBoxToImage(ByVal p As Point) As Point
         If pbImage.Image IsNot Nothing Then
-            Dim img As Image = pbImage.Image
-            Dim imgDim As Size = img.Size
+            Dim imgDim As Size = pbImage.Image.Size
             Dim boxDim As Size = imgDim
             Dim scale As Decimal = Math.Min(1, Math.Min(CDec(pbImage.ClientRectangle.Width) / imgDim.Width, CDec(pbImage.ClientRectangle.Height) / imgDim.Height))
             If scale < 1 Then
@@ -844,8 +841,7 @@ Public Class frmBundlePhoto
     ''' </summary>
     Private Function FromBoxToImage(ByVal r As Rectangle) As Rectangle
         If pbImage.Image IsNot Nothing Then
-            Dim img As Image = pbImage.Image
-            Dim imgDim As Size = img.Size
+            Dim imgDim As Size = pbImage.Image.Size
             Dim boxDim As Size = imgDim
             Dim scale As Single = Math.Min(1, Math.Min(CSng(pbImage.ClientRectangle.Width) / imgDim.Width, CSng(pbImage.ClientRectangle.Height) / imgDim.Height))
             If scale < 1 Then
@@ -935,13 +931,13 @@ Public Class frmBundlePhoto
                 End If
                 gfx.DrawImage(w.Image, s.X + (s.Width - fw) \ 2, s.Y + (s.Height - fh) \ 2, fw, fh)
                 If paintAdorners AndAlso Not isSaving AndAlso Not ribbonSavingTab.IsSelected Then
-                    Using pen As New Pen(Color.White, 1)
-                        Using pen2 As New Pen(selectedColor)
-                            pen.DashStyle = Drawing.Drawing2D.DashStyle.Dash
-                            pen.DashPattern = {3, 3}
-                            pen.DashOffset = cropAntOffset
-                            gfx.DrawRectangle(pen2, s)
-                            gfx.DrawRectangle(pen, s)
+                    Using dashPen As New Pen(Color.White, 1)
+                        Using outlinePen As New Pen(selectedColor)
+                            dashPen.DashStyle = Drawing.Drawing2D.DashStyle.Dash
+                            dashPen.DashPattern = {3, 3}
+                            dashPen.DashOffset = cropAntOffset
+                            gfx.DrawRectangle(outlinePen, s)
+                            gfx.DrawRectangle(dashPen, s)
                         End Using
                     End Using
                     ' Corner marks have 16 px arms, so they only fit without overlapping when both
@@ -951,21 +947,21 @@ Public Class frmBundlePhoto
                         ' widened to line the marks up with the outline.
                         s.Width += 1
                         s.Height += 1
-                        Dim r As New Rectangle(s.X, s.Y, Me.handlePart2, Me.handlePart1)
+                        Dim r As New Rectangle(s.X, s.Y, Me.handleThickness, Me.handleLength)
                         gfx.FillRectangle(Brushes.LightGray, r)
-                        r = New Rectangle(s.X, s.Y, Me.handlePart1, Me.handlePart2)
+                        r = New Rectangle(s.X, s.Y, Me.handleLength, Me.handleThickness)
                         gfx.FillRectangle(Brushes.LightGray, r)
-                        r = New Rectangle(s.Right - Me.handlePart2, s.Y, Me.handlePart2, Me.handlePart1)
+                        r = New Rectangle(s.Right - Me.handleThickness, s.Y, Me.handleThickness, Me.handleLength)
                         gfx.FillRectangle(Brushes.LightGray, r)
-                        r = New Rectangle(s.Right - Me.handlePart1, s.Y, Me.handlePart1, Me.handlePart2)
+                        r = New Rectangle(s.Right - Me.handleLength, s.Y, Me.handleLength, Me.handleThickness)
                         gfx.FillRectangle(Brushes.LightGray, r)
-                        r = New Rectangle(s.X, s.Bottom - Me.handlePart1, Me.handlePart2, Me.handlePart1)
+                        r = New Rectangle(s.X, s.Bottom - Me.handleLength, Me.handleThickness, Me.handleLength)
                         gfx.FillRectangle(Brushes.LightGray, r)
-                        r = New Rectangle(s.X, s.Bottom - Me.handlePart2, Me.handlePart1, Me.handlePart2)
+                        r = New Rectangle(s.X, s.Bottom - Me.handleThickness, Me.handleLength, Me.handleThickness)
                         gfx.FillRectangle(Brushes.LightGray, r)
-                        r = New Rectangle(s.Right - Me.handlePart2, s.Bottom - Me.handlePart1, Me.handlePart2, Me.handlePart1)
+                        r = New Rectangle(s.Right - Me.handleThickness, s.Bottom - Me.handleLength, Me.handleThickness, Me.handleLength)
                         gfx.FillRectangle(Brushes.LightGray, r)
-                        r = New Rectangle(s.Right - Me.handlePart1, s.Bottom - Me.handlePart2, Me.handlePart1, Me.handlePart2)
+                        r = New Rectangle(s.Right - Me.handleLength, s.Bottom - Me.handleThickness, Me.handleLength, Me.handleThickness)
                         gfx.FillRectangle(Brushes.LightGray, r)
                     End If
                 End If

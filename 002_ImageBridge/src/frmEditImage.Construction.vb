@@ -24,8 +24,8 @@ Partial Friend Class frmEditImage
     Private resizeMoveHandle As ImageHandler = ImageHandler.None
     Private resizeTreshold As Integer = 16
 
-    Private handlePart1 As Integer = 16
-    Private handlePart2 As Integer = 4
+    Private handleLength As Integer = 16
+    Private handleThickness As Integer = 4
 
     Private isCroppingMode As Boolean = False
 

@@ -275,14 +275,14 @@ Partial Class frmEditImage
         If Me.isCropping AndAlso r.Width > 0 AndAlso r.Height > 0 Then
             e.Graphics.DrawRectangle(Pens.Black, r)
             e.Graphics.DrawRectangle(Me.dottedPen, r)
-            ' An L of two handlePart1 x handlePart2 bars in each corner, when they fit.
-            If r.Width >= 2 * Me.handlePart1 AndAlso r.Height >= 2 * Me.handlePart1 Then
-                For Each x As Integer In {r.Left, r.Right + 1 - Me.handlePart1}
-                    For Each y As Integer In {r.Top, r.Bottom + 1 - Me.handlePart1}
-                        Dim barX As Integer = If(x = r.Left, x, r.Right + 1 - Me.handlePart2)
-                        Dim barY As Integer = If(y = r.Top, y, r.Bottom + 1 - Me.handlePart2)
-                        e.Graphics.FillRectangle(Brushes.LightGray, x, barY, Me.handlePart1, Me.handlePart2)
-                        e.Graphics.FillRectangle(Brushes.LightGray, barX, y, Me.handlePart2, Me.handlePart1)
+            ' An L of two handleLength x handleThickness bars in each corner, when they fit.
+            If r.Width >= 2 * Me.handleLength AndAlso r.Height >= 2 * Me.handleLength Then
+                For Each x As Integer In {r.Left, r.Right + 1 - Me.handleLength}
+                    For Each y As Integer In {r.Top, r.Bottom + 1 - Me.handleLength}
+                        Dim barX As Integer = If(x = r.Left, x, r.Right + 1 - Me.handleThickness)
+                        Dim barY As Integer = If(y = r.Top, y, r.Bottom + 1 - Me.handleThickness)
+                        e.Graphics.FillRectangle(Brushes.LightGray, x, barY, Me.handleLength, Me.handleThickness)
+                        e.Graphics.FillRectangle(Brushes.LightGray, barX, y, Me.handleThickness, Me.handleLength)
                     Next
                 Next
             End If
