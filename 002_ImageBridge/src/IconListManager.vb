@@ -22,7 +22,7 @@ Public Class IconListManager
     ''' Key to ImageList index. ClearLists empties this together with the image list, so a
     ''' stored index never points past the list.
     ''' </summary>
-    Private Shared _extensionList As New Hashtable()
+    Private Shared _imageIndexByKey As New Hashtable()
     Private Shared _thumbDBsList As New Hashtable()
 
     ' Tiene traccia delle dimensioni originali dell'immagine per Thumb Cache
@@ -64,11 +64,11 @@ Public Class IconListManager
 
         _workingAdd = True
         ' Anti duplicati
-        While _extensionList.ContainsKey(FilePath)
+        While _imageIndexByKey.ContainsKey(FilePath)
             FilePath += "."
         End While
 
-        _extensionList.Add(FilePath, imageListPosition)
+        _imageIndexByKey.Add(FilePath, imageListPosition)
         _workingAdd = False
     End Sub
 
@@ -126,8 +126,8 @@ Public Class IconListManager
         If frmRoot.Instance.InvokeRequired Then
             Return CInt(frmRoot.Instance.Invoke(New AddIconWithStringDelegate(AddressOf AddIconWithString), key, str))
         End If
-        If _extensionList.ContainsKey(key) Then
-            Return CInt(_extensionList(key))
+        If _imageIndexByKey.ContainsKey(key) Then
+            Return CInt(_imageIndexByKey(key))
         End If
 
         ' The index is read before Add, so it is the position the new image takes.
@@ -203,15 +203,15 @@ ReCheck:
             key = key & "_USED"
         End If
 
-        If _extensionList.ContainsKey(key) Then
-            Return CInt(_extensionList(key))
+        If _imageIndexByKey.ContainsKey(key) Then
+            Return CInt(_imageIndexByKey(key))
         End If
 
         Dim dbMustBeRewritten As Boolean = False
         ' The key is upper-cased, so this matches both http and https.
         Dim isWebPath As Boolean = key.StartsWith("HTTP") AndAlso Not isFromWebService
         Dim deleteFilePath As Boolean = False
-        Dim originalFnPdf As String = Nothing
+        Dim convertedPdfFolder As String = Nothing
         Dim imgOriginal As Image = Nothing
         Dim bmpIcon As Bitmap = Nothing
         Dim originalDimens As New Size
@@ -269,7 +269,7 @@ ReCheck:
                         deleteFilePath = False
                     End If
                     filePath = jpgs(0)
-                    originalFnPdf = originalFolder
+                    convertedPdfFolder = originalFolder
                 End If
             Catch
             End Try
@@ -331,14 +331,14 @@ ReCheck:
                 IO.File.Delete(filePath)
             Catch
             End Try
-        ElseIf originalFnPdf IsNot Nothing Then
+        ElseIf convertedPdfFolder IsNot Nothing Then
             ' È un documento che è stato convertito, non ha nessun senso
             ' metterlo in Cache.
             requiresWriteCache = False
             ' The folder holds the JPEG that filePath points to, so it can only be deleted
             ' after the image has been loaded.
             Try
-                IO.Directory.Delete(originalFnPdf, True)
+                IO.Directory.Delete(convertedPdfFolder, True)
             Catch
             End Try
         End If
@@ -484,8 +484,8 @@ ReCheck:
         ' The key uses the enum's numeric value, so Open and Closed each get one cached entry.
         ' The icon is always fetched at small size, whatever size was passed to Setup.
         Dim key As String = "[Folder_" & CInt(folderType) & "]"
-        If _extensionList.ContainsKey(key) Then
-            Return CInt(_extensionList(key))
+        If _imageIndexByKey.ContainsKey(key) Then
+            Return CInt(_imageIndexByKey(key))
         End If
 
         Dim imageListPosition As Integer = _imageList.Images.Count
@@ -500,8 +500,8 @@ ReCheck:
     ''' AddFileIcon draws it anew.
     ''' </summary>
     Public Shared Sub RemoveFileIcon(filePath As String)
-        _extensionList.Remove(filePath.ToUpper())
-        _extensionList.Remove(filePath.ToUpper() & "_USED")
+        _imageIndexByKey.Remove(filePath.ToUpper())
+        _imageIndexByKey.Remove(filePath.ToUpper() & "_USED")
     End Sub
 
     ''' <summary>
@@ -510,7 +510,7 @@ ReCheck:
     ''' </summary>
     Public Shared Sub ClearLists()
         _imageList.Images.Clear()
-        _extensionList.Clear()
+        _imageIndexByKey.Clear()
     End Sub
 
     Public Shared ReadOnly Property ImageList() As ImageList

@@ -19,7 +19,7 @@ Public Class ThumbnailListView
         MyBase.New()
 
         ' Used internally to marshal listview updates to the GUI thread
-        h = New ThreadSafetyHelper(Me)
+        uiHelper = New ThreadSafetyHelper(Me)
 
         InitializeComponent()
 
@@ -103,11 +103,11 @@ Public Class ThumbnailListView
                 Select Case ListViewUpdateThread.ThreadState
                     Case Threading.ThreadState.Suspended
                         ListViewUpdateThread.Resume()
-                        h.SetCursor(Cursors.AppStarting)
+                        uiHelper.SetCursor(Cursors.AppStarting)
                         Return Threading.ThreadState.Running
                     Case Threading.ThreadState.Running
                         ListViewUpdateThread.Suspend()
-                        h.SetCursor(Cursors.Default)
+                        uiHelper.SetCursor(Cursors.Default)
                         Return Threading.ThreadState.Suspended
                 End Select
             End While
@@ -121,17 +121,17 @@ Public Class ThumbnailListView
             Dim lp() As Object = DirectCast(param, Object())
             ' Update the listview contents
             Try
-                h.SetCursor(Cursors.AppStarting)
+                uiHelper.SetCursor(Cursors.AppStarting)
                 UpdateListViewThread(CStr(lp(0)), DirectCast(lp(1), ThumbnailListView))
             Catch
-                h.LVEndUpdate()
+                uiHelper.LVEndUpdate()
             Finally
                 ' End the updating process
-                h.LVEndUpdate()
+                uiHelper.LVEndUpdate()
                 ' The field is cleared when the scan ends, so a later call for the same path is
                 ' skipped unless forced.
                 Me.ListViewUpdateThread = Nothing
-                h.SetCursor(Cursors.Default)
+                uiHelper.SetCursor(Cursors.Default)
             End Try
         Catch
         End Try
@@ -151,11 +151,11 @@ Public Class ThumbnailListView
         ' Set the Tag property to validate Async thread callbacks
         lvExpl.Tag = strPath
         ' Clear the items
-        h.LVItemsClear()
+        uiHelper.LVItemsClear()
         Application.DoEvents()
 
         ' Start the updating process
-        h.LVBeginUpdate()
+        uiHelper.LVBeginUpdate()
         ' Enumerate all files
         If Directory.Exists(strPath) Then
             Try
@@ -219,7 +219,7 @@ Public Class ThumbnailListView
             End Try
         End If
 
-        h.SetItemSorter(lvwColumnSorter)
+        uiHelper.SetItemSorter(lvwColumnSorter)
         LastOpenedDirectory = strPath
         Return True
     End Function
@@ -267,7 +267,7 @@ Public Class ThumbnailListView
         ' ImageIndex keeps its default of -1 when AddFileIcon fails or throws, and such files are
         ' never shown.
         If lvi.ImageIndex >= 0 Then
-            h.LVItemsAdd(lvi)
+            uiHelper.LVItemsAdd(lvi)
             ' One thread and one usage lookup is started per listed file.
             StartMarkRowThread(lvi)
         End If
@@ -281,7 +281,7 @@ Public Class ThumbnailListView
 
 #Region " Explorer Code "
 
-    Private h As ThreadSafetyHelper
+    Private uiHelper As ThreadSafetyHelper
     Private processed As New List(Of String)()
     ''' <summary>
     ''' Set by CopyFile and polled by ShowDownloadingThread to close the download window.
@@ -646,7 +646,7 @@ ByVal e As System.Windows.Forms.DragEventArgs) Handles lvExpl.DragDrop
         If lvExpl.SelectedItems.Count <> 1 Then : Exit Sub : End If
         Try
             Dim selectedFilename As String = System.IO.Path.GetFileName(CStr(lvExpl.SelectedItems(0).Tag))
-            Dim noProductsText As String = "No products found"
+            Dim message As String = "No products found"
             Dim hasProductsText As String = "The following product(s) are related to the image " & selectedFilename & ": " & vbCrLf & vbCrLf
 
             ' The web service is checked first and wins over Magento. With Magento on, no lookup
@@ -658,12 +658,12 @@ ByVal e As System.Windows.Forms.DragEventArgs) Handles lvExpl.DragDrop
                 End Using
                 ' Each row holds the product name at index 0 and the SKU at index 1.
                 If products.Length > 0 Then
-                    noProductsText = hasProductsText
+                    message = hasProductsText
                     For Each row As String() In products
-                        noProductsText &= String.Format("{0} (SKU: {1})" & vbCrLf, row(0), row(1))
+                        message &= String.Format("{0} (SKU: {1})" & vbCrLf, row(0), row(1))
                     Next
                 End If
-                MessageBox.Show(noProductsText, "Imagebridge", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                MessageBox.Show(message, "Imagebridge", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Exit Sub
             End If
 
@@ -678,13 +678,13 @@ ByVal e As System.Windows.Forms.DragEventArgs) Handles lvExpl.DragDrop
                 cmd.Parameters.AddWithValue("@fileName", If(selectedFilename, String.Empty))
                 Dim dr As SqlDataReader = cmd.ExecuteReader()
                 If dr.HasRows Then
-                    noProductsText = hasProductsText
+                    message = hasProductsText
                     While dr.Read
-                        noProductsText &= String.Format("{0} (SKU: {1})" & vbCrLf, dr("ProductName"), dr("ProductID"))
+                        message &= String.Format("{0} (SKU: {1})" & vbCrLf, dr("ProductName"), dr("ProductID"))
                     End While
                 End If
                 dr.Close()
-                MessageBox.Show(noProductsText, "Imagebridge", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                MessageBox.Show(message, "Imagebridge", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Catch ex As Exception
                 sql.Close()
             End Try
@@ -729,7 +729,7 @@ ByVal e As System.Windows.Forms.DragEventArgs) Handles lvExpl.DragDrop
         Dim arrFiles(lvExpl.SelectedItems.Count - 1) As String
         If arrFiles.Length > 0 Then
             ' Prepare file paths
-            For i As Integer = 0 To CInt(arrFiles.Length - 1)
+            For i As Integer = 0 To arrFiles.Length - 1
                 Dim lvi As ListViewItem = lvExpl.SelectedItems(i)
                 arrFiles(i) = CStr(lvi.Tag)
             Next
@@ -794,7 +794,7 @@ ByVal e As System.Windows.Forms.DragEventArgs) Handles lvExpl.DragDrop
     ''' <summary>
     ''' The designer sets fsWatcher.SynchronizingObject to this control, so these events arrive on
     ''' the GUI thread. That is why lvExpl and filteredItems are changed directly here and not
-    ''' through h.
+    ''' through uiHelper.
     ''' </summary>
     Private Sub fsWatcher_Changed(ByVal sender As Object, ByVal e As System.IO.FileSystemEventArgs) Handles _
     fsWatcher.Changed, fsWatcher.Created, fsWatcher.Deleted
@@ -869,13 +869,13 @@ ByVal e As System.Windows.Forms.DragEventArgs) Handles lvExpl.DragDrop
 
             lvi.Tag = strFile
             If lvi.ImageIndex >= 0 Then
-                h.LVItemsAdd(lvi)
+                uiHelper.LVItemsAdd(lvi)
                 StartMarkRowThread(lvi)
 
                 If AutoSelectNextFile Then
                     ' The flag is one-shot: only the first new file after it is set gets selected.
                     AutoSelectNextFile = False 'Only autoselect one file
-                    h.LVItemsSelect(lvi)  'This deselects all other images
+                    uiHelper.LVItemsSelect(lvi)  'This deselects all other images
                 End If
             End If
 
@@ -1020,11 +1020,11 @@ ByVal e As System.Windows.Forms.DragEventArgs) Handles lvExpl.DragDrop
 
     Private Sub GetThumbnailWeb(ByVal lvi As ListViewItem, ByVal url As String)
         Try
-            h.LVSetImageIndex(lvi, IconListManager.AddFileIcon(url, False, Nothing, False, Nothing, Nothing))
+            uiHelper.LVSetImageIndex(lvi, IconListManager.AddFileIcon(url, False, Nothing, False, Nothing, Nothing))
             ' LVSetImageIndex is a synchronous Invoke, so the index is already set when it is read
             ' here.
             If lvi.ImageIndex >= 0 Then
-                h.LVItemsAdd(lvi)
+                uiHelper.LVItemsAdd(lvi)
                 StartMarkRowWebThread(lvi, url)
             End If
         Catch ex As Exception
@@ -1122,7 +1122,7 @@ theEnd:
             Else
                 lvi.BackColor = SystemColors.Window
             End If
-            h.LVSetImageIndex(lvi, index)
+            uiHelper.LVSetImageIndex(lvi, index)
         End If
     End Sub
 
@@ -1318,12 +1318,12 @@ Public Sub Sort(ByVal column As String, ByVal asc As Boolean)
         frmRoot.UpdateProgressBar(0, 100)
 
         ' Thread updating code goes here
-        h.SetCursor(Cursors.AppStarting)
-        h.LVItemsClear()
+        uiHelper.SetCursor(Cursors.AppStarting)
+        uiHelper.LVItemsClear()
         Application.DoEvents()
 
         ' Start the updating process
-        h.LVBeginUpdate()
+        uiHelper.LVBeginUpdate()
 
         ' Enumerate all files
         Dim ftpCon As FTPClient.FTPConnection = GetFtp()
@@ -1351,13 +1351,13 @@ Public Sub Sort(ByVal column As String, ByVal asc As Boolean)
                         If fiName.StartsWith(".") Then
                             Continue For
                         End If
-                        Dim fiExt As String = Path.GetExtension(CStr(fiName)).ToUpperInvariant()
+                        Dim fiExt As String = Path.GetExtension(fiName).ToUpperInvariant()
                         If fiExt.Length > 1 Then
                             Select Case fiExt
                                 ' Extensions are compared upper-cased, so ".jpg" and ".JPG" both
                                 ' pass.
                                 Case ".JPG", ".GIF", ".TIF", ".PNG", ".PDF", ".TIFF", ".JPEG", ".BMP"
-                                    imgFiles.Add(CStr(fiName))
+                                    imgFiles.Add(fiName)
                             End Select
                         End If
                     Next
@@ -1379,15 +1379,15 @@ Public Sub Sort(ByVal column As String, ByVal asc As Boolean)
 
                             Dim fiSize As Integer = imgFileSize(strFile)
                             Dim fiMod As DateTime = imgFileData(strFile)
-                            Dim fi As New ListViewItem()
-                            fi.Text = strFile
+                            Dim lvi As New ListViewItem()
+                            lvi.Text = strFile
                             ' FTP sizes go through frmRoot.GetFileSize, while local sizes are raw
                             ' byte counts.
-                            fi.SubItems.Add(frmRoot.GetFileSize(fiSize, True).ToString(CultureInfo.InvariantCulture))
-                            fi.SubItems.Add(System.IO.Path.GetExtension(CStr(strFile)).TrimStart("."c))
-                            fi.SubItems.Add(fiMod.ToString())
+                            lvi.SubItems.Add(frmRoot.GetFileSize(fiSize, True))
+                            lvi.SubItems.Add(System.IO.Path.GetExtension(strFile).TrimStart("."c))
+                            lvi.SubItems.Add(fiMod.ToString())
                             Try
-                                fi.ImageIndex = IconListManager.AddFileIcon(strFile, False, Nothing, False, Nothing, Nothing)
+                                lvi.ImageIndex = IconListManager.AddFileIcon(strFile, False, Nothing, False, Nothing, Nothing)
                             Catch
                             End Try
                             Dim ftpHost As String = frmOptions.GetValue("FTPUrl").Trim()
@@ -1409,11 +1409,11 @@ Public Sub Sort(ByVal column As String, ByVal asc As Boolean)
                                 fiPath &= "/" & ftpRemoteDir.Trim("/"c)
                             End If
                             fiPath &= "/" & strFile
-                            fi.Tag = fiPath
+                            lvi.Tag = fiPath
 
-                            ' The item is added to lvExpl directly, not through h, so ListFtp must
+                            ' The item is added to lvExpl directly, not through uiHelper, so ListFtp must
                             ' run on the GUI thread, and activeFilter is not applied to FTP items.
-                            lvExpl.Items.Add(fi)
+                            lvExpl.Items.Add(lvi)
                         Catch
                         End Try
                     Next
@@ -1423,7 +1423,7 @@ Public Sub Sort(ByVal column As String, ByVal asc As Boolean)
 
                 Catch ex As Threading.ThreadAbortException
                 Catch ex As Exception
-                    h.LVEndUpdate()
+                    uiHelper.LVEndUpdate()
                     MessageBox.Show("Could not search for images on FTP: " + ex.Message, "Imagebridge", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 End Try
                 ' The connection is closed after each listing. Errors while closing are ignored.
@@ -1433,10 +1433,10 @@ Public Sub Sort(ByVal column As String, ByVal asc As Boolean)
         End If
 
         ' End the updating process
-        h.LVEndUpdate()
+        uiHelper.LVEndUpdate()
 
         Me.ListViewUpdateThread = Nothing
-        h.SetCursor(Cursors.Default)
+        uiHelper.SetCursor(Cursors.Default)
 
         ' Update progress bar.
         frmRoot.UpdateProgressBar(100, 100)
@@ -1456,9 +1456,8 @@ Public Sub Sort(ByVal column As String, ByVal asc As Boolean)
         If Val(frmOptions.GetValue("FTPServerPort")) <> 0 Then ftpServerPort = CInt(Val(frmOptions.GetValue("FTPServerPort")))
 
         ' lastHash records the settings used for the latest connection attempt.
-        Dim hash As Integer = (ftpHost & ftpUsername & ftpPassword & ftpRemoteDir & CStr(ftpPassive) & _
+        lastHash = (ftpHost & ftpUsername & ftpPassword & ftpRemoteDir & CStr(ftpPassive) & _
             CStr(ftpTimeout) & CStr(ftpServerPort)).GetHashCode()
-        lastHash = hash
 
         Dim ftpCon As New FTPClient.FTPConnection()
         Try
@@ -1525,16 +1524,16 @@ theEnd:
 
     Public Sub UpdateListViewFromWebThread()
         Try
-            h.SetCursor(Cursors.AppStarting)
+            uiHelper.SetCursor(Cursors.AppStarting)
             If keyword Is Nothing Then
                 Exit Sub
             End If
-            h.LVItemsClear()
+            uiHelper.LVItemsClear()
             Application.DoEvents()
 
             ' Start the updating process
-            h.LVBeginUpdate()
-            h.CLSetText(lblResults, "Searching...")
+            uiHelper.LVBeginUpdate()
+            uiHelper.CLSetText(lblResults, "Searching...")
             ' Update progress bar.
             frmRoot.UpdateProgressBar(0, 100)
 
@@ -1808,9 +1807,9 @@ theEnd:
 
                     'Update Label
                     If lblResults.Width > 170 Then
-                        h.CLSetText(lblResults, String.Format("Loading image {0} of {1}...", count, total))
+                        uiHelper.CLSetText(lblResults, String.Format("Loading image {0} of {1}...", count, total))
                     Else
-                        h.CLSetText(lblResults, String.Format("{0} of {1}...", count, total))
+                        uiHelper.CLSetText(lblResults, String.Format("{0} of {1}...", count, total))
                     End If
 
                     'create an usable listviewitem
@@ -1828,25 +1827,25 @@ theEnd:
 
             ' Previous is shown only after the first page. Next is shown only when this page had
             ' results and was not flagged as the last one.
-            h.CLSetVisible(btnPrevious, (startFrom > 0))
-            h.CLSetVisible(btnNext, Not noMoreImages AndAlso pics.Count > 0)
+            uiHelper.CLSetVisible(btnPrevious, (startFrom > 0))
+            uiHelper.CLSetVisible(btnNext, Not noMoreImages AndAlso pics.Count > 0)
 
             If pics.Count = 0 Then
-                h.CLSetText(lblResults, "No results")
+                uiHelper.CLSetText(lblResults, "No results")
             Else
                 If cachedata.Count > 0 Then
                     If lblResults.Width > 170 Then
                         ' Example: startFrom 20, 20 images and 57 cached gives "Showing results
                         ' 21-40 of 57".
-                        h.CLSetText(lblResults, String.Format("Showing results {0}-{1} of {2}", startFrom + 1, startFrom + pics.Count, cachedata.Count))
+                        uiHelper.CLSetText(lblResults, String.Format("Showing results {0}-{1} of {2}", startFrom + 1, startFrom + pics.Count, cachedata.Count))
                     Else
-                        h.CLSetText(lblResults, String.Format("{0}-{1} of {2}", startFrom + 1, startFrom + pics.Count, cachedata.Count))
+                        uiHelper.CLSetText(lblResults, String.Format("{0}-{1} of {2}", startFrom + 1, startFrom + pics.Count, cachedata.Count))
                     End If
                 Else
                     If lblResults.Width > 170 Then
-                        h.CLSetText(lblResults, String.Format("Showing results {0}-{1}", startFrom + 1, startFrom + pics.Count, cachedata.Count))
+                        uiHelper.CLSetText(lblResults, String.Format("Showing results {0}-{1}", startFrom + 1, startFrom + pics.Count, cachedata.Count))
                     Else
-                        h.CLSetText(lblResults, String.Format("{0}-{1}", startFrom + 1, startFrom + pics.Count, cachedata.Count))
+                        uiHelper.CLSetText(lblResults, String.Format("{0}-{1}", startFrom + 1, startFrom + pics.Count, cachedata.Count))
                     End If
                 End If
             End If
@@ -1854,18 +1853,18 @@ theEnd:
         Catch ex As Threading.ThreadAbortException
         Catch ex As Exception
             ' End the updating process
-            h.LVEndUpdate()
+            uiHelper.LVEndUpdate()
 
-            h.CLSetText(lblResults, "Could not search")
+            uiHelper.CLSetText(lblResults, "Could not search")
 
             MessageBox.Show("Could not search for images: " + ex.Message, "Imagebridge", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Finally
 
             ' End the updating process
-            h.LVEndUpdate()
+            uiHelper.LVEndUpdate()
 
             Me.ListViewUpdateThread = Nothing
-            h.SetCursor(Cursors.Default)
+            uiHelper.SetCursor(Cursors.Default)
         End Try
 
         ' Update progress bar.

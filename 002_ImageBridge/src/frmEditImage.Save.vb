@@ -25,8 +25,7 @@ Partial Class frmEditImage
                 ' A selection that is too small cancels the whole save and leaves crop mode on, so
                 ' the user can draw the selection again.
                 If (Me.cropSelection.Width < Me.minimumCropLength OrElse Me.cropSelection.Height < Me.minimumCropLength) Then
-                    Dim strMessage As String = "The selected crop region is too small."
-                    MessageBox.Show(strMessage, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                    MessageBox.Show("The selected crop region is too small.", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     Return
                 End If
 
@@ -320,7 +319,7 @@ Partial Class frmEditImage
 
                     Dim dir As String = CStr(frmRoot.Instance.lvExpl.lvExpl.Tag)
                     Dim filename As String = String.Empty
-                    Dim oldPath As String = String.Empty
+                    Dim savePath As String = String.Empty
 
                     ' If no directory is specified, default to Options -> Path
                     If String.IsNullOrEmpty(dir) Then dir = frmOptions.GetSourcePath()
@@ -329,7 +328,7 @@ Partial Class frmEditImage
                     ' offered the overwrite choice) with one of its options checked. Otherwise the
                     ' first free numbered name in dir is used.
                     If Me.source = ImageZoomSource.LocalFolder AndAlso (rbSaveOverwrite.Checked = True OrElse rbSaveOverwriteAlways.Checked = True) Then
-                        oldPath = Me.urlOriginal
+                        savePath = Me.urlOriginal
                     Else
                         ' Any trailing parenthesised suffix is stripped, not only numbers, so
                         ' "shoe (2)" and "shoe (red)" both become "shoe". Numbering then restarts
@@ -348,10 +347,10 @@ Partial Class frmEditImage
                             Else
                                 filename = String.Format("{0} ({1}).{2}", Me.imgFilename, index, imgChangeFormat)
                             End If
-                            oldPath = Path.Combine(dir, filename)
+                            savePath = Path.Combine(dir, filename)
                             ' The loop ends only through this Exit Do, once a name is found that
                             ' does not exist yet.
-                            If (File.Exists(oldPath) = False) Then Exit Do
+                            If (File.Exists(savePath) = False) Then Exit Do
                             index += 1
                         Loop While index <= Integer.MaxValue
                     End If
@@ -365,11 +364,11 @@ Partial Class frmEditImage
 
                             Dim enc As New EncoderParameters(1)
                             enc.Param(0) = New EncoderParameter(Encoder.Quality, CInt(Me.trbQuality.Value))
-                            img.Save(oldPath, GetEncoderInfo("image/jpeg"), enc)
+                            img.Save(savePath, GetEncoderInfo("image/jpeg"), enc)
 
                         Else
 
-                            img.Save(oldPath, imgFormat)
+                            img.Save(savePath, imgFormat)
 
                         End If
 
@@ -378,9 +377,9 @@ Partial Class frmEditImage
 
                     ' The saved file is shown as a local file whatever the source was; an overwritten
                     ' one keeps its path, so its tile and the zoom are read anew.
-                    IconListManager.RemoveFileIcon(oldPath)
+                    IconListManager.RemoveFileIcon(savePath)
                     frmRoot.Instance.strImageZoomUri = Nothing
-                    frmRoot.Instance.ShowImageZoom(oldPath, ImageZoomSource.LocalFolder, -1, False, SCOrdersWebService.FileType.Image)
+                    frmRoot.Instance.ShowImageZoom(savePath, ImageZoomSource.LocalFolder, -1, False, SCOrdersWebService.FileType.Image)
 
             End Select
 
