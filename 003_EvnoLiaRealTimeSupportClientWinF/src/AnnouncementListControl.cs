@@ -76,6 +76,17 @@ namespace EvnoLia.RealTimeSupport.Client.WinForms
         }
         #endregion
 
+        /// <summary>
+        /// Removed cards are disposed, so their window handles do not pile up over rebuilds.
+        /// </summary>
+        private void ClearCards()
+        {
+            var oldCards = pnlList.Controls.Cast<Control>().ToList();
+            pnlList.Controls.Clear();
+            foreach (var old in oldCards)
+                old.Dispose();
+        }
+
         private IEnumerable<Announcement> FilterList(IEnumerable<Announcement> list)
         {
             var lst = list;
@@ -141,10 +152,7 @@ namespace EvnoLia.RealTimeSupport.Client.WinForms
                             pnlList.SuspendLayout();
                             try
                             {
-                                var oldCards = pnlList.Controls.Cast<Control>().ToList();
-                                pnlList.Controls.Clear();
-                                foreach (var old in oldCards)
-                                    old.Dispose();
+                                ClearCards();
                                 foreach (var a in filtered)
                                 {
                                     var wasRead = _read.Contains(a.Id);
@@ -211,10 +219,7 @@ namespace EvnoLia.RealTimeSupport.Client.WinForms
         {
             using (new Disabler(pnlMain))
             {
-                var oldCards = pnlList.Controls.Cast<Control>().ToList();
-                pnlList.Controls.Clear();
-                foreach (var old in oldCards)
-                    old.Dispose();
+                ClearCards();
                 pnlList.Refresh();
                 LoadAnnouncements();
             }
