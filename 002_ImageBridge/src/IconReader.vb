@@ -92,7 +92,7 @@ Public Class Shell32
 
     End Structure
 
-    Public Const MAX_PATH As Integer = 256
+    Public Const MAX_PATH As Integer = 260
 
     ' icone
     Public Const SHGFI_ICON As Integer = &H100
