@@ -56,7 +56,7 @@ Partial Class TwoFactorAuthentication
         Me.rtbFour.Multiline = False
         Me.rtbFour.Name = "rtbFour"
         Me.rtbFour.Size = New System.Drawing.Size(48, 48)
-        Me.rtbFour.TabIndex = 1
+        Me.rtbFour.TabIndex = 3
         Me.rtbFour.Text = ""
         '
         'rtbFive
@@ -67,7 +67,7 @@ Partial Class TwoFactorAuthentication
         Me.rtbFive.Multiline = False
         Me.rtbFive.Name = "rtbFive"
         Me.rtbFive.Size = New System.Drawing.Size(48, 48)
-        Me.rtbFive.TabIndex = 2
+        Me.rtbFive.TabIndex = 4
         Me.rtbFive.Text = ""
         '
         'rtbSix
@@ -78,7 +78,7 @@ Partial Class TwoFactorAuthentication
         Me.rtbSix.Multiline = False
         Me.rtbSix.Name = "rtbSix"
         Me.rtbSix.Size = New System.Drawing.Size(48, 48)
-        Me.rtbSix.TabIndex = 3
+        Me.rtbSix.TabIndex = 5
         Me.rtbSix.Text = ""
         '
         'rtbThree
@@ -89,7 +89,7 @@ Partial Class TwoFactorAuthentication
         Me.rtbThree.Multiline = False
         Me.rtbThree.Name = "rtbThree"
         Me.rtbThree.Size = New System.Drawing.Size(48, 48)
-        Me.rtbThree.TabIndex = 4
+        Me.rtbThree.TabIndex = 2
         Me.rtbThree.Text = ""
         '
         'rtbTwo
@@ -100,7 +100,7 @@ Partial Class TwoFactorAuthentication
         Me.rtbTwo.Multiline = False
         Me.rtbTwo.Name = "rtbTwo"
         Me.rtbTwo.Size = New System.Drawing.Size(48, 48)
-        Me.rtbTwo.TabIndex = 5
+        Me.rtbTwo.TabIndex = 1
         Me.rtbTwo.Text = ""
         '
         'lblTwoFactorAuthTitle

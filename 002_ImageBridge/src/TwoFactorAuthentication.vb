@@ -153,8 +153,7 @@ Public Class TwoFactorAuthentication
     End Sub
 
     Private Function GetMfaTextBoxes() As RichTextBox()
-        ' Boxes are in left-to-right screen order, which differs from TabIndex order. Focus moves
-        ' by position in this array.
+        ' Boxes are in left-to-right screen order. Focus moves by position in this array.
         Return New RichTextBox() {rtbOne, rtbTwo, rtbThree, rtbFour, rtbFive, rtbSix}
     End Function
 
