@@ -269,10 +269,11 @@ Public Class frmBundlePhoto
                 If Not IO.File.Exists(destPath) Then Exit Do
                 num = num + 1
             Loop
-            ' Works on a copy so the on-screen bitmap stays untouched. Overlays are drawn without
-            ' adorners and in bitmap pixels.
-            Using img As Bitmap = pbImage.Image.Clone
+            ' Works on a new bitmap of the same size so the on-screen bitmap stays untouched.
+            ' Overlays are drawn without adorners and in bitmap pixels.
+            Using img As New Bitmap(pbImage.Image.Width, pbImage.Image.Height, PixelFormat.Format32bppArgb)
                 Using g As Graphics = Graphics.FromImage(img)
+                    g.Clear(Color.White)
                     PaintOverlays(g, False)
                 End Using
                 If ext.ToUpperInvariant = "JPG" Then
@@ -384,7 +385,7 @@ Public Class frmBundlePhoto
                 numFiles += 1
             End If
         Next
-        btnSave.Enabled = True
+        btnSave.Enabled = numFiles > 0
     End Sub
 
     Private Function GetPointed(ByVal p As Point) As Widget
@@ -550,7 +551,9 @@ Public Class frmBundlePhoto
                         r = currentWidget.Selecting
                         currentWidget.Selecting = Rectangle.Empty
                     End If
-                    Dim mouseDiff As New Point(e.X - Me.lastMousePos.X, e.Y - Me.lastMousePos.Y)
+                    Dim curImgPos As Point = FromBoxToImage(e.Location)
+                    Dim lastImgPos As Point = FromBoxToImage(Me.lastMousePos)
+                    Dim mouseDiff As New Point(curImgPos.X - lastImgPos.X, curImgPos.Y - lastImgPos.Y)
                     Select Case Me.resizeMoveHandle
                         Case ImageHandler.Move
                             r.X = r.X + mouseDiff.X
@@ -682,7 +685,9 @@ Public Class frmBundlePhoto
                         r = currentWidget.Selecting
                         currentWidget.Selecting = Rectangle.Empty
                     End If
-                    Dim mouseDiff As New Point(e.X - Me.lastMousePos.X, e.Y - Me.lastMousePos.Y)
+                    Dim curImgPos As Point = FromBoxToImage(e.Location)
+                    Dim lastImgPos As Point = FromBoxToImage(Me.lastMousePos)
+                    Dim mouseDiff As New Point(curImgPos.X - lastImgPos.X, curImgPos.Y - lastImgPos.Y)
                     Select Case Me.resizeMoveHandle
                         Case ImageHandler.Move
                             r.X = r.X + mouseDiff.X
@@ -758,6 +763,9 @@ Public Class frmBundlePhoto
         Dim handle As ImageHandler = ImageHandler.None
         Dim cursor As Cursor = Cursors.Default
         Dim isActualMove As Boolean = False
+        If pbImage.Image Is Nothing Then
+            Exit Sub
+        End If
         Dim collageStartingX As Integer = (pbImage.Width - pbImage.Image.Width) / 2
         Dim collageStartingY As Integer = (pbImage.Height - pbImage.Image.Height) / 2
         Dim pointedCollage As Widget = GetPointed(mousePos)

@@ -50,6 +50,18 @@ Public Class BundlePhotoTests
             End Using
             Assert.Equal(saved, root.lblImageZoomPath.Text)
             Assert.Equal("600|400", frmOptions.GetBundlePhotoSize())
+
+            ' With no item checked there is nothing to save; a GIF saved from the Save tab, whose preview is
+            ' the encoded (indexed) picture, is drawn anew.
+            root.miCreateBundlePhoto.PerformClick()
+            frm = Application.OpenForms.OfType(Of frmBundlePhoto).Single()
+            Widgets(frm).ForEach(Sub(w) w.CheckBox.Checked = False)
+            Assert.False(frm.btnSave.Enabled)
+            Widgets(frm).ForEach(Sub(w) w.CheckBox.Checked = True)
+            frm.ribbonSavingTab.IsSelected = True
+            frm.cmbChangeFormat.SelectedItem = "GIF"
+            Assert.Equal(0, MessageBoxes.CloseWhile(Sub() frm.btnSave.PerformClick()))
+            Assert.True(File.Exists(Path.Combine(source, "Group photo - GIFT-SET.gif")))
         End Using
     End Sub
 
