@@ -55,8 +55,11 @@ Public Class frmEditFtp
             FtpCon.Open(tbLocation.Text, Convert.ToInt32(nudPort.Value), _
                             tbUN.Text, tbPW.Text, _
                             CType(IIf(cbPassive.Checked, FTPMode.Passive, FTPMode.Active), FTPMode))
-            FtpCon.SetCurrentDirectory(tbRemoteDir.Text)
-            FtpCon.Close()
+            Try
+                FtpCon.SetCurrentDirectory(tbRemoteDir.Text)
+            Finally
+                FtpCon.Close()
+            End Try
             MessageBox.Show("Connection with FTP " & tbLocation.Text & " was successful.", _
                       Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Catch ex As Exception
