@@ -252,10 +252,9 @@ Partial Class frmEditImage
                         img = ShipBridge.Magento.ProductImage.Info(Magento.Url, sessionId, productId, imageUrl)
 
                         data.content = Convert.ToBase64String(content)
-                        ' The MIME type follows the extension of the image being replaced, not
-                        ' imgChangeFormat. Extensions other than JPG, GIF and PNG leave mime
-                        ' unset.
-                        Select Case Path.GetExtension(imageUrl).Trim(New Char() {"."}).ToUpperInvariant()
+                        ' The MIME type follows imgChangeFormat, the format the bytes were saved
+                        ' in. Formats other than JPG, GIF and PNG leave mime unset.
+                        Select Case imgChangeFormat.ToUpperInvariant()
                             Case "JPG"
                                 data.mime = "image/jpeg"
                             Case "GIF"
