@@ -52,8 +52,7 @@ Partial Public Class frmRoot
         Try
             If frmOptions.GetUseMagento Then
                 Try
-                    ' A Nothing array ends up in the inner Catch, so _rowCount keeps its earlier
-                    ' value.
+                    ' A Nothing array ends up in the inner Catch, which resets _rowCount to 0.
                     For Each prdct As Product In magento_products
                         Dim lvi As New ListViewItem
                         ' Column 0 holds product_id, 1 the name and 2 the upper-cased SKU.
@@ -69,6 +68,7 @@ Partial Public Class frmRoot
 
                     _rowCount = magento_products.Length
                 Catch ex As Exception
+                    _rowCount = 0
                 End Try
             End If
         Catch Ex As Exception
@@ -117,9 +117,9 @@ Partial Public Class frmRoot
         End If
 
         btnSearchPrevious.Enabled = pageNumber > 0
-        ' Next stays enabled while the last index of this page is at most the row count. With 10
-        ' rows on page 0, 10 <= 10.
-        btnSearchNext.Enabled = toCounter <= _rowCount
+        ' Next stays enabled while the last index of this page is less than the row count. With 10
+        ' rows on page 0, 10 < 10 is false.
+        btnSearchNext.Enabled = toCounter < _rowCount
 
         pbImages.Visible = False
     End Sub
@@ -160,7 +160,7 @@ Partial Public Class frmRoot
                     MessageBox.Show("There was problem with connecting to the store server. Please check your Internet connection.", "Error", _
                       MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 End If
-                lvSKUsFound.Items.Clear()
+                Invoke(New MethodInvoker(AddressOf lvSKUsFound.Items.Clear))
             End Try
 
             ' Called from the worker thread. Get10Products marshals itself onto the UI thread.

@@ -6,7 +6,7 @@
 Public Class MagentoTests
     Implements IDisposable
 
-    Private ReadOnly keys As String() = {"WebServiceURL", "BRSUsername", "BRSPassword"}
+    Private ReadOnly keys As String() = {"WebServiceURL", "BRSUsername", "BRSPassword", "UseWeb", "UseMagento", "LastSearch"}
     Private ReadOnly saved As String() = keys.Select(Function(k) frmOptions.GetValue(k)).ToArray()
 
     Public Sub New()
@@ -36,6 +36,35 @@ Public Class MagentoTests
         Assert.Equal({"1", "Blue Coffee Mug"}, {mugs(0).product_id, mugs(0).name})
         Assert.Equal({"MUG-RED"}, Search("red coffee", False).Select(Function(p) p.sku))
         Assert.Equal(4, Product.List(Magento.Url, Magento.Session, New Object() {}).Length)
+
+        ' The main window's search: one product, then a store that can't be reached lists none.
+        frmOptions.SetValue("UseWeb", False)
+        frmOptions.SetValue("UseMagento", True)
+        frmOptions.SetValue("LastSearch", "")
+        Dim instanceBefore = frmRoot.Instance
+        Using root = FrmRootTests.ShowRoot()
+            root.tbSKU.Text = "red coffee"
+            root.btnSearchSKU.PerformClick()
+            WaitFor(Function() root.lblImages.Text = "Ready")
+            Assert.Equal("2", root.lvSKUsFound.Items(0).Text)
+            frmOptions.SetValue("WebServiceURL", "http://127.0.0.1:9/magento/api/xmlrpc")
+            Assert.Equal(1, MessageBoxes.CloseWhile(Sub()
+                                                        root.btnSearchSKU.PerformClick()
+                                                        WaitFor(Function() root.lblResults.Text = "No search results to show")
+                                                    End Sub))
+            Assert.Equal(0, root.lvSKUsFound.Items.Count)
+        End Using
+        frmRoot.Instance = instanceBefore
+    End Sub
+
+    ''' <summary>Pumps the window's messages until done holds.</summary>
+    Private Shared Sub WaitFor(done As Func(Of Boolean))
+        Dim deadline = Date.Now.AddSeconds(30)
+        Do Until done()
+            If Date.Now > deadline Then Throw New TimeoutException()
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
     End Sub
 
     <Fact>
