@@ -129,6 +129,8 @@ Partial Public Class frmRoot
         lv.Items.Add(listviewItem)
         Me.Controls.Add(lv)
         DoDragDrop(lv.SelectedItems, DragDropEffects.All)
+        Me.Controls.Remove(lv)
+        lv.Dispose()
     End Sub
 
     Private Sub btnCloseZoom_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCloseZoom.Click
@@ -264,7 +266,7 @@ Partial Public Class frmRoot
                         ' When the stored path is missing, this falls back to the copy under
                         ' the destination folder. GetFileName creates the destination and SKU
                         ' folders as a side effect, even for this check.
-                        If Not File.Exists(strBestPath) AndAlso File.Exists(GetFileName(strBestPath)) Then strBestPath = GetFileName(strBestPath, ProductID)
+                        If Not File.Exists(strBestPath) AndAlso File.Exists(GetFileName(strBestPath, sku)) Then strBestPath = GetFileName(strBestPath, sku)
                     End If
 
                     If blnIsWebSource Then
@@ -288,6 +290,7 @@ Partial Public Class frmRoot
                         paths.Add(sku, strBestPath)
                     End If
                 Catch
+                    If strm IsNot Nothing Then strm.Close()
                 End Try
 
                 Application.DoEvents() ' Allows the cursor to change.
@@ -389,9 +392,9 @@ Partial Public Class frmRoot
                     info = New ImageBridge.SCOrdersWebService.ProductEditInfo
                     info.ID = magentoProduct.product_id
                     info.ProductName = magentoProduct.name
-                    ' Only the text before the first dot is parsed, so a price of "19.99"
-                    ' becomes 19.
-                    info.ListPrice = Decimal.Parse(magentoProduct.price.Split(CChar("."))(0))
+                    ' The price is parsed with a dot as the decimal separator, so a price
+                    ' of "19.99" becomes 19.99.
+                    info.ListPrice = Decimal.Parse(magentoProduct.price, Globalization.CultureInfo.InvariantCulture)
                     info.ShortDescription = magentoProduct.short_description
                     info.LongDescription = magentoProduct.description
                 Catch ex As Exception
@@ -530,6 +533,8 @@ Partial Public Class frmRoot
             rdr.Close()
         Catch ex As Exception
             conn.Close()
+        Finally
+            conn.Close()
         End Try
         ' Returns Nothing when the query fails.
         Return dt
@@ -538,6 +543,7 @@ Partial Public Class frmRoot
     Public Shared Function GetDataTable(ByVal dtName As String, ByVal myReader As SqlDataReader) As DataTable
         Dim schemaTable As DataTable = myReader.GetSchemaTable()
         Dim columns As New List(Of DataColumn)
+        Dim ordinals As New List(Of Integer)
         Dim dt As New DataTable(dtName)
 
         ' Build the columns from the reader's schema.
@@ -554,6 +560,7 @@ Partial Public Class frmRoot
             ' A column whose name repeats is added only once.
             If Not dt.Columns.Contains(col.ColumnName) Then
                 columns.Add(col)
+                ordinals.Add(i)
                 dt.Columns.Add(col)
             End If
         Next
@@ -565,7 +572,7 @@ Partial Public Class frmRoot
                 ' A value that cannot be stored in its column becomes DBNull instead of
                 ' failing the row.
                 Try
-                    row(j) = myReader(j)
+                    row(j) = myReader(ordinals(j))
                 Catch
                     row(j) = DBNull.Value
                 End Try
@@ -662,9 +669,11 @@ Partial Public Class frmRoot
             If Not webImageRoot.EndsWith(delim) Then webImageRoot &= delim
 
             'Product IDs may contain characters that are not safe in a URI, so trim and escape them
+            Dim rawProductID As String = productID
             If Not String.IsNullOrEmpty(productID) Then
                 ' Leading and trailing dots are removed before escaping.
                 productID = productID.Trim("."c)
+                rawProductID = productID
                 productID = Uri.EscapeDataString(productID)
             End If
 
@@ -673,12 +682,12 @@ Partial Public Class frmRoot
 
             'Some web servers expect a different form of the / separator in the product folder,
             '  so try the alternatives when the product ID contains one
-            If productID.Contains("/") Then
-                Dim strRetryURL1 As String = String.Format("{0}{1}{2}{3}", webImageRoot, productID.Replace("/", "%2F"), delim, fileName)
+            If Not String.IsNullOrEmpty(rawProductID) AndAlso rawProductID.Contains("/") Then
+                Dim strRetryURL1 As String = String.Format("{0}{1}{2}{3}", webImageRoot, rawProductID.Replace("/", "%2F"), delim, fileName)
                 If Exists(strRetryURL1) Then Return strRetryURL1
 
                 'Try replacing / with _ instead of %2F
-                Dim strRetryURL2 As String = String.Format("{0}{1}{2}{3}", webImageRoot, productID.Replace("/", "_"), delim, fileName)
+                Dim strRetryURL2 As String = String.Format("{0}{1}{2}{3}", webImageRoot, Uri.EscapeDataString(rawProductID.Replace("/", "_")), delim, fileName)
                 If Exists(strRetryURL2) Then Return strRetryURL2
             End If
 
