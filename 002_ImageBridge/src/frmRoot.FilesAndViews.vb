@@ -64,9 +64,9 @@ Partial Public Class frmRoot
                     End If
                 Catch : End Try
 
-                ' Resets to alt as given, so the "http:" test below checks the raw value rather
-                ' than the resolved path.
-                tempStr = alt
+                ' When alt was not found, resets to alt as given, so the "http:" test below checks
+                ' the raw value rather than the resolved path.
+                If Not found Then tempStr = alt
             End If
 
             If Not found AndAlso tempStr.ToUpper.StartsWith("HTTP:") Then
@@ -410,11 +410,14 @@ Partial Public Class frmRoot
         frm.TopMost = True
         frm.ShowForm()
 
-        ' Spins this worker thread's own message loop until an image has been set and the zoom
-        ' still shows this url. The progress form lives on this thread, so DoEvents here is what
+        ' Spins this worker thread's own message loop until an image has been set or the zoom
+        ' no longer shows this url. The progress form lives on this thread, so DoEvents here is what
         ' keeps it painted.
-        While imgImageZoom Is Nothing OrElse strImageZoomUri <> url
+        Thread.MemoryBarrier()
+        While imgImageZoom Is Nothing AndAlso strImageZoomUri = url
             Application.DoEvents()
+            Thread.Sleep(50)
+            Thread.MemoryBarrier()
         End While
 
         frm.CloseForm()
@@ -614,8 +617,8 @@ Partial Public Class frmRoot
         End If
 
         Me.btnSearchPrevious.Enabled = (pageNumber > 0)
-        ' Next stays enabled while the page's last requested row is within the total.
-        Me.btnSearchNext.Enabled = (iEnd <= Me._rowCount)
+        ' Next stays enabled while rows remain beyond the page's last requested row.
+        Me.btnSearchNext.Enabled = (iEnd < Me._rowCount)
     End Sub
 
     ' The view group is actual view name here, so the view name is the group name, 

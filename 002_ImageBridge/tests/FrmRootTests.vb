@@ -54,6 +54,11 @@ Public Class FrmRootTests
             frm.tbSKU.Text = "mug"
             frm.btnSearchSKU.PerformClick()
             Assert.Equal("Showing results 1-3 of 3", frm.lblResults.Text)
+
+            frm.tbSKU.Text = "a" ' ten matches fill one page
+            frm.btnSearchSKU.PerformClick()
+            Assert.Equal("Showing results 1-10 of 10", frm.lblResults.Text)
+            Assert.False(frm.btnSearchNext.Enabled)
         End Using
     End Sub
 

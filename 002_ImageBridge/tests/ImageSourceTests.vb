@@ -93,6 +93,13 @@ Public Class ImageSourceTests
             Dim page = CType(frm.imgImageZoom, Bitmap)
             Assert.Equal(2.0, Math.Round(page.Width / page.Height))
             Assert.True(red(page.GetPixel(page.Width \ 2, page.Height \ 2)) AndAlso Not red(page.GetPixel(2, 2)))
+
+            ' Another image picked before a PDF's page has loaded: the download window closes all the same.
+            IO.File.Copy(Path.Combine(folder, "page.pdf"), Path.Combine(folder, "other.pdf"))
+            frm.ShowImageZoom(Path.Combine(folder, "other.pdf"), ImageZoomSource.LocalFolder, -1)
+            frm.ShowImageZoom(Path.Combine(folder, "page.pdf"), ImageZoomSource.LocalFolder, -1)
+            Threading.Thread.Sleep(500)
+            WaitFor(Function() Not Application.OpenForms.OfType(Of frmDownloading).Any())
         End Using
     End Sub
 
