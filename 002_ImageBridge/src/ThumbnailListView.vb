@@ -1464,7 +1464,13 @@ Public Sub Sort(ByVal column As String, ByVal asc As Boolean)
             ' On failure the error is shown, lastFtp is cleared and Nothing is returned, so
             ' callers must check for Nothing.
             ftpCon.Open(ftpHost, ftpServerPort, ftpUsername, ftpPassword, CType(IIf(ftpPassive, FTPClient.FTPMode.Passive, FTPClient.FTPMode.Active), FTPClient.FTPMode))
-            ftpCon.SetCurrentDirectory(ftpRemoteDir)
+            Try
+                ftpCon.SetCurrentDirectory(ftpRemoteDir)
+            Catch
+                ' A folder that can't be opened ends the session it was asked on.
+                ftpCon.Close()
+                Throw
+            End Try
             lastFtp = ftpCon
             Return ftpCon
         Catch ex As Exception
