@@ -36,6 +36,10 @@ Partial Class frmEditImage
 
             End If
 
+        ElseIf Me.ribbonSavingTab.IsSelected Then
+            ' The Save tab shows the encoded preview, so the image is drawn again without it.
+            Me.isSaving = True
+            Me.ShowImage()
         End If
 
         If (Me.isMarking = True) Then
