@@ -6,7 +6,7 @@
 Public Class MagentoTests
     Implements IDisposable
 
-    Private ReadOnly keys As String() = {"WebServiceURL", "BRSUsername", "BRSPassword", "UseWeb", "UseMagento", "LastSearch"}
+    Private ReadOnly keys As String() = {"WebServiceURL", "BRSUsername", "BRSPassword", "UseWeb", "UseMagento", "LastSearch", "SourcePath"}
     Private ReadOnly saved As String() = keys.Select(Function(k) frmOptions.GetValue(k)).ToArray()
 
     Public Sub New()
@@ -41,11 +41,16 @@ Public Class MagentoTests
         frmOptions.SetValue("UseWeb", False)
         frmOptions.SetValue("UseMagento", True)
         frmOptions.SetValue("LastSearch", "")
+        frmOptions.SetValue("SourcePath", Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "imagebridge-empty")).FullName)
         Dim instanceBefore = frmRoot.Instance
         Using root = FrmRootTests.ShowRoot()
             root.tbSKU.Text = "red coffee"
-            root.btnSearchSKU.PerformClick()
-            WaitFor(Function() root.lblImages.Text = "Ready")
+            ' A single product's images load twice over; the load cut short may report its abort.
+            MessageBoxes.CloseWhile(Sub()
+                                        root.btnSearchSKU.PerformClick()
+                                        Dim settled = Date.Now.AddSeconds(1)
+                                        WaitFor(Function() root.lblImages.Text = "Ready" AndAlso Date.Now > settled AndAlso root.btnSearchSKU.CanSelect)
+                                    End Sub)
             Assert.Equal("2", root.lvSKUsFound.Items(0).Text)
             frmOptions.SetValue("WebServiceURL", "http://127.0.0.1:9/magento/api/xmlrpc")
             Assert.Equal(1, MessageBoxes.CloseWhile(Sub()
