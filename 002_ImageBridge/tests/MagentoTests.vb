@@ -49,27 +49,17 @@ Public Class MagentoTests
             MessageBoxes.CloseWhile(Sub()
                                         root.btnSearchSKU.PerformClick()
                                         Dim settled = Date.Now.AddSeconds(1)
-                                        WaitFor(Function() root.lblImages.Text = "Ready" AndAlso Date.Now > settled AndAlso root.btnSearchSKU.CanSelect)
+                                        RemoteSupportTests.WaitFor(Function() root.lblImages.Text = "Ready" AndAlso Date.Now > settled AndAlso root.btnSearchSKU.CanSelect)
                                     End Sub)
             Assert.Equal("2", root.lvSKUsFound.Items(0).Text)
             frmOptions.SetValue("WebServiceURL", "http://127.0.0.1:9/magento/api/xmlrpc")
             Assert.Equal(1, MessageBoxes.CloseWhile(Sub()
                                                         root.btnSearchSKU.PerformClick()
-                                                        WaitFor(Function() root.lblResults.Text = "No search results to show")
+                                                        RemoteSupportTests.WaitFor(Function() root.lblResults.Text = "No search results to show")
                                                     End Sub))
             Assert.Equal(0, root.lvSKUsFound.Items.Count)
         End Using
         frmRoot.Instance = instanceBefore
-    End Sub
-
-    ''' <summary>Pumps the window's messages until done holds.</summary>
-    Private Shared Sub WaitFor(done As Func(Of Boolean))
-        Dim deadline = Date.Now.AddSeconds(30)
-        Do Until done()
-            If Date.Now > deadline Then Throw New TimeoutException()
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
     End Sub
 
     <Fact>

@@ -8,7 +8,7 @@ Public Class RemoteSupportTests
     ''' <summary>
     ''' Pumps the test thread's messages (the client shows its menu item through frmRoot's thread) until done.
     ''' </summary>
-    Private Shared Sub WaitFor(done As Func(Of Boolean))
+    Friend Shared Sub WaitFor(done As Func(Of Boolean))
         Dim deadline = Date.Now.AddSeconds(30)
         Do Until done()
             Assert.True(Date.Now < deadline, "timed out")
