@@ -532,7 +532,6 @@ Partial Public Class frmRoot
             dt = GetDataTable("BRSProductImages", rdr)
             rdr.Close()
         Catch ex As Exception
-            conn.Close()
         Finally
             conn.Close()
         End Try
