@@ -166,9 +166,15 @@ Partial Public Class frmRoot
     End Sub
 
     ''' <summary>
+    ''' Counts the runs of lvSKUsFound_SelectedIndexChanged, the latest last.
+    ''' </summary>
+    Private _selectionRun As Integer
+
+    ''' <summary>
     ''' Selecting a SKU reloads the whole details area. In Magento mode it first raises StopLoading
     ''' and aborts imageLoadThread so no earlier load keeps filling the panels. The loading loops below call
-    ''' DoEvents, so this handler can run again while a previous run is still inside one of them.
+    ''' DoEvents, so this handler can run again while a previous run is still inside one of them;
+    ''' the previous run then stops at its next check, as its number is no longer _selectionRun.
     ''' </summary>
     Private Sub lvSKUsFound_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lvSKUsFound.SelectedIndexChanged
         If frmOptions.GetUseMagento Then
@@ -187,6 +193,8 @@ Partial Public Class frmRoot
         'Reset any state variable
         global_vars.StopLoading = False
         ProductID = Nothing
+        _selectionRun += 1
+        Dim thisRun As Integer = _selectionRun
 
         ' lastVerticalScroll is set only by RefreshProductDetails. Zeroing it makes the saved
         ' position apply to one reload only, so an ordinary selection starts at the top.
@@ -303,6 +311,7 @@ Partial Public Class frmRoot
                     If c.GetType Is GetType(ProductImage) Then
                         CType(c, ProductImage).ResetState(Nothing, Nothing, False)
                         Application.DoEvents()
+                        If thisRun <> _selectionRun Then GoTo StopLoadImages
                     End If
 
                 Next
@@ -332,7 +341,7 @@ Partial Public Class frmRoot
                 If frmOptions.GetUseWeb Then
                     If imageInfos IsNot Nothing Then
                         For Each img In imageInfos
-                            If global_vars.StopLoading Then GoTo StopLoadImages
+                            If global_vars.StopLoading OrElse thisRun <> _selectionRun Then GoTo StopLoadImages
 
                             Dim isDefault = img.IsDefault
                             Dim isMainDesc = img.IsMainDescriptionImage
@@ -374,7 +383,7 @@ Partial Public Class frmRoot
                         ' whose ImageID is already there is not added twice, but it still advances
                         ' the progress bar so the bar can reach the total.
                         For Each img In imageInfos
-                            If global_vars.StopLoading Then GoTo StopLoadImages
+                            If global_vars.StopLoading OrElse thisRun <> _selectionRun Then GoTo StopLoadImages
 
                             Dim isDefault = img.IsDefault
                             Dim isMainDesc = img.IsMainDescriptionImage
@@ -405,6 +414,7 @@ Partial Public Class frmRoot
                         Next
 
                         If pnlImages.VerticalScroll.Maximum >= topInd Then pnlImages.VerticalScroll.Value = topInd
+                        If thisRun <> _selectionRun Then GoTo StopLoadImages
 
                         If kit IsNot Nothing Then
                             Dim lbl As New Label
@@ -525,7 +535,7 @@ Partial Public Class frmRoot
                                 pnlSup.BringToFront()
 
                                 For Each img In kItem.Images
-                                    If global_vars.StopLoading Then GoTo StopLoadImages
+                                    If global_vars.StopLoading OrElse thisRun <> _selectionRun Then GoTo StopLoadImages
 
                                     Dim isDefault = img.IsDefault
                                     Dim isMainDesc = img.IsMainDescriptionImage
@@ -556,7 +566,7 @@ Partial Public Class frmRoot
                         End If
                     Else
                         For Each img In productImages
-                            If global_vars.StopLoading Then GoTo StopLoadImages
+                            If global_vars.StopLoading OrElse thisRun <> _selectionRun Then GoTo StopLoadImages
 
                             Dim isDefault = img.IsDefault
                             Dim isMainDesc = img.IsMainDescriptionImage
@@ -585,7 +595,7 @@ Partial Public Class frmRoot
                         If pnlImages.VerticalScroll.Maximum >= topInd Then pnlImages.VerticalScroll.Value = topInd
 
                         For Each img In productImages
-                            If global_vars.StopLoading Then GoTo StopLoadImages
+                            If global_vars.StopLoading OrElse thisRun <> _selectionRun Then GoTo StopLoadImages
 
                             Dim isDefault = img.IsDefault
                             Dim isMainDesc = img.IsMainDescriptionImage
@@ -619,7 +629,7 @@ Partial Public Class frmRoot
                     End If
                 Else
                     For Each row As DataRow In pis.Rows
-                        If global_vars.StopLoading Then GoTo StopLoadImages
+                        If global_vars.StopLoading OrElse thisRun <> _selectionRun Then GoTo StopLoadImages
 
                         ' Null flag columns count as False. A null or unconvertible
                         ' SupplementImageOrder stays -1 and falls back to the running slot.

@@ -74,6 +74,12 @@ Public Class FrmRootTests
             frm.lvSKUsFound.Items(1).Selected = True ' one image in two roles
             Assert.Equal("mug-black.jpg", frm.piGallery.FileName)
             Assert.Equal("mug-black.jpg", frm.piMainDesc.FileName)
+
+            ' Another product picked while the first one's images load (their DoEvents runs the pick): its images alone stay.
+            frm.BeginInvoke(New MethodInvoker(Sub() frm.lvSKUsFound.Items(1).Selected = True))
+            frm.lvSKUsFound.Items(0).Selected = True
+            Assert.Equal("Ceramic mug, black" & vbCrLf & "SKU: MUG-200", frm.lblProductName.Text)
+            Assert.Equal("mug-black.jpg", frm.piGallery.FileName)
         End Using
     End Sub
 
