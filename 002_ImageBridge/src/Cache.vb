@@ -19,6 +19,8 @@ Friend Class Cache
 
     ' A temporary in-memory cache to prevent reading the file. Use the cache item hash code as a key
     Private Shared InternalCache As New Dictionary(Of Integer, Image)()
+    ' The original size and DPI of each thumb in InternalCache, under the same key
+    Private Shared InternalDimensions As New Dictionary(Of Integer, KeyValuePair(Of Size, SizeF))()
     Public Shared Function GetDBFile(filePath As String) As [String]
 
         ' Use a hidden file in the directory. This will prevent accidentally deleting
@@ -171,10 +173,7 @@ Friend Class Cache
                         Dim stream As New MemoryStream(reader.ReadBytes(item.DataLength), False)
                         bestImage = Image.FromStream(stream)
 
-                        originalDimensions.Width = item.Width
-                        originalDimensions.Height = item.Height
-                        dpi.Width = item.DpiX
-                        dpi.Height = item.DpiY
+                        InternalDimensions(newhash) = New KeyValuePair(Of Size, SizeF)(New Size(item.Width, item.Height), New SizeF(item.DpiX, item.DpiY))
 
                         ' Set the item's thumbnail to a decoded image from the byte stream.
                         ' Store this thumb in the in-memory cache
@@ -188,6 +187,10 @@ Friend Class Cache
         ' Report on our success or failure
         If InternalCache.ContainsKey(hash) Then
             cachedImage = InternalCache(hash)
+            If InternalDimensions.ContainsKey(hash) Then
+                originalDimensions = InternalDimensions(hash).Key
+                dpi = InternalDimensions(hash).Value
+            End If
         End If
 
         If cachedImage IsNot Nothing Then
@@ -234,6 +237,7 @@ Friend Class Cache
         If Not InternalCache.ContainsKey(hash) Then
             ' Stores a clone because AddFileIcon draws a border on thumb after writing it.
             InternalCache(hash) = DirectCast(thumb.Clone(), Image)
+            InternalDimensions(hash) = New KeyValuePair(Of Size, SizeF)(dimensions, dpi)
         End If
 
         ' Mark the file as hidden.

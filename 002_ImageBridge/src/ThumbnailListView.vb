@@ -97,11 +97,12 @@ Public Class ThumbnailListView
         ' Toggle the pause state of the directory scanning thread
         ' Can be toggled from Suspended to Running and vice versa
         If Me.Visible AndAlso Not (ListViewUpdateThread Is Nothing) Then
-            ' ThreadState is re-read until the thread is seen exactly Running or Suspended. Any
-            ' other state, such as a wait, loops again. The state after the toggle is returned.
+            ' ThreadState is re-read until the thread is seen Running or Suspended. A wait (such as an
+            ' Invoke to this thread) counts as running, and a suspend still pending as suspended. Any
+            ' other state loops again. The state after the toggle is returned.
             While True
-                Select Case ListViewUpdateThread.ThreadState
-                    Case Threading.ThreadState.Suspended
+                Select Case ListViewUpdateThread.ThreadState And Not Threading.ThreadState.WaitSleepJoin
+                    Case Threading.ThreadState.Suspended, Threading.ThreadState.SuspendRequested
                         ListViewUpdateThread.Resume()
                         uiHelper.SetCursor(Cursors.AppStarting)
                         Return Threading.ThreadState.Running
@@ -129,8 +130,8 @@ Public Class ThumbnailListView
                 ' End the updating process
                 uiHelper.LVEndUpdate()
                 ' The field is cleared when the scan ends, so a later call for the same path is
-                ' skipped unless forced.
-                Me.ListViewUpdateThread = Nothing
+                ' skipped unless forced. An aborted scan leaves the field to the scan that replaced it.
+                If Me.ListViewUpdateThread Is Threading.Thread.CurrentThread Then Me.ListViewUpdateThread = Nothing
                 uiHelper.SetCursor(Cursors.Default)
             End Try
         Catch
@@ -817,13 +818,15 @@ ByVal e As System.Windows.Forms.DragEventArgs) Handles lvExpl.DragDrop
                     If Not (lvi Is Nothing) Then
                         Dim fi As New FileInfo(strFile)
                         lvi.Text = fi.Name
-                        lvi.SubItems.Add(fi.Length.ToString(CultureInfo.InvariantCulture))
-                        lvi.SubItems.Add(System.IO.Path.GetExtension(strFile).TrimStart("."c))
-                        lvi.SubItems.Add(fi.LastWriteTime.ToString())
+                        lvi.SubItems(1).Text = fi.Length.ToString(CultureInfo.InvariantCulture)
+                        lvi.SubItems(2).Text = System.IO.Path.GetExtension(strFile).TrimStart("."c)
+                        lvi.SubItems(3).Text = fi.LastWriteTime.ToString()
                         lvi.ImageIndex = IconListManager.AddFileIcon(strFile, False, Nothing, False, Nothing, Nothing)
                         lvi.Tag = strFile
                     End If
                 Case IO.WatcherChangeTypes.Created
+                    ' A file renamed by label edit is listed already, under its new path.
+                    If Not (GetItem(strFile) Is Nothing) Then Return
                     ' Created files are handled on a background thread, which waits up to 5000 in
                     ' WaitUntilStable before reading the file.
                     Dim t As Thread = New Thread(AddressOf ProcessCreatedFileThreadProc)
@@ -896,7 +899,8 @@ ByVal e As System.Windows.Forms.DragEventArgs) Handles lvExpl.DragDrop
             ' e.Name is relative to the watched folder.
             lvi.Text = e.Name
             lvi.Tag = e.FullPath
-        Else
+        ElseIf GetItem(e.FullPath) Is Nothing Then
+            ' A file renamed by label edit already has its new path.
             If ImageFileLoader.IsPartialDownload(e.FullPath) Then
                 Return
             End If
@@ -1688,10 +1692,9 @@ theEnd:
 
                         Dim oldcount As Integer = cachedata.Count
 
-                        ' startFrom is always a multiple of imagesPage here. Example: startFrom 40
-                        ' gives page 2 and first = 2 * 45 + 1 = 91, with 45 results per request.
-                        Dim page As Integer = CInt(startFrom / imagesPage)
-                        Dim url As String = String.Format(urlMSN, keyword, (page * 45) + 1, 45)
+                        ' Each request asks for the 45 results that follow the cached ones. Example:
+                        ' with 45 cached, first = 46.
+                        Dim url As String = String.Format(urlMSN, keyword, oldcount + 1, 45)
                         'make a request and get the content
                         str = ""
                         Dim retryCount As Integer = 0
@@ -1869,7 +1872,7 @@ theEnd:
             ' End the updating process
             uiHelper.LVEndUpdate()
 
-            Me.ListViewUpdateThread = Nothing
+            If Me.ListViewUpdateThread Is Threading.Thread.CurrentThread Then Me.ListViewUpdateThread = Nothing
             uiHelper.SetCursor(Cursors.Default)
         End Try
 

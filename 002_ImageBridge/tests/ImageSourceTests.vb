@@ -71,6 +71,37 @@ Public Class ImageSourceTests
             Assert.Equal({"C.gif", "b.png", "a.jpg"}, Names(frm.lvExpl))
             frm.lvExpl.Sort("TYPE", True)
             Assert.Equal({"C.gif", "a.jpg", "b.png"}, Names(frm.lvExpl))
+
+            ' A file changed on disk shows its new size; one renamed by label edit stays listed once.
+            Dim b = frm.lvExpl.lvExpl.Items(2)
+            NewImage("b.png", 400, #1/4/2024#)
+            WaitFor(Function() b.SubItems(1).Text = New FileInfo(Path.Combine(folder, "b.png")).Length.ToString())
+            GetType(ListView).GetMethod("OnAfterLabelEdit", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.lvExpl.lvExpl, {New LabelEditEventArgs(1, "d.jpg")})
+            NewImage("e.png", 10, #1/5/2024#)
+            WaitFor(Function() Names(frm.lvExpl).Contains("e.png"))
+            Dim until = Date.Now.AddSeconds(0.5)
+            RemoteSupportTests.WaitFor(Function() Date.Now > until)
+            Assert.Equal(4, frm.lvExpl.lvExpl.Items.Count)
+
+            ' A scan replaced while it runs: the new one pauses, though it waits on this thread, and goes on.
+            Directory.CreateDirectory(Path.Combine(folder, "more"))
+            For n = 1 To 30
+                NewImage(Path.Combine("more", n & ".png"), 20, #1/6/2024#)
+            Next
+            frm.lvExpl.UpdateListView(Path.Combine(folder, "more"), True)
+            Threading.Thread.Sleep(300) ' the scan waits on this thread
+            frm.lvExpl.UpdateListView(Path.Combine(folder, "more"), True)
+            RemoteSupportTests.WaitFor(Function() frm.lvExpl.lvExpl.Items.Count > 2)
+            Threading.Thread.Sleep(300)
+            Assert.Equal(Threading.ThreadState.Suspended, frm.lvExpl.ToggleThreadPause())
+            until = Date.Now.AddSeconds(0.5)
+            RemoteSupportTests.WaitFor(Function() Date.Now > until)
+            Dim paused = frm.lvExpl.lvExpl.Items.Count
+            until = Date.Now.AddSeconds(0.5)
+            RemoteSupportTests.WaitFor(Function() Date.Now > until)
+            Assert.Equal(paused, frm.lvExpl.lvExpl.Items.Count)
+            Assert.Equal(Threading.ThreadState.Running, frm.lvExpl.ToggleThreadPause())
+            WaitFor(Function() frm.lvExpl.lvExpl.Items.Count = 30)
         End Using
     End Sub
 
@@ -110,13 +141,15 @@ Public Class ImageSourceTests
         Using thumb As New Bitmap(72, 36)
             Cache.Write(file, thumb, New Size(640, 50), New SizeF(96, 96))
             Assert.Equal(New Size(72, 36), Cache.Read(file, dims, dpi).Size)
+            Assert.Equal(New Size(640, 50), dims) ' found in memory, with its own size
 
-            ' Another program run finds it in the folder's database, with the original's size.
+            ' Another program run finds it among other records in the folder's database, with the original's size.
             Dim other = NewImage("y.jpg", 200, #1/1/2024#)
             Dim fi As New FileInfo(other)
             Using writer As New BinaryWriter(Cache.GetDBStream(Cache.GetDBFile(other)), Encoding.Unicode)
                 Cache.WriteItem(writer, New CacheItem With {.FileName = "Y.JPG", .TimeStamp = fi.LastWriteTimeUtc.ToBinary(), .FileSize = fi.Length,
                                 .Width = 200, .Height = 50, .DpiX = 72, .DpiY = 72}, thumb)
+                Cache.WriteItem(writer, New CacheItem With {.FileName = "Z.JPG", .Width = 300, .Height = 30, .DpiX = 72, .DpiY = 72}, thumb)
             End Using
             Assert.NotNull(Cache.Read(other, dims, dpi))
             Assert.Equal(New Size(200, 50), dims)
@@ -179,6 +212,33 @@ Public Class ImageSourceTests
 
             frm.lvWeb.btnPrevious.PerformClick()
             WaitFor(Function() frm.lvWeb.lvExpl.Items.Count = 20 AndAlso frm.lvWeb.lblResults.Text = "Showing results 1-20")
+
+            ' MSN answers 45 results a request: with 66 found, the third page goes on from the 41st.
+            Dim images = Path.Combine(StubServer.Instance.DataDir, "web-images")
+            Dim dots = Enumerable.Range(1, 66).Select(Function(n) String.Format("dot-{0:00}.png", n)).ToArray()
+            Dim urlMSN = GetType(ThumbnailListView).GetField("urlMSN", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
+            Dim urlBefore = urlMSN.GetValue(Nothing)
+            Try
+                Using dot As New Bitmap(4, 4)
+                    For Each name In dots
+                        dot.Save(Path.Combine(images, name))
+                        dot.Save(Path.Combine(images, "thumbs", name))
+                    Next
+                End Using
+                urlMSN.SetValue(Nothing, StubServer.Instance.Url & "/bing/images/async?q={0}&first={1}&count={2}")
+                frm.lvWeb.UpdateListViewFromWeb("dot", ThumbnailListView.SearchEngineType.MSN, True)
+                WaitFor(Function() frm.lvWeb.lvExpl.Items.Count = 20 AndAlso frm.lvWeb.lblResults.Text = "Showing results 1-20 of 45")
+                frm.lvWeb.btnNext.PerformClick()
+                WaitFor(Function() frm.lvWeb.lvExpl.Items.Count = 20 AndAlso frm.lvWeb.lblResults.Text = "Showing results 21-40 of 45")
+                frm.lvWeb.btnNext.PerformClick()
+                WaitFor(Function() frm.lvWeb.lvExpl.Items.Count = 20 AndAlso frm.lvWeb.lblResults.Text = "Showing results 41-60 of 66")
+            Finally
+                urlMSN.SetValue(Nothing, urlBefore)
+                For Each name In dots
+                    IO.File.Delete(Path.Combine(images, name))
+                    IO.File.Delete(Path.Combine(images, "thumbs", name))
+                Next
+            End Try
         End Using
     End Sub
 
