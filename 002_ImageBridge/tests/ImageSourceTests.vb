@@ -42,6 +42,14 @@ Public Class ImageSourceTests
         Loop
     End Sub
 
+    ''' <summary>
+    ''' Pumps the window's messages for the given time, whatever the list does meanwhile.
+    ''' </summary>
+    Private Shared Sub Pump(seconds As Double)
+        Dim until = Date.Now.AddSeconds(seconds)
+        RemoteSupportTests.WaitFor(Function() Date.Now > until)
+    End Sub
+
     Private Shared Function Names(list As ThumbnailListView) As String()
         Return list.lvExpl.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray()
     End Function
@@ -79,8 +87,7 @@ Public Class ImageSourceTests
             GetType(ListView).GetMethod("OnAfterLabelEdit", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.lvExpl.lvExpl, {New LabelEditEventArgs(1, "d.jpg")})
             NewImage("e.png", 10, #1/5/2024#)
             WaitFor(Function() Names(frm.lvExpl).Contains("e.png"))
-            Dim until = Date.Now.AddSeconds(0.5)
-            RemoteSupportTests.WaitFor(Function() Date.Now > until)
+            Pump(0.5)
             Assert.Equal(4, frm.lvExpl.lvExpl.Items.Count)
 
             ' A scan replaced while it runs: the new one pauses, though it waits on this thread, and goes on.
@@ -94,11 +101,9 @@ Public Class ImageSourceTests
             RemoteSupportTests.WaitFor(Function() frm.lvExpl.lvExpl.Items.Count > 2)
             Threading.Thread.Sleep(300)
             Assert.Equal(Threading.ThreadState.Suspended, frm.lvExpl.ToggleThreadPause())
-            until = Date.Now.AddSeconds(0.5)
-            RemoteSupportTests.WaitFor(Function() Date.Now > until)
+            Pump(0.5)
             Dim paused = frm.lvExpl.lvExpl.Items.Count
-            until = Date.Now.AddSeconds(0.5)
-            RemoteSupportTests.WaitFor(Function() Date.Now > until)
+            Pump(0.5)
             Assert.Equal(paused, frm.lvExpl.lvExpl.Items.Count)
             Assert.Equal(Threading.ThreadState.Running, frm.lvExpl.ToggleThreadPause())
             WaitFor(Function() frm.lvExpl.lvExpl.Items.Count = 30)
